@@ -1,0 +1,471 @@
+Option Explicit On
+
+Imports System.Web.UI.WebControls
+Imports RVirtual
+
+Partial Public Class relatorios_rptPontoEmpPagina
+    Inherits System.Web.UI.Page
+
+    Protected Sub grdDados_RowData(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewRowEventArgs)
+        Dim intPrimeiraLinhaHorarios, i As Integer
+        Dim intColunasHorarios, intCor As Integer
+
+        Dim blnAcumulado As Boolean
+        Dim dtAcumulado, dtSaldoAcumulado, dtTotalHorasGozadas As Date
+
+        Dim dtHoraIF As Date
+
+        Dim intColuna As Integer
+        Dim intPulaColuna As Integer
+
+        Dim lngHorarioEmp As Long
+
+
+        Dim lngHorarioBackColor As Long
+        Dim lngLocalizacao As Long
+
+        Dim strHora, strAux As String
+        Dim strData As String
+        Dim strHoraData As String
+        Dim strLocalizacao As String
+
+        Dim strCorHora As String
+        Dim sinModoTrabalho As Integer
+
+        Dim strSQL As String = ""
+        Dim SaldoAcumBHFaltaMain As String
+        Dim strMaximoBHMensal As String
+
+        intColunasHorarios = LermaxPontosDia()
+
+        Try
+            blnAcumulado = lngNumeroPessoal > 0 And Not (lngNumeroPessoal = Val(e.Row.Cells(0).Text.Replace("&nbsp;", "")))
+            If blnAcumulado = True Then
+            End If
+
+            intPrimeiraLinhaHorarios = 8
+            If e.Row.RowType = DataControlRowType.Header Then
+                intPrimeiraLinhaHorarios = 8
+
+                'Meter header das picagens
+                sinModoTrabalho = 1
+                For i = 0 To intColunasHorarios
+                    If InStr(LerWebConfig("ConnStr"), "sqloledb") Then
+                        If IsNumeric(e.Row.Cells(intPrimeiraLinhaHorarios + i).Text)
+                            e.Row.Cells(intPrimeiraLinhaHorarios + i).Text = IIf(CInt(e.Row.Cells(intPrimeiraLinhaHorarios + i).Text) Mod 2 = 1, "Entrada", "Saída")
+                        End If
+                    Else
+                        If IsNumeric(e.Row.Cells(CInt(intPrimeiraLinhaHorarios + i + IIf(blnOcultarExtrasFaltasWeb, 2, 0))).Text) Then
+                            e.Row.Cells(CInt(intPrimeiraLinhaHorarios + i + IIf(blnOcultarExtrasFaltasWeb, 2, 0))).Text = IIf(CInt(e.Row.Cells(CInt(intPrimeiraLinhaHorarios + i + IIf(blnOcultarExtrasFaltasWeb, 2, 0))).Text) Mod 2 = 1, "Entrada", "Saída")
+                        End If
+                    End If
+
+
+                Next i
+                If Not blnOcultarExtrasFaltasWeb Then
+                    For i = intPrimeiraLinhaHorarios + intColunasHorarios + 2 To e.Row.Cells.Count - 1
+                        If InStr(e.Row.Cells(i).Text, "E_") = 1 Or InStr(e.Row.Cells(i).Text, "E_") = 2 Then
+                            e.Row.Cells(i).Text = Mid(e.Row.Cells(i).Text, InStr(e.Row.Cells(i).Text, "E_") + 2)
+                            UltimaColunaExtras = i
+                        End If
+                        If Left(e.Row.Cells(i).Text, 2) = "F_" Then
+                            e.Row.Cells(i).Text = Mid(e.Row.Cells(i).Text, 3)
+                            UltimaColunaFaltas = i
+                        End If
+
+                        If Left(e.Row.Cells(i).Text, 2) = "S_" Then
+                            e.Row.Cells(i).Text = Mid(e.Row.Cells(i).Text, 3)
+                        End If
+                    Next i
+                End If
+
+
+                If InStr(LerWebConfig("ConnStr"), "sqloledb") Then
+                    If blnOcultarExtrasFaltasWeb Then
+                        e.Row.Cells(e.Row.Cells.Count - IndexNotas).Visible = False
+                    End If
+
+                    If intTotais = 2 Then
+                        e.Row.Cells(e.Row.Cells.Count - 8).Visible = False
+                        e.Row.Cells(e.Row.Cells.Count - 7).Visible = False
+                        e.Row.Cells(e.Row.Cells.Count - 6).Visible = False
+                        e.Row.Cells(e.Row.Cells.Count - 5).Visible = False
+                        e.Row.Cells(e.Row.Cells.Count - 4).Visible = False
+                        e.Row.Cells(e.Row.Cells.Count - 3).Visible = False
+                        e.Row.Cells(e.Row.Cells.Count - 2).Visible = False
+                        e.Row.Cells(e.Row.Cells.Count - 1).Visible = False
+                    Else
+                        e.Row.Cells(e.Row.Cells.Count - 7).Visible = False
+                        e.Row.Cells(e.Row.Cells.Count - 6).Visible = False
+                        e.Row.Cells(e.Row.Cells.Count - 5).Visible = False
+                        e.Row.Cells(e.Row.Cells.Count - 4).Visible = False
+                        e.Row.Cells(e.Row.Cells.Count - 3).Visible = False
+                        e.Row.Cells(e.Row.Cells.Count - 2).Visible = False
+                        e.Row.Cells(e.Row.Cells.Count - 1).Visible = False
+                    End If
+
+
+                End If
+
+
+            End If
+
+
+
+            If e.Row.RowType = DataControlRowType.DataRow Then
+                sinModoTrabalho = 3
+
+                If InStr(LerWebConfig("ConnStr"), "sqloledb") Then
+                    If blnOcultarExtrasFaltasWeb Then
+                        e.Row.Cells(e.Row.Cells.Count - IndexNotas).Visible = False
+                    End If
+                    If intTotais = 2 Then
+                        e.Row.Cells(e.Row.Cells.Count - 8).Visible = False
+                        e.Row.Cells(e.Row.Cells.Count - 7).Visible = False
+                        e.Row.Cells(e.Row.Cells.Count - 6).Visible = False
+                        e.Row.Cells(e.Row.Cells.Count - 5).Visible = False
+                        e.Row.Cells(e.Row.Cells.Count - 4).Visible = False
+                        e.Row.Cells(e.Row.Cells.Count - 3).Visible = False
+                        e.Row.Cells(e.Row.Cells.Count - 2).Visible = False
+                        e.Row.Cells(e.Row.Cells.Count - 1).Visible = False
+                    Else
+                        e.Row.Cells(e.Row.Cells.Count - 7).Visible = False
+                        e.Row.Cells(e.Row.Cells.Count - 6).Visible = False
+                        e.Row.Cells(e.Row.Cells.Count - 5).Visible = False
+                        e.Row.Cells(e.Row.Cells.Count - 4).Visible = False
+                        e.Row.Cells(e.Row.Cells.Count - 3).Visible = False
+                        e.Row.Cells(e.Row.Cells.Count - 2).Visible = False
+                        e.Row.Cells(e.Row.Cells.Count - 1).Visible = False
+                    End If
+
+                End If
+
+                If InStr(e.Row.Cells(intPrimeiraLinhaHorarios + intColunasHorarios + 1).Text, "-") > 0 Then
+                    e.Row.Cells(intPrimeiraLinhaHorarios + intColunasHorarios + 1).ForeColor = Drawing.Color.Red
+                End If
+
+                If strCodigosFaltaCompensacao <> "" Then
+                    If e.Row.Cells(0).Text.Replace("&nbsp;", "") <> "" And Not IsDBNull(e.Row.DataItem("Data")) Then
+                        dtData = CDate(e.Row.DataItem("Data"))
+
+                        If Not blnOcultarAcumuladoDiarioBH Then
+                            SaldoAcumBH = SaldoAcumuladoBH(e.Row.DataItem("Núm"), _
+                              dtDataInicioProcessamento, _
+                              dtData, _
+                              strCodigosFaltaCompensacao, _
+                              Val(lblPeriodicidadeCompensacao.Text))
+                        End If
+
+                        If blnOcultarAcumuladoDiarioBH Then
+                            e.Row.Cells(e.Row.Cells.Count - IndexSaldoAcumuladoBH).Text = ""
+                        Else
+                            If e.Row.DataItem("Tipo") = 0 Then
+                                strSaldoBH = e.Row.Cells(e.Row.Cells.Count - IndexSaldoAcumuladoBH).Text.Replace("&nbsp;", "")
+                            Else
+                                e.Row.Cells(e.Row.Cells.Count - IndexSaldoAcumuladoBH).Text = strSaldoBH
+                                If InStr(e.Row.Cells(e.Row.Cells.Count - IndexSaldoAcumuladoBH).Text, "-") > 0 Then
+                                    e.Row.Cells(e.Row.Cells.Count - IndexSaldoAcumuladoBH).ForeColor = Drawing.Color.Red
+                                End If
+                            End If
+                        End If
+
+                    Else
+                        sinModoTrabalho = 4
+                        If blnOcultarAcumuladoDiarioBH Then
+                            strSaldoBH = SaldoAcumuladoBHTotal(lngNumeroPessoal, _
+                                   dtDataInicioProcessamento, dtData, strCodigosFaltaCompensacao)
+                            strMaximoBHMensal = DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Top 1 EspecialidadesEscaloes.LimiteHorasTransferirMesSeguinte From EspecialidadesEscaloes Where EspecialidadesEscaloes.Escalao>=1 And EspecialidadesEscaloes.CodigoBancoHoras>=1 And Not LimiteHorasTransferirMesSeguinte Is Null") & ""
+
+                            If strMaximoBHMensal <> "" And strSaldoBH <> "" Then
+                                If Val(strSaldoBH.Replace(":", ".")) > Val(strMaximoBHMensal) Then
+                                    strSaldoBH = strMaximoBHMensal.Replace(",", ":")
+                                    If InStr(strSaldoBH, ":") = 0 Then
+                                        strSaldoBH = strSaldoBH & ":00"
+                                    End If
+                                    If Len(strSaldoBH) < 5 Then
+                                        strSaldoBH = strSaldoBH & "0"
+                                    End If
+                                End If
+                            End If
+
+
+                        End If
+
+                        If lblPeriodicidadeCompensacao.Text = "1" Then
+                            If strSaldoBH <> "" And InStr(strSaldoBH, "-") = 0 Then
+                                lngHorarioEmp = CLng(Val(DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Top 1 HorarioEmpregado.Horario From HorarioEmpregado Where HorarioEmpregado.NumeroEmpregado=" & lngNumeroPessoal & " And HorarioEmpregado.DataVigor<='" & Format(dtData, "yyyy-MM-dd") & "' Order By HorarioEmpregado.DataVigor Desc") & ""))
+                                strSQL = "Select Horarios.MaximoBHMensal From Horarios Where Horarios.Horario=" & lngHorarioEmp
+                                SaldoAcumBHFaltaMain = DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar(strSQL) & ""
+
+                                If SaldoAcumBHFaltaMain <> "" Then
+                                    dtSaldoAcumulado = CDate(SaldoAcumBHFaltaMain)
+                                End If
+                                strSaldoBH = strSaldoBH.Replace("-", "")
+                                dtAcumulado = ConverteHorasData(strSaldoBH)
+                                If dtAcumulado > dtSaldoAcumulado Then
+                                    strSaldoBH = Format(dtSaldoAcumulado, "HH:mm")
+                                End If
+
+                            End If
+                        End If
+
+                        e.Row.Cells(e.Row.Cells.Count - IndexSaldoAcumuladoBH).Text = strSaldoBH
+
+                        If InStr(e.Row.Cells(e.Row.Cells.Count - IndexSaldoAcumuladoBH).Text, "-") > 0 Then
+                            e.Row.Cells(e.Row.Cells.Count - IndexSaldoAcumuladoBH).ForeColor = Drawing.Color.Red
+                        End If
+
+                    End If
+                End If
+
+                If e.Row.Cells(e.Row.Cells.Count - (1 + intColunasExtra)).Text.Replace("&nbsp;", "") = "2" Then
+                    If e.Row.RowType = DataControlRowType.Header Or e.Row.RowType = DataControlRowType.DataRow Then
+                        sinModoTrabalho = 2
+                        e.Row.Cells(2).Visible = Not blnOcultarCentroCusto
+                        e.Row.Cells(3).Visible = Not blnOcultarOficina
+                        e.Row.Cells(4).Visible = Not blnOcultarHorario
+                        e.Row.Cells(5).Visible = Not blnOcultarLocalizacao Or Not blnOcultarLocalizacaoDescricao
+
+                        If Not blnOcultarExtrasFaltasWeb And blnOcultarFalhaPicagem Then
+                            e.Row.Cells(e.Row.Cells.Count - IndexPenalizacaoBH).Visible = False
+                        End If
+                        If (strCodigosFaltaCompensacao <> "" Or Not blnOcultarExtrasFaltasWeb) And blnOcultarAcumuladoBH Then
+                            e.Row.Cells(e.Row.Cells.Count - IndexSaldoAcumuladoBH).Visible = False
+                        End If
+                        If blnOcultarNotas Then
+                            e.Row.Cells(e.Row.Cells.Count - IndexNotas).Visible = False
+                        End If
+                        If blnOcultarSaldo Then
+                            e.Row.Cells(intPrimeiraLinhaHorarios + intColunasHorarios + 1).Visible = False
+                        End If
+                    End If
+
+                    Exit Sub
+                End If
+
+                If lngNumeroPessoal <> Val(e.Row.Cells(0).Text.Replace("&nbsp;", "")) Then
+                    sinModoTrabalho = 5
+                    lngNumeroPessoal = Val(e.Row.Cells(0).Text.Replace("&nbsp;", ""))
+
+                    If e.Row.Cells(1).Text.Replace("&nbsp;", "") = "" Then
+                        strNome = DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Pessoal.Nome From Pessoal Where Pessoal.NumeroEmpregado=" & lngNumeroPessoal) & ""
+                        e.Row.Cells(1).Text = strNome
+                        If Not blnOcultarCentroCusto Then
+                            strCentroCusto = DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Pessoal.CentroCusto From Pessoal Where Pessoal.NumeroEmpregado=" & lngNumeroPessoal) & ""
+                            If strCentroCusto <> "" Then
+                                strCentroCusto = strCentroCusto & " - " & DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select CentroCusto.Descricao From CentroCusto Where CentroCusto='" & strCentroCusto.Replace("'", "''") & "'") & ""
+                            End If
+                            e.Row.Cells(2).Text = strCentroCusto
+                        End If
+                        If Not blnOcultarOficina Then
+                            strOficina = DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Pessoal.Oficina From Pessoal Where Pessoal.NumeroEmpregado=" & lngNumeroPessoal) & ""
+                            If strOficina <> "" Then
+                                strOficina = strOficina & " - " & DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Oficinas.Descricao From Oficinas Where Oficina='" & strOficina.Replace("'", "''") & "'") & ""
+                            End If
+                            e.Row.Cells(3).Text = strOficina
+                        End If
+                    End If
+                Else
+                    If Not blnOcultarRepeticoes Then
+                        If e.Row.Cells(1).Text.Replace("&nbsp;", "") = "" Then
+                            e.Row.Cells(1).Text = strNome
+                            e.Row.Cells(2).Text = strCentroCusto
+                        End If
+                    Else
+                        e.Row.Cells(0).Text = ""
+                        e.Row.Cells(1).Text = ""
+                        e.Row.Cells(2).Text = ""
+                    End If
+                End If
+
+
+
+                If Not blnOcultarHorario Then
+                    If strNomeHorario <> e.Row.Cells(4).Text.Replace("&nbsp;", "") Then
+                        strNomeHorario = e.Row.Cells(4).Text.Replace("&nbsp;", "")
+                    Else
+                        If blnOcultarRepeticoes Then
+                            e.Row.Cells(4).Text = ""
+                        End If
+                    End If
+                End If
+                If (Not blnOcultarLocalizacao Or Not blnOcultarLocalizacaoDescricao) Then
+                    If e.Row.Cells(5).Text.Replace("&nbsp;", "") <> "" Then
+                        lngLocalizacao = CLng(e.Row.Cells(5).Text.Replace("&nbsp;", ""))
+                        If Not blnOcultarLocalizacao And Not blnOcultarLocalizacaoDescricao Then
+                            strSQL = " Select Top 1 Objectos.Localizacao + ' - ' + Objectos.Descricao From Objectos Where Objectos.TipoObjecto=" & OBJ_RELOGIOS & " And Objectos.IdObjecto=" & lngLocalizacao
+                        ElseIf Not blnOcultarLocalizacao Then
+                            strSQL = " Select Top 1 Objectos.Localizacao From Objectos Where Objectos.TipoObjecto=" & OBJ_RELOGIOS & " And Objectos.IdObjecto=" & lngLocalizacao
+                        ElseIf Not blnOcultarLocalizacaoDescricao Then
+                            strSQL = " Select Top 1 Objectos.Descricao From Objectos Where Objectos.TipoObjecto=" & OBJ_RELOGIOS & " And Objectos.IdObjecto=" & lngLocalizacao
+                        End If
+                        strLocalizacao = DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar(strSQL) & ""
+                        e.Row.Cells(5).Text = strLocalizacao
+                    End If
+                End If
+
+                'Data
+                intPrimeiraLinhaHorarios = 8
+                If Not IsDBNull(e.Row.DataItem("Data")) Then
+                    dtData = CDate(e.Row.DataItem("Data"))
+                End If
+
+                e.Row.Cells(6).Text = TraduzDiadeSemana(Weekday(dtData, FirstDayOfWeek.Sunday))
+                If blnOcultarExtrasFaltasWeb Then
+                    If Weekday(dtData, FirstDayOfWeek.Sunday) = _
+                                  vbSunday Or Weekday(dtData, FirstDayOfWeek.Sunday) = vbSaturday Or e.Row.Cells(e.Row.Cells.Count - 4).Text = "-1" Then
+                        e.Row.Cells(intPrimeiraLinhaHorarios - 1 - 1).ForeColor = Drawing.Color.Red
+                    End If
+                Else
+                    If Weekday(dtData, FirstDayOfWeek.Sunday) = _
+                                  vbSunday Or Weekday(dtData, FirstDayOfWeek.Sunday) = vbSaturday Or e.Row.Cells(e.Row.Cells.Count - 4).Text = "-1" Then
+                        e.Row.Cells(intPrimeiraLinhaHorarios - 1 - 1).ForeColor = Drawing.Color.Red
+                    End If
+                End If
+
+                e.Row.Cells(intPrimeiraLinhaHorarios - 1).Text = Format(dtData, "dd-MM-yyyy")
+
+                If blnOcultarExtrasFaltasWeb Then
+                    intPulaColuna = 2
+                Else
+                    intPulaColuna = 0
+                End If
+                If InStr(LerWebConfig("ConnStr"), "sqloledb") = 0 And blnOcultarExtrasFaltasWeb Then
+                    intPulaColuna = 2
+                Else
+                    intPulaColuna = 0
+                End If
+
+                If blnOcultarExtrasFaltasWeb Then
+                    sinModoTrabalho = 6
+                    intPulaColuna = 0
+                    For i = 0 To intColunasHorarios - 1
+                        If e.Row.DataItem(intPrimeiraLinhaHorarios + i + intPulaColuna) & "" <> "" Then
+                            strHora = Left(RTrim(e.Row.Cells(intPrimeiraLinhaHorarios + i + intPulaColuna).Text), 5)
+                            strData = Left(e.Row.DataItem("Data"), 10) & " " & strHora
+                            dtData = CDate(strData)
+                            strHoraData = Right("0" & Day(dtData), 2) & "-" & Right("0" & Month(dtData), 2) & "-" & Year(dtData) & " " & strHora
+                            strAux = Mid(e.Row.Cells(intPrimeiraLinhaHorarios + i + intPulaColuna).Text, 6)
+                            If strAux = "" Or Not IsNumeric(strAux) Then
+                                intColuna = 0
+                            Else
+                                intColuna = CInt(strAux)
+                            End If
+                            lngHorarioBackColor = IIf(intColuna = 0, intCor0, _
+                                          IIf(intColuna = -1, intCor1, _
+                                           IIf(intColuna = -2, intCor2, _
+                                            IIf(intColuna = -3, intCor3, _
+                                             IIf(intColuna = -4, intCor4, _
+                                              IIf(intColuna = -5, intCor5, _
+                                               IIf(intColuna = -6, intCor6, intCor7)))))))
+                        Else
+                            dtData = CDate(Left(e.Row.DataItem("Data"), 10))
+                            strData = Right("0" & Day(dtData), 2) & "-" & Right("0" & Month(dtData), 2) & "-" & Year(dtData)
+                        End If
+                    Next i
+                End If
+
+
+                If Not blnOcultarExtrasFaltasWeb Then
+                    If e.Row.DataItem("Tipo") <> 0 Then
+                        sinModoTrabalho = 7
+                        intPulaColuna = 0
+                        For i = 0 To intColunasHorarios - 1
+                            If e.Row.DataItem(intPrimeiraLinhaHorarios + i + intPulaColuna) & "" <> "" Then
+                                strHora = Left(RTrim(e.Row.Cells(intPrimeiraLinhaHorarios + i + intPulaColuna).Text), 5)
+                                strData = Left(e.Row.DataItem("Data"), 10) & " " & strHora
+                                dtData = CDate(strData)
+                                strHoraData = Right("0" & Day(dtData), 2) & "-" & Right("0" & Month(dtData), 2) & "-" & Year(dtData) & " " & strHora
+                                strAux = Mid(e.Row.Cells(intPrimeiraLinhaHorarios + i + intPulaColuna).Text, 6)
+                                If strAux = "" Or Not IsNumeric(strAux) Then
+                                    intColuna = 0
+                                Else
+                                    intColuna = CInt(strAux)
+                                End If
+                                lngHorarioBackColor = IIf(intColuna = 0, intCor0, _
+                                              IIf(intColuna = -1, intCor1, _
+                                               IIf(intColuna = -2, intCor2, _
+                                                IIf(intColuna = -3, intCor3, _
+                                                 IIf(intColuna = -4, intCor4, _
+                                                  IIf(intColuna = -5, intCor5, _
+                                                   IIf(intColuna = -6, intCor6, intCor7)))))))
+                                e.Row.Cells(intPrimeiraLinhaHorarios + i + intPulaColuna).Text = strHora
+                            Else
+                                dtData = CDate(Left(e.Row.DataItem("Data"), 10))
+                                strData = Right("0" & Day(dtData), 2) & "-" & Right("0" & Month(dtData), 2) & "-" & Year(dtData)
+                                e.Row.Cells(intPrimeiraLinhaHorarios + i + intPulaColuna).Text = strHoraVazia
+                            End If
+                        Next i
+                        If InStr(LerWebConfig("ConnStr"), "sqloledb") Then
+                            If Not IsDBNull(e.Row.DataItem("Total")) Then
+                                e.Row.Cells(intPrimeiraLinhaHorarios + intColunasHorarios).Text = Left(e.Row.DataItem("Total"), 5)
+                            End If
+                            If Left(e.Row.Cells(intPrimeiraLinhaHorarios + intColunasHorarios + 1).Text, 1) = "-" Then
+                                e.Row.Cells(intPrimeiraLinhaHorarios + intColunasHorarios + 1).Text = Left(e.Row.DataItem("Saldo"), 6)
+                            Else
+                                e.Row.Cells(intPrimeiraLinhaHorarios + intColunasHorarios + 1).Text = Left(e.Row.DataItem("Saldo"), 5)
+                            End If
+
+                        Else
+                            e.Row.Cells(intPrimeiraLinhaHorarios + intColunasHorarios).Text = e.Row.DataItem("Total")
+                            e.Row.Cells(intPrimeiraLinhaHorarios + intColunasHorarios + 1).Text = e.Row.DataItem("Saldo")
+                        End If
+                        For i = intPrimeiraLinhaHorarios + intColunasHorarios + 2 To e.Row.Cells.Count - 1
+                            If i <= UltimaColunaExtras Then
+                                If InStr(LerWebConfig("ConnStr"), "sqloledb") Then
+                                    If IsDate(e.Row.Cells(i).Text) And Len(e.Row.Cells(i).Text) > 6 And InStr(e.Row.Cells(i).Text, ":") Then
+                                        e.Row.Cells(i).Text = strSomaHoras(CDate(e.Row.Cells(i).Text))
+                                    ElseIf IsNumeric(e.Row.Cells(i).Text)
+                                        e.Row.Cells(i).Text = strSomaHoras(e.Row.Cells(i).Text)
+                                    End If
+                                End If
+                                e.Row.Cells(i).ForeColor = Drawing.Color.Green
+                            ElseIf i <= UltimaColunaFaltas Then
+                                If InStr(LerWebConfig("ConnStr"), "sqloledb") Then
+                                    If IsDate(e.Row.Cells(i).Text) And Len(e.Row.Cells(i).Text) > 6 And InStr(e.Row.Cells(i).Text, ":") Then
+                                        e.Row.Cells(i).Text = strSomaHoras(CDate(e.Row.Cells(i).Text))
+                                    ElseIf IsNumeric(e.Row.Cells(i).Text)
+                                        e.Row.Cells(i).Text = strSomaHoras(e.Row.Cells(i).Text)
+                                    End If
+                                End If
+                                e.Row.Cells(i).ForeColor = Drawing.Color.IndianRed
+                            Else
+                                e.Row.Cells(i).ForeColor = Drawing.Color.Black
+                            End If
+                        Next i
+                    End If
+                End If
+            End If
+
+
+            If e.Row.RowType = DataControlRowType.Header Or e.Row.RowType = DataControlRowType.DataRow Then
+                sinModoTrabalho = 2
+                e.Row.Cells(2).Visible = Not blnOcultarCentroCusto
+                e.Row.Cells(3).Visible = Not blnOcultarOficina
+                e.Row.Cells(4).Visible = Not blnOcultarHorario
+                e.Row.Cells(5).Visible = Not blnOcultarLocalizacao Or Not blnOcultarLocalizacaoDescricao
+
+                If Not blnOcultarExtrasFaltasWeb And blnOcultarFalhaPicagem Then
+                    e.Row.Cells(e.Row.Cells.Count - IndexPenalizacaoBH).Visible = False
+                End If
+                If (strCodigosFaltaCompensacao <> "" Or Not blnOcultarExtrasFaltasWeb) And blnOcultarAcumuladoBH Then
+                    e.Row.Cells(e.Row.Cells.Count - IndexSaldoAcumuladoBH).Visible = False
+                End If
+                If blnOcultarNotas Then
+                    e.Row.Cells(e.Row.Cells.Count - IndexNotas).Visible = False
+                End If
+                If blnOcultarSaldo Then
+                    e.Row.Cells(intPrimeiraLinhaHorarios + intColunasHorarios + 1).Visible = False
+                End If
+            End If
+
+
+        Catch ex As Exception
+
+        End Try
+
+
+    End Sub
+
+
+End Class

@@ -1,0 +1,219 @@
+Imports System.Data
+Imports LordaVex
+Imports LordaVex.DAL.OLEDB
+Imports System.Web.UI.WebControls
+
+Partial Public Class RelatorioAnual
+    Inherits System.Web.UI.Page
+
+    Private Sub CarregaGrelhaEdit(ByVal strOrigemDados As String)
+        Dim objDA As New LigacaoOLEDB
+        Dim objDTDados As New DataTable
+        Dim objDT As New DataTable
+        Dim dData1 As Date
+        Dim dData2 As Date
+        Dim lngAno As Integer
+        Dim lResult As Long
+        Dim strSQLStr As String = ""
+        Dim strSelectR1 As String = ""
+        Dim strDespesas As String = ""
+        Dim strSelectD1 As String = ""
+        Dim strOrdem As String = ""
+        Dim strAbrirNegritoGrelha As String = "<FONT style=""BACKGROUND-COLOR: #330099"" color=""#ffffff"">"
+        Dim strFecharNegritoGrelha As String = "</FONT>"
+        Dim matSansoes(6, 2) As String
+        Dim transacoes As String
+
+
+        Try
+            Dim strData2 As String = ""
+            Dim strData1 As String = ""
+            Dim strArmazem As String = "1"
+            Dim strFiltro2 As String = ""
+            If txtFiltro.Text <> "" Then
+                matSansoes(1, 0) = txtFiltroValor1.Text
+                matSansoes(1, 1) = txtFiltroData1.Text
+                matSansoes(2, 0) = txtFiltroValor2.Text
+                matSansoes(2, 1) = txtFiltroData2.Text
+                matSansoes(3, 0) = txtFiltroValor3.Text
+                matSansoes(3, 1) = txtFiltroData3.Text
+                matSansoes(4, 0) = txtFiltroValor4.Text
+                matSansoes(4, 1) = txtFiltroData4.Text
+                matSansoes(5, 0) = txtFiltroValor5.Text
+                matSansoes(5, 1) = txtFiltroData5.Text
+                matSansoes(6, 0) = txtFiltroValor6.Text
+                matSansoes(6, 1) = txtFiltroData6.Text
+                strFiltro2 = FuncoesWeb.CriaFiltro2(CInt(txtFiltro.SelectedValue), matSansoes, "", "")
+                If strFiltro2 <> "" AndAlso InStr(FuncoesWeb.LerWebConfig("ConnStr"), "sqloledb") <> 0 Then
+                    strFiltro2 = FuncoesWeb.StrTran(strFiltro2, "#", "'", 0, 0)
+                End If
+            End If
+            If strFiltro2 <> "" Then
+                transacoes = FuncoesWeb.lerfiltroSeleccionado(CInt(txtFiltro.Text), _
+                                                                        txtFiltroValor1.Text, txtFiltroData1.Text, _
+                                                                        txtFiltroValor2.Text, txtFiltroData2.Text, _
+                                                                        txtFiltroValor3.Text, txtFiltroData3.Text, _
+                                                                        txtFiltroValor4.Text, txtFiltroData4.Text, _
+                                                                        txtFiltroValor5.Text, txtFiltroData5.Text, _
+                                                                        txtFiltroValor6.Text, txtFiltroData6.Text, _
+                                                                        "")
+                If transacoes.Split(CChar(";"))(2) <> "" Then
+                    dData2 = CDate(transacoes.Split(CChar(";"))(2))
+                End If
+                If dData2 = Nothing Then
+                    dData2 = Now
+                End If
+                If transacoes.Split(CChar(";"))(3) <> "" Then
+                    dData1 = CDate(transacoes.Split(CChar(";"))(3))
+                Else
+                    dData1 = CDate(Year(dData2) & "-" & "12" & "-" & "31")
+                End If
+                If transacoes.Split(CChar(";"))(12) <> "" Then
+                    lngAno = CInt(transacoes.Split(CChar(";"))(12))
+                End If
+                If LigacaoFastOLEDB.FastExecScalar("Select Top 1 DataInicio From MesesAberturaFecho Where MesesAberturaFecho.Ano=" & Year(dData2)) & "" = "" Then
+                    lResult = LigacaoFastOLEDB.FastExecNonQuery("Insert Into MesesAberturaFecho(Ano, Mes, Situacao, Abertura, DataInicio, DataFim) " & _
+                                                                "Values(" & Year(dData2) & ", 1, 1, " & _
+                                                                "'" & Format$(Now, "yyyy-MM-dd") & "', " & _
+                                                                "'" & Format$(CDate(Year(dData2) & "-" & "01" & "-" & "01"), "yyyy-MM-dd") & "', " & _
+                                                                "'" & Format$(CDate(Year(dData2) & "-" & "12" & "-" & "31"), "yyyy-MM-dd") & "')")
+                End If
+
+                If lngAno > 0 Then
+                    lblDataInicioAno.Text = CStr(LigacaoFastOLEDB.FastExecScalar("Select Top 1 DataInicio From MesesAberturaFecho Where MesesAberturaFecho.Ano=" & lngAno))
+                    lblDataFimAno.Text = CStr(LigacaoFastOLEDB.FastExecScalar("Select Top 1 DataFim From MesesAberturaFecho Where MesesAberturaFecho.Ano=" & lngAno))
+                Else
+                    lblDataInicioAno.Text = CStr(LigacaoFastOLEDB.FastExecScalar("Select Top 1 DataInicio From MesesAberturaFecho Where MesesAberturaFecho.Ano=" & Year(dData2)))
+                    lblDataFimAno.Text = CStr(LigacaoFastOLEDB.FastExecScalar("Select Top 1 DataFim From MesesAberturaFecho Where MesesAberturaFecho.Ano=" & Year(dData1)))
+                End If
+            End If
+
+            strSelectR1 = " SELECT"
+            If Val(lblTipoMovimento.Text) = 10 Then
+                strSelectR1 += " Case when MeiosMateriais.CodigoTipo In(6) Then 0 Else Case when MeiosMateriais.CodigoTipo In(9) Then 3 Else 4 End End As Ordem"
+            Else
+                strSelectR1 += " 1 As Ordem"
+            End If
+            strSelectR1 += ", 1 As Tipo, MeiosMateriaisEntradas.Entrada As Movimento, " & _
+                    "(Select Top 1 MesesAberturaFecho.Ano From MesesAberturaFecho Where " & _
+                    "MeiosMateriaisEntradas.Data>=MesesAberturaFecho.DataInicio And " & _
+                    "MeiosMateriaisEntradas.Data<=MesesAberturaFecho.DataFim) As Ano, " & _
+                    "MeiosMateriaisEntradas.Data, MeiosMateriaisEntradas.IdObjecto,"
+            strSelectR1 += " MeiosMateriais.Descricao + Case When MeiosMateriaisEntradas.NumeroEmpregado>0 Then ' - ' + (Select Pessoal.Nome From Pessoal Where Pessoal.NumeroEmpregado=MeiosMateriaisEntradas.NumeroEmpregado) Else '' End  As Descricao,"
+            strSelectR1 += " MeiosMateriaisEntradasLinhas.Contador, MeiosMateriaisEntradasLinhas.CodigoMaterial, MeiosMateriaisEntradasLinhas.UnidadeMovimentacao, MeiosMateriaisEntradasLinhas.Quantidade As QuantidadeEntrada, Null As QuantidadeSaida,"
+            strSelectR1 += " MeiosMateriaisEntradasLinhas.Preco As Receita, Null As Despesa, '' As Saldo, MeiosMateriaisEntradas.NumeroEmpregado"
+            strSelectR1 += " FROM MeiosMateriais INNER JOIN (MeiosMateriaisEntradasLinhas INNER JOIN MeiosMateriaisEntradas ON MeiosMateriaisEntradasLinhas.Entrada = MeiosMateriaisEntradas.Entrada And MeiosMateriaisEntradasLinhas.Armazem = MeiosMateriaisEntradas.Armazem) ON MeiosMateriais.CodigoMaterial = MeiosMateriaisEntradasLinhas.CodigoMaterial"
+            strSelectR1 += " Where MeiosMateriaisEntradas.TipoEntrada=" & lblTipoMovimento.Text & " And MeiosMateriaisEntradas.Armazem='" & strArmazem & "'"
+            If strOrigemDados = "Previsao" Then
+                strSelectR1 += "And MeiosMateriais.CodigoTipo In(6)" 'R
+            ElseIf strOrigemDados = "Pagamentos" Then
+                strSelectR1 += "And MeiosMateriais.CodigoTipo In(9)" 'P
+            ElseIf strOrigemDados = "ContaPrazo" Then
+                strSelectR1 += "And MeiosMateriais.CodigoTipo In(10)" 'C.P.
+            End If
+
+            strSelectD1 = "SELECT 1 As Ordem, 2 As Tipo, MeiosMateriaisSaidas.Saida As Movimento, " & _
+                    "(Select Top 1 MesesAberturaFecho.Ano From MesesAberturaFecho Where " & _
+                    "MeiosMateriaisSaidas.Data>=MesesAberturaFecho.DataInicio And " & _
+                    "MeiosMateriaisSaidas.Data<=MesesAberturaFecho.DataFim) As Ano, " & _
+                    "MeiosMateriaisSaidas.Data, MeiosMateriaisSaidas.IdObjecto,"
+            strSelectD1 += " (Select MeiosMateriais.Descricao From MeiosMateriais Where MeiosMateriais.CodigoMaterial=MeiosMateriaisSaidasLinhas.CodigoMaterial) + Case When MeiosMateriaisSaidas.NumeroEmpregado>0 Then ' - ' + (Select Pessoal.Nome From Pessoal Where Pessoal.NumeroEmpregado=MeiosMateriaisSaidas.NumeroEmpregado) Else '' End  As Descricao,"
+            strSelectD1 += " Null As Contador, MeiosMateriaisSaidasLinhas.CodigoMaterial, MeiosMateriaisSaidasLinhas.UnidadeMovimentacao, Null As QuantidadeEntrada, MeiosMateriaisSaidasLinhas.Quantidade as QuantidadeSaida,"
+            strSelectD1 += " Null As Receita, MeiosMateriaisSaidasLinhas.Preco As Despesa, '' As Saldo, MeiosMateriaisSaidas.NumeroEmpregado"
+            strSelectD1 += " FROM MeiosMateriaisSaidasLinhas INNER JOIN MeiosMateriaisSaidas ON MeiosMateriaisSaidasLinhas.Saida = MeiosMateriaisSaidas.Saida And MeiosMateriaisSaidasLinhas.Armazem = MeiosMateriaisSaidas.Armazem"
+            strSelectD1 += " Where MeiosMateriaisSaidas.TipoSaida=" & lblTipoMovimento.Text & " And MeiosMateriaisSaidas.Armazem='" & strArmazem & "'"
+
+            If strOrigemDados = "Previsao" Then
+                strSQLStr = "Select * From ( " & strSelectR1 & " Union " & strSelectD1 & ") As ReceitasDespesas" & IIf(strFiltro2 <> "", " Where " & strFiltro2, "")
+            Else
+                strSQLStr = "Select * From ( " & strSelectR1 & ") As ReceitasDespesas" & IIf(strFiltro2 <> "", " Where " & strFiltro2, "")
+            End If
+            strOrdem = LigacaoFastOLEDB.FastExecScalar("Select OpcoesFiltros.Ordenacao from OpcoesFiltros Where OpcoesFiltros.Filtro=" & Val(txtFiltro.Text)) & ""
+            If strOrdem <> "" Then
+                strSQLStr = strSQLStr & " Order By Ordem, " & strOrdem & ", Tipo, Movimento"
+            Else
+                strSQLStr = strSQLStr & " Order By Ordem, Data, Tipo, Movimento"
+            End If
+
+            objDA.DataAdapter.SelectCommand.CommandText = strSQLStr
+
+            objDA.DataAdapter.Fill(objDT)
+            grdDadosEdit.DataSource = objDT
+            grdDadosEdit.DataBind()
+
+            If objDT.Rows.Count = 0 Then
+                lblMsg.ForeColor = System.Drawing.Color.Blue
+                lblMsg.Text = "Não existem registos para o filtro indicado"
+                lblMsg.Visible = True
+            Else
+                lblMsg.Visible = False
+            End If
+
+        Catch exp As Exception
+            lblMsg.ForeColor = System.Drawing.Color.Red
+            lblMsg.Text = "Erro: " & exp.Message
+            lblMsg.Visible = True
+        End Try
+
+    End Sub
+
+    Protected Sub grdDadosEdit_RowDataBound(ByVal sender As Object, ByVal e As GridViewRowEventArgs) Handles grdDadosEdit.RowDataBound
+        Dim fSoma As Double
+        Dim sdata1 As Date
+        Dim intTipo As Integer
+        Dim strArmazem As String
+
+        Static lngSaldoEntrada As Long
+        Static lngSaldoSaida As Long
+
+        Try
+            If e.Row.RowType = DataControlRowType.DataRow Then
+                intTipo = CInt(e.Row.Cells(indexEditTipo).Text.Replace("&nbsp;", ""))
+                e.Row.Cells(1).Text = Format$(CDate(e.Row.DataItem("Data")), "dd-MM-yyyy")
+                If e.Row.Cells(4).Text.Replace("&nbsp;", "") <> "" Then
+                    e.Row.Cells(4).Text = Format$(e.Row.DataItem("Receita"), "F") & strMoedaSimbolo
+                End If
+                If e.Row.Cells(3).Text.Replace("&nbsp;", "") <> "" Then
+                    e.Row.Cells(3).Text = Format$(e.Row.DataItem("Despesa"), "F") & strMoedaSimbolo
+                End If
+                If lblDataInicioAno.Text <> "" Then
+                    sdata1 = CDate(lblDataInicioAno.Text)
+                Else
+                    sdata1 = CDate(FuncoesWeb.FormataStrData("01-01-" & Year(e.Row.DataItem("Data")), "#"))
+                End If
+                If Val(e.Row.Cells(e.Row.Cells.Count - 3).Text.Replace("&nbsp;", "")) = 1 Then
+                    lngSaldoEntrada = CLng(Val(e.Row.Cells(e.Row.Cells.Count - 8).Text.Replace("&nbsp;", "")))
+                Else
+                    lngSaldoSaida = CLng(Val(e.Row.Cells(e.Row.Cells.Count - 8).Text.Replace("&nbsp;", "")))
+                End If
+
+                strArmazem = "1"
+
+                fSoma = FuncoesWeb.SaldoAcumuladoPreco(strArmazem, lngSaldoEntrada, lngSaldoSaida, sdata1, e.Row.DataItem("Data"), intTipo, fSoma)
+                e.Row.Cells(5).Text = CStr(fSoma)
+                If e.Row.Cells(5).Text.Replace("&nbsp;", "") <> "" Then
+                    e.Row.Cells(5).Text = Format$(CDbl(fSoma), "F") & strMoedaSimbolo
+                End If
+                If fSoma < 0 Then
+                    e.Row.Cells(5).ForeColor = System.Drawing.Color.Red
+                End If
+            End If
+            If e.Row.RowType = DataControlRowType.Header Or e.Row.RowType = DataControlRowType.DataRow Then
+                e.Row.Cells(e.Row.Cells.Count - 9).Visible = False
+                e.Row.Cells(e.Row.Cells.Count - 8).Visible = False
+                e.Row.Cells(e.Row.Cells.Count - 7).Visible = False
+                e.Row.Cells(e.Row.Cells.Count - 6).Visible = False
+                e.Row.Cells(e.Row.Cells.Count - 5).Visible = False
+                e.Row.Cells(e.Row.Cells.Count - 4).Visible = False
+                e.Row.Cells(e.Row.Cells.Count - 3).Visible = False
+                e.Row.Cells(e.Row.Cells.Count - 2).Visible = False
+                e.Row.Cells(e.Row.Cells.Count - 1).Visible = False
+            End If
+        Catch ex As Exception
+            lblMsg.ForeColor = System.Drawing.Color.Red
+            lblMsg.Text = "Erro: " & ex.Message
+            lblMsg.Visible = True
+        End Try
+    End Sub
+
+End Class
