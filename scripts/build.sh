@@ -1,0 +1,29 @@
+#!/usr/bin/env bash
+# Builds the solution and assembles the site folder ($RUN/site): web.config, the pages, bin/.
+set -euo pipefail
+source "$(dirname "$0")/env.sh"
+cd "$ROOT"
+dotnet build Ponto.sln -nologo -v q -clp:ErrorsOnly
+# Each page's markup and the URL path it is served at.
+PAGES="
+stubs/signin/Login.aspx Login.aspx
+007_part/src/Refeicoes.aspx Refeicoes.aspx
+006_part/src/RelatorioAnual.aspx Condominios/RelatorioAnual.aspx
+006_part/src/rptRelatorioAnual.aspx Condominios/relatorios/rptRelatorioAnual.aspx
+003_part/src/pontopessoal.aspx pontopessoal.aspx
+003_part/src/rptPonto.aspx relatorios/rptPonto.aspx
+005_part/src/rptPontoEmpPagina.aspx relatorios/rptPontoEmpPagina.aspx
+004_part/src/rptPontoResumoMensalEmpPagina.aspx relatorios/rptPontoResumoMensalEmpPagina.aspx
+002_part/src/Pessoal_DadosRelogio.aspx Pessoal_DadosRelogio.aspx
+"
+mkdir -p "$SITE/bin" "$SITE/Imagens"
+sed "s/127.0.0.1,5433/127.0.0.1,$PONTO_PGPORT/" host/web.config > "$SITE/web.config"
+echo "$PAGES" | while read -r src url; do
+    [ -n "$src" ] && [ -f "$src" ] || continue
+    mkdir -p "$SITE/$(dirname "$url")"
+    cp "$src" "$SITE/$url"
+done
+# Every assembly the pages load: the output of each project of the solution but the tests.
+for dir in $(dotnet sln Ponto.sln list | grep -v -i tests | grep proj | xargs -n1 dirname); do
+    cp "$dir"/bin/Debug/net48/*.dll "$SITE/bin/"
+done
