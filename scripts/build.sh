@@ -25,5 +25,5 @@ echo "$PAGES" | while read -r src url; do
 done
 # Every assembly the pages load: the output of each project of the solution but the tests.
 for dir in $(dotnet sln Ponto.sln list | grep -v -i tests | grep proj | xargs -n1 dirname); do
-    cp "$dir"/bin/Debug/net48/*.dll "$SITE/bin/"
+    find "$dir/bin/Debug/net48" -maxdepth 1 \( -name "*.dll" -o -name "*.txt" \) -exec cp {} "$SITE/bin/" \;
 done

@@ -18,7 +18,7 @@ if [ -n "${NEW:-}" ]; then
     psql() { runuser -u postgres -- /usr/bin/psql -h "$RUN/pg" -p "$PONTO_PGPORT" -q -v ON_ERROR_STOP=1 "$@"; }
     psql -U postgres -c "CREATE ROLE ponto LOGIN PASSWORD 'ponto'" -c "CREATE DATABASE \"Ponto\" OWNER ponto"
     for f in stubs/sqlserver/schema.sql stubs/sqlserver/functions.sql; do
-        [ -f "$f" ] && psql -U ponto -d Ponto -f - < "$f"
+        psql -U ponto -d Ponto -f - < "$f"
     done
 fi
 sed -e "s|@RUN@|$RUN|g" -e "s|@PORT@|$PONTO_PORT|g" -e "s|@FCGIPORT@|$FCGI_PORT|g" host/nginx.conf > "$RUN/nginx.conf"
