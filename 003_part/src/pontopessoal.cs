@@ -138,7 +138,7 @@ public partial class pontopessoal : System.Web.UI.Page, System.Web.SessionState.
         if ((nomeRelatorio == "rptPontoEmpPagina.aspx" || nomeRelatorio == "rptPontoResumoMensalEmpPagina.aspx") && temSqlMaxPontos)
         {
             string sqlEmpregados = lblSqlMaxPontos.Text;
-            sqlEmpregados = Strings.Mid(sqlEmpregados, 1, checked(Strings.InStr(sqlEmpregados, "Order By", CompareMethod.Binary) - 1));
+            sqlEmpregados = Strings.Mid(sqlEmpregados, 1, checked(Strings.InStr(sqlEmpregados + "Order By", "Order By", CompareMethod.Binary) - 1));
             sqlEmpregados = "Select NumeroEmpregado From (" + sqlEmpregados + ") As PP";
             sqlEmpregados += " Where NumeroEmpregado Is Not Null Group By NumeroEmpregado";
             DataTable empregados = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(sqlEmpregados);
@@ -284,7 +284,7 @@ public partial class pontopessoal : System.Web.UI.Page, System.Web.SessionState.
             {
                 if (cboTabela.SelectedValue.Split('-')[0] == "JustificacaoExtras")
                 {
-                    bool activa = e.Row.Cells[checked(e.Row.Cells.Count - 1)].Text == "-1";
+                    bool activa = e.Row.Cells[checked(e.Row.Cells.Count - 2)].Text == "-1";
                     ((CheckBox)e.Row.Cells[1].FindControl("chkNotasActiva")).Checked = activa;
                 }
             }

@@ -68,10 +68,8 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
             dblHorasIntervalo = 40.0;
         }
         dblHorasPrevistas = FuncoesWeb.HorasPrevistas(dtDataInicio, dtDataFim, dblHorasIntervalo);
-        // The expected hours are formatted with two decimals and the decimal comma becomes a
-        // colon. The decimals are therefore a fraction of an hour, not minutes: 7.5 shows as
-        // "7:50". A culture that uses a decimal point is left unchanged.
-        lblHorasPrevistas264.Text = Strings.Format(dblHorasPrevistas, "#.00").Replace(",", ":");
+        // The decimal hours are shown as H:MM: 7.5 shows as "7:30".
+        lblHorasPrevistas264.Text = FuncoesWeb.strHorasMinutos(Convert.ToInt64(Math.Round(dblHorasPrevistas * 60)));
 
         strHorasIntervalo = "" + DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Sum(HorasEmpregado.Minutos) From HorasEmpregado " + "Where HorasEmpregado.TipoHora=" + (int)FuncoesWeb.TiposDeHora.THRTrabalhadas + " And HorasEmpregado.NumeroEmpregado=" + lngNumeroEmpregado + " And HorasEmpregado.Data>='" + Strings.Format(dtDataInicio, "yyyy-MM-dd") + "' And HorasEmpregado.Data<='" + Strings.Format(dtDataFim, "yyyy-MM-dd") + "'");
 
@@ -220,7 +218,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
         dblHorasIntervalo = Conversion.Val(FuncoesWeb.LerCampoTabela("qryHorasSemanaisEmpregado", "HorasSemanais", "NumeroEmpregado=" + lngNumeroEmpregado.ToString(), 0.0.ToString()));
         if ((dblHorasIntervalo == 0.0)) { dblHorasIntervalo = 40.0; }
         dblHorasPrevistas = FuncoesWeb.HorasPrevistas(dtDataInicio, dtDataFim, dblHorasIntervalo);
-        lblHorasPrevistas265.Text = Strings.Format(dblHorasPrevistas, "#.00").Replace(",", ":");
+        lblHorasPrevistas265.Text = FuncoesWeb.strHorasMinutos(Convert.ToInt64(Math.Round(dblHorasPrevistas * 60)));
 
         strHorasIntervalo = "" + DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Sum(HorasEmpregado.Minutos) From HorasEmpregado " + "Where HorasEmpregado.TipoHora=" + (int)FuncoesWeb.TiposDeHora.THRTrabalhadas + " And HorasEmpregado.NumeroEmpregado=" + lngNumeroEmpregado + " And HorasEmpregado.Data>='" + Strings.Format(dtDataInicio, "yyyy-MM-dd") + "' And HorasEmpregado.Data<='" + Strings.Format(dtDataFim, "yyyy-MM-dd") + "'");
 

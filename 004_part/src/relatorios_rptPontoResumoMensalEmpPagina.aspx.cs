@@ -14,12 +14,6 @@ using Microsoft.VisualBasic.CompilerServices;
 
 public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Page
 {
-    public long lngCorImpressaoFaltas = 0;
-    public long lngCorImpressaoExtras = 0;
-    private long lngNumeroEmpregado = 0;
-    private DateTime dtDataInicio = DateTime.MinValue;
-    private DateTime dtDataFim = DateTime.MinValue;
-
     protected void Cabecalho262(long lngNumeroEmpregado)
     {
         double dblHorasPrevistas;
@@ -62,10 +56,8 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
         if (dbl == 0)
             dbl = 40;
         dblHorasPrevistas = LordaVex.FuncoesWeb.HorasPrevistas(dtDataInicio, dtDataFim, dbl);
-        // The "#.00" result has its comma swapped for a colon, so the fraction is shown as
-        // hundredths, not minutes. Under a comma-decimal culture, 12.5 shows as "12:50" and 0
-        // shows as ":00".
-        this.lblHorasPrevistas262.Text = (Strings.Format(dblHorasPrevistas, ("#.00"))).Replace(",", (":"));
+        // The decimal hours are shown as H:MM: 12.5 shows as "12:30".
+        this.lblHorasPrevistas262.Text = LordaVex.FuncoesWeb.strHorasMinutos((long)Math.Round(dblHorasPrevistas * 60));
         strTmp = (LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Sum(HorasEmpregado.Minutos) From HorasEmpregado Where HorasEmpregado.TipoHora=0 And HorasEmpregado.NumeroEmpregado=" + lngNumeroEmpregado + " And HorasEmpregado.Data>='" + Strings.Format(dtDataInicio, ("yyyy-MM-dd")) + ("' And HorasEmpregado.Data<='") + Strings.Format(dtDataFim, ("yyyy-MM-dd")) + ("'")) + "");
         // Sum over no rows returns null, which becomes "" here. The worked-hours label is then
         // left with whatever text it already had.
@@ -218,7 +210,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
         if (dbl == 0)
             dbl = 40;
         dblHorasPrevistas = LordaVex.FuncoesWeb.HorasPrevistas(dtDataInicio, dtDataFim, dbl);
-        this.lblHorasPrevistas263.Text = (Strings.Format(dblHorasPrevistas, ("#.00"))).Replace(",", (":"));
+        this.lblHorasPrevistas263.Text = LordaVex.FuncoesWeb.strHorasMinutos((long)Math.Round(dblHorasPrevistas * 60));
         strTmp = (LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Sum(HorasEmpregado.Minutos) From HorasEmpregado Where HorasEmpregado.TipoHora=0 And HorasEmpregado.NumeroEmpregado=" + lngNumeroEmpregado + " And HorasEmpregado.Data>='" + Strings.Format(dtDataInicio, ("yyyy-MM-dd")) + ("' And HorasEmpregado.Data<='") + Strings.Format(dtDataFim, ("yyyy-MM-dd")) + ("'")) + "");
         // When the sum is empty because no rows matched, the label keeps its previous text, as in
         // the 262 header.

@@ -30,12 +30,12 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 		string stCampos = "";
 		tblSQL2 = new DataTable();
 		string stWhere, stOrdenacao, stMapeamentoPonto, stSQLPontos, stWPonto;
-		string stSQL1 = RVirtual.Relatorios.LerSQL();
-		maxPontosDia = RVirtual.Variaveis.LermaxPontosDia();
+		string stSQL1 = LordaVex.Relatorios.LerSQL();
+		maxPontosDia = LordaVex.Variaveis.LermaxPontosDia();
 		// The date range is written as yyyy-MM-dd literals, and both ends are inclusive.
 		stWhere = "Ponto.Data>='" + Strings.Format(dtDataInicio, "yyyy-MM-dd") + "' And Ponto.Data<='" + Strings.Format(dtDataFim, "yyyy-MM-dd") + "'";
-		stWhere = RVirtual.FuncoesWeb.StrTran(stWhere, " qryPontoRefCruzada.NumeroEmpregado ", " Ponto.NumeroEmpregado ");
-		stWhere = RVirtual.FuncoesWeb.StrTran(stWhere, " Data ", " Ponto.Data ");
+		stWhere = LordaVex.FuncoesWeb.StrTran(stWhere, " qryPontoRefCruzada.NumeroEmpregado ", " Ponto.NumeroEmpregado ");
+		stWhere = LordaVex.FuncoesWeb.StrTran(stWhere, " Data ", " Ponto.Data ");
 		stTotExtras = "";
 		for (ic = 1; ic <= maxPontosDia; ic++)
 		{
@@ -75,11 +75,13 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 		stSQL2 = stSQL2 + " GROUP BY EspecialidadesEscaloes.Escalao, EspecialidadesEscaloes.Descricao";
 		// The list of overtime categories in the range. It decides how many overtime columns the
 		// main query gets.
-		tblSQL2 = RVirtual.DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(stSQL2);
+		tblSQL2 = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(stSQL2);
 		// Adds one overtime column per category that has overtime in the date range. The columns
 		// appear in the order in which the grouped query returns them.
 		for (ic = 0; ic < tblSQL2.Rows.Count; ic++)
 		{
+			// Overtime whose code has no category has no column.
+			if (tblSQL2.Rows[ic]["Escalao"] is DBNull) continue;
 			stSQL = stSQL + ", (Select right('\u00a0' + ltrim(str(Sum(HorasEmpregado.Minutos)/60)),4) + ':' + right('0' + ltrim(str(Sum(HorasEmpregado.Minutos)%60)),2) AS HExtra";
 			stSQL = stSQL + " From JustificacaoExtras RIGHT JOIN (EspecialidadesEscaloes RIGHT JOIN HorasEmpregado ON EspecialidadesEscaloes.Escalao = HorasEmpregado.CodigoExtra) ON JustificacaoExtras.JustificacaoExtra = HorasEmpregado.JustificacaoExtra";
 			// A correlated subquery tied to the outer row through NumeroEmpregado2 and Data2. The
@@ -105,9 +107,9 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 		// to. The names must stay unchanged.
 		stSQL = stSQL + ", DiadeSemana, NumeroEmpregado2, Data2, Tipo";
 		stSQL = stSQL + " FROM (SELECT Ponto.NumeroEmpregado As [Núm], Pessoal.Nome, " + stCampos + ",";
-		// Each punch becomes HH:MM followed by the Manual value cast to char. Char without a
-		// length is one character, so 08:05 with Manual 1 gives "08:051".
-		stSQL = stSQL + " Cast(Ponto.Data As Date) as Dia, Cast(Ponto.Data As Date) as Data, right('0' + ltrim(str(Datepart(Hour, DataHoraHorario))),2) + ':' + right('0' + ltrim(str(Datepart(Minute, DataHoraHorario))),2) + cast(Manual as char)  As DataHoraHorario,";
+		// Each punch becomes HH:MM followed by the Manual value, so 08:05 with Manual -1 gives
+		// "08:05-1".
+		stSQL = stSQL + " Cast(Ponto.Data As Date) as Dia, Cast(Ponto.Data As Date) as Data, right('0' + ltrim(str(Datepart(Hour, DataHoraHorario))),2) + ':' + right('0' + ltrim(str(Datepart(Minute, DataHoraHorario))),2) + cast(Manual as varchar(2))  As DataHoraHorario,";
 		// Normal hours are read with DATEPART, so only the hour and minute parts of Horas are
 		// shown: 1900-01-01 07:30 gives "07:30".
 		stSQL = stSQL + " right('0' + ltrim(str(Datepart(Hour, qryHorasEmpregadoNormais.Horas))),2) + ':' + right('0' + ltrim(str(Datepart(Minute, qryHorasEmpregadoNormais.Horas))),2) AS Total,";
@@ -186,7 +188,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 			stSQL2 = stSQL2 + " Where [Núm] Is Not Null Group By [Núm] Order By [Núm]";
 		}
 		// One row per employee. Each row, in order, becomes one report section.
-		tblEmpTemp = RVirtual.DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(stSQL2);
+		tblEmpTemp = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(stSQL2);
 		for (ic = 0; ic < tblEmpTemp.Rows.Count; ic++)
 		{
 			// [Núm] is never null here, because every variant of the list query filters out null

@@ -6,8 +6,6 @@ using System.Web.UI.WebControls.WebParts;
 using System.Web.UI.HtmlControls;
 using Microsoft.VisualBasic;
 using System.Drawing;
-using VProject;
-using Anthem;
 
 public partial class relatorios_rptPontoResumoMensalEmpPagina : global::System.Web.UI.Page {
 

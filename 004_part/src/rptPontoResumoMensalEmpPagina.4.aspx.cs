@@ -5,13 +5,9 @@ using System.Web.UI.WebControls;
 using System.Web.UI.WebControls.WebParts;
 using System.Web.UI.HtmlControls;
 using System.Data.SqlClient;
-using PrireDor;
 using System.Net.Mail;
 
-using iTextSharp.text;
-using iTextSharp.text.pdf;
 using System.Drawing;
-using iTextSharp.xmp;
 
 public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Page
 {

@@ -15,16 +15,16 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected void grdDados289_RowDataBound(object sender, GridViewRowEventArgs e)
     {
-        calcularTotaisPorLinha(e);
+        grdDados_RowData(sender, e);
     }
 
     protected void grdDados290_RowDataBound(object sender, GridViewRowEventArgs e)
     {
-        calcularTotaisPorLinha(e);
+        grdDados_RowData(sender, e);
     }
 
     protected void grdDados291_RowDataBound(object sender, GridViewRowEventArgs e)
     {
-        calcularTotaisPorLinha(e);
+        grdDados_RowData(sender, e);
     }
 }

@@ -43,6 +43,7 @@ namespace SqlServerStandIn
                 t = Top(t);
                 t = Pivot(t);
                 t = EmptyInUnion(t);
+                foreach (var x in t) if (x.Is("like")) x.Text = "ILIKE";   // SQL Server's collation compares text case-insensitively
                 if (first >= 0 && t[first].Is("update")) UpdateSet(t);
                 if (first >= 0 && t[first].Is("alter")) AlterAdd(t);
             }

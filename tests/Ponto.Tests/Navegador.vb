@@ -121,7 +121,7 @@ Public Class Navegador
             Url = Resposta.ResponseUri.ToString()
             Tipo = Resposta.ContentType
             Dim Codificacao As Encoding = Encoding.UTF8
-            If Resposta.CharacterSet <> "" Then
+            If Resposta.ContentType.Contains("charset=") Then
                 Try
                     Codificacao = Encoding.GetEncoding(Resposta.CharacterSet)
                 Catch
