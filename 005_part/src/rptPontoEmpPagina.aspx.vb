@@ -1,9 +1,9 @@
 Imports System.Web.UI.WebControls
-Imports RVirtual
+Imports LordaVex
 Imports System.Drawing.Printing
 Imports System.Web
 Imports System.Web.UI
-Imports RVirtual.Web
+Imports LordaVex.Web
 Imports RVDll
 
 Partial Class relatorios_rptPontoEmpPagina
@@ -19,7 +19,7 @@ Partial Class relatorios_rptPontoEmpPagina
         Dim dtEmp2 As New Data.DataTable
         ' Only absence codes with TipoFalta=4 go into the compensation list; the rest of the
         ' Faltas table is ignored here.
-        dtFaltaTempoCasaSala = RVirtual.DAL.OLEDB.LigacaoFastOLEDB.FastExecReader("Select CodigoFalta From Faltas Where TipoFalta=4")
+        dtFaltaTempoCasaSala = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecReader("Select CodigoFalta From Faltas Where TipoFalta=4")
         Dim intT As Int32 = 0
         ' An empty result skips the loop, so strCodigosFaltaCompensacao stays as it was on entry.
         Do While intT <= dtFaltaTempoCasaSala.Rows.Count - 1
@@ -47,7 +47,7 @@ Partial Class relatorios_rptPontoEmpPagina
         ' The report query must contain "Order By" in exactly this case, because the search is
         ' binary. If it is missing, InStr returns 0 and Mid is called with a start of 0 at this
         ' line and a length of -1 on the next, and both throw.
-        Dim SQL As String = RVirtual.Relatorios.LerSQL()
+        Dim SQL As String = LordaVex.Relatorios.LerSQL()
         ' strSQLOrder holds everything from "Order By" to the end. It is only searched for column
         ' names and is never run, so the sort text chosen below replaces it.
         strSQLOrder = Mid(SQL, InStr(SQL, "Order By", CompareMethod.Binary))
@@ -55,7 +55,7 @@ Partial Class relatorios_rptPontoEmpPagina
         ' Keeps everything before "Order By". For "Select ... From T Order By [Núm]", SQL becomes
         ' "Select ... From T " and strSQLOrder becomes "Order By [Núm]". The Order By has to go
         ' because SQL is wrapped as a derived table below and is also passed to every grid loader.
-        SQL = Mid(RVirtual.Relatorios.LerSQL(), 1, InStr(RVirtual.Relatorios.LerSQL(), "Order By", CompareMethod.Binary) - 1)
+        SQL = Mid(LordaVex.Relatorios.LerSQL(), 1, InStr(LordaVex.Relatorios.LerSQL(), "Order By", CompareMethod.Binary) - 1)
         If blnOcultarKmViaturaPropria = True Then
             ' Both forms of the Km column are removed, the plain column and the Null placeholder.
             ' SQL is changed before strNovoSQL copies it and before it reaches the grid loaders,
@@ -100,7 +100,7 @@ Partial Class relatorios_rptPontoEmpPagina
         End If
         ' Each row of this table is one printed page, and its position in the table decides which
         ' numbered header and grid pair draws it.
-        dtEmp2 = RVirtual.DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(strNovoSQL)
+        dtEmp2 = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(strNovoSQL)
 
         intT = 0
         ' No rows means no header or grid is drawn at all.
@@ -144,7 +144,7 @@ Partial Class relatorios_rptPontoEmpPagina
             ElseIf intT + 1 = 11 Then
                 Cabecalho11()
                 CarregaGrelha11(lngNumEmpregado, SQL)
-            ElseIf intT + 1 = IndexDiadeSemana Then
+            ElseIf intT + 1 = 12 Then
                 Cabecalho12()
                 CarregaGrelha12(lngNumEmpregado, SQL)
             ElseIf intT + 1 = 13 Then
@@ -279,7 +279,7 @@ Partial Class relatorios_rptPontoEmpPagina
             ElseIf intT + 1 = 56 Then
                 Cabecalho56()
                 CarregaGrelha56(lngNumEmpregado, SQL)
-            ElseIf intT + 1 = OBJ_RELOGIOS Then
+            ElseIf intT + 1 = 57 Then
                 Cabecalho57()
                 CarregaGrelha57(lngNumEmpregado, SQL)
             ElseIf intT + 1 = 58 Then

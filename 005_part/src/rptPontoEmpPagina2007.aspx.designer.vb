@@ -1,12 +1,13 @@
 Option Explicit On
 
 Imports System.Web.UI.WebControls
-Imports RVirtual
+Imports LordaVex
+Imports FirstDayOfWeek = Microsoft.VisualBasic.FirstDayOfWeek ' System.Web.UI.WebControls has a FirstDayOfWeek of its own, where Sunday is 0
 
 Partial Public Class relatorios_rptPontoEmpPagina
     Inherits System.Web.UI.Page
 
-    Protected Sub grdDados_RowData(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewRowEventArgs)
+    Protected Sub grdDados_RowData(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewRowEventArgs) Handles grdDados248.RowDataBound, grdDados249.RowDataBound, grdDados250.RowDataBound, grdDados251.RowDataBound, grdDados252.RowDataBound, grdDados253.RowDataBound, grdDados254.RowDataBound, grdDados255.RowDataBound, grdDados256.RowDataBound, grdDados257.RowDataBound, grdDados258.RowDataBound, grdDados259.RowDataBound, grdDados260.RowDataBound, grdDados261.RowDataBound, grdDados262.RowDataBound, grdDados263.RowDataBound, grdDados264.RowDataBound, grdDados265.RowDataBound, grdDados266.RowDataBound, grdDados267.RowDataBound, grdDados268.RowDataBound, grdDados269.RowDataBound, grdDados270.RowDataBound, grdDados271.RowDataBound, grdDados272.RowDataBound, grdDados273.RowDataBound, grdDados274.RowDataBound, grdDados275.RowDataBound, grdDados276.RowDataBound, grdDados277.RowDataBound, grdDados278.RowDataBound, grdDados279.RowDataBound, grdDados280.RowDataBound, grdDados281.RowDataBound, grdDados282.RowDataBound, grdDados283.RowDataBound, grdDados284.RowDataBound, grdDados285.RowDataBound, grdDados286.RowDataBound, grdDados287.RowDataBound, grdDados288.RowDataBound
         Dim intPrimeiraLinhaHorarios, i As Integer
         Dim intColunasHorarios, intCor As Integer
 
