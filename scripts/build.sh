@@ -27,3 +27,6 @@ done
 for dir in $(dotnet sln Ponto.sln list | grep -v -i tests | grep proj | xargs -n1 dirname); do
     find "$dir/bin/Debug/net48" -maxdepth 1 \( -name "*.dll" -o -name "*.txt" \) -exec cp {} "$SITE/bin/" \;
 done
+# The ZK clock stand-in also in the site's base folder: Mono's CreateObject looks for a ProgId there and
+# beside the calling assembly, which ASP.NET runs from a shadow copy of bin/.
+cp --remove-destination stubs/zkemkeeper/bin/Debug/net48/zkemkeeper.dll stubs/zkemkeeper/RelogioZK.txt "$SITE/"

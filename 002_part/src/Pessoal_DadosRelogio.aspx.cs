@@ -8,8 +8,8 @@ using System.Web.UI.WebControls.WebParts;
 using System.Data.OleDb;
 using System.Drawing;
 using Microsoft.VisualBasic;
-using RVirtual.DAL.OLEDB;
-using RVirtual;
+using LordaVex.DAL.OLEDB;
+using LordaVex;
 
 public partial class PessoalDadosRelogio : System.Web.UI.Page
 {
@@ -195,7 +195,7 @@ public partial class PessoalDadosRelogio : System.Web.UI.Page
                 lngRegistosAfectados = LigacaoFastOLEDB.FastExecNonQuery(strSql);
             }
 
-            RVirtual.FuncoesWeb.RegistaAccao(strSql);
+            LordaVex.FuncoesWeb.RegistaAccao(strSql);
         }
         lnkConfirmarEliminacao.Visible = false;
         lnkCancelarEliminacao.Visible = false;
@@ -225,7 +225,7 @@ public partial class PessoalDadosRelogio : System.Web.UI.Page
         {
 
             //Le valores de pesquisa
-            RVirtual.FuncoesWeb.lerfiltroSeleccionadoPessoal(Convert.ToInt32(txtFiltro.Text), txtFiltroValor1.Text, txtFiltroValor2.Text, txtFiltroValor3.Text, txtFiltroValor4.Text, txtFiltroValor5.Text, txtFiltroValor6.Text, ref strValoresInfo);
+            LordaVex.FuncoesWeb.lerfiltroSeleccionadoPessoal(Convert.ToInt32(txtFiltro.Text), txtFiltroValor1.Text, txtFiltroValor2.Text, txtFiltroValor3.Text, txtFiltroValor4.Text, txtFiltroValor5.Text, txtFiltroValor6.Text, ref strValoresInfo);
 
             lblAccao.Text = lblSqlFiltro.Text;
 
@@ -255,7 +255,7 @@ public partial class PessoalDadosRelogio : System.Web.UI.Page
                 //AtualizarLog
                 lngRegistosAfectados = LigacaoFastOLEDB.FastExecNonQuery(strSql);
 
-                RVirtual.FuncoesWeb.RegistaAccao(strSql);
+                LordaVex.FuncoesWeb.RegistaAccao(strSql);
             }
             else if (cboCampoAlterarDePara.SelectedValue == "Activo" & txtAlterarDe.Text != "" & TxtAlterarPara.Text != "")
             {
@@ -273,7 +273,7 @@ public partial class PessoalDadosRelogio : System.Web.UI.Page
                 //AtualizarLog
                 lngRegistosAfectados = LigacaoFastOLEDB.FastExecNonQuery(strSql);
 
-                RVirtual.FuncoesWeb.RegistaAccao(strSql);
+                LordaVex.FuncoesWeb.RegistaAccao(strSql);
             }
             else if (cboCampoAlterarDePara.SelectedValue == "TipoUtilizador" & txtAlterarDe.Text == "" & TxtAlterarPara.Text != "")
             {
@@ -281,7 +281,7 @@ public partial class PessoalDadosRelogio : System.Web.UI.Page
                 //AtualizarLog
                 lngRegistosAfectados = LigacaoFastOLEDB.FastExecNonQuery(strSql);
 
-                RVirtual.FuncoesWeb.RegistaAccao(strSql);
+                LordaVex.FuncoesWeb.RegistaAccao(strSql);
 
             }
             else if (cboCampoAlterarDePara.SelectedValue == "SincronizarDados" & txtAlterarDe.Text != "" & TxtAlterarPara.Text != "")
@@ -290,7 +290,7 @@ public partial class PessoalDadosRelogio : System.Web.UI.Page
                 //AtualizarLog
                 lngRegistosAfectados = LigacaoFastOLEDB.FastExecNonQuery(strSql);
 
-                RVirtual.FuncoesWeb.RegistaAccao(strSql);
+                LordaVex.FuncoesWeb.RegistaAccao(strSql);
 
             }
             //* Carregar Pesquisa
@@ -374,7 +374,7 @@ public partial class PessoalDadosRelogio : System.Web.UI.Page
             }
 
             //2-Regista evento para registo de log
-            lngEventoLer = RVirtual.FuncoesWeb.ProximoNumero("Contador", "sisEventos", 1, "", 0L, 1L);
+            lngEventoLer = LordaVex.FuncoesWeb.ProximoNumero("Contador", "sisEventos", 1, "", 0L, 1L);
 
             strAuxiliar = "Insert Into sisEventos(Contador, NumeroEmpregado, Data, TipoEvento, Descricao) Values(" + lngEventoLer + ", " + HttpContext.Current.Session["NumeroEmpregado"] + ", '" + Strings.Format(DateAndTime.Now, "yyyy-MM-dd") + "', " + intTipoEvento + ", 'Ler dados do relógio'" + ")";
 
@@ -384,16 +384,17 @@ public partial class PessoalDadosRelogio : System.Web.UI.Page
             if (grdDados.Visible == true)
             {
                 blnCarregarDigitais = false;
-                RVirtual.Recolha.LerDadosRelogioZK(Convert.ToInt32(lblIdRelogio.Text), ref strInfo);
+                LordaVex.Recolha.LerDadosRelogioZK(Convert.ToInt32(lblIdRelogio.Text), ref strInfo);
             }
             else if (grdDadosDigitaisFaces.Visible == true)
             {
                 blnCarregarDigitais = true;
-                RVirtual.Recolha.LerDigitaisRelogioZK(Convert.ToInt32(lblIdRelogio.Text), ref strInfo);
+                LordaVex.Recolha.LerDigitaisRelogioZK(Convert.ToInt32(lblIdRelogio.Text), ref strInfo);
             }
 
             //Registar evento processado
             intStatus = (int)Math.Round(Conversion.Val(LigacaoFastOLEDB.FastExecScalar("Select sisEventos.Status From sisEventos Where sisEventos.Contador=" + lngEventoLer + "") + ""));
+            lngRegistosAfectados = (long)Math.Round(Conversion.Val(LigacaoFastOLEDB.FastExecScalar("Select Count(sisEventosPessoal.NumeroEmpregado) From sisEventosPessoal Where sisEventosPessoal.Evento=" + lngEventoLer + "") + ""));
 
             dtmMoment = DateAndTime.Now;
             while (intStatus == 0 & intContadorSegundos <= 180)

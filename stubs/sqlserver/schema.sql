@@ -82,7 +82,7 @@ INSERT INTO CentroCusto (CentroCusto, Descricao) VALUES ('1', 'Geral');
 INSERT INTO Pessoal (NumeroEmpregado, Nome, CentroCusto) VALUES (1, 'Administrador', '1');
 -- Full rights of employee 1 for each option the pages pass to VerificaPermissao (-1 = granted)
 INSERT INTO PermissoesUtilizadores (NumeroEmpregado, Opcao, Executar, Alterar, Inserir, Apagar, Pessoal, NotPessoal)
-  SELECT 1, o, -1, -1, -1, -1, 0, 0 FROM unnest(ARRAY[40, 63, 95, 100, 102]) AS o;
+  SELECT 1, o, -1, -1, -1, -1, 0, 0 FROM unnest(ARRAY[15, 40, 63, 95, 100, 102]) AS o;
 INSERT INTO Opcoes (Opcao, Descricao) VALUES (120, 'Condomínios relatório anual'), (301, 'Refeições');
 INSERT INTO FixaOpcoesMenus (OpcaoMenu, LinhasPagina) VALUES (403, 20), (412, 20);
 INSERT INTO FixaImportacaoTabelas (Opcao, CodigoTabela, Tabela, Descricao) VALUES
@@ -91,7 +91,8 @@ INSERT INTO FixaImportacaoTabelas (Opcao, CodigoTabela, Tabela, Descricao) VALUE
   (301, 8, 'FixaTipoEmpregados', 'Tipo Empregados'), (301, 12, 'OpcoesFiltros', 'Filtros'), (301, 2, 'Refeicoes', 'Refeições'), (301, 3, 'FixaTipoRefeicao', 'Tipo Refeição');
 -- Filter fields: Tipo 1 number, 2 date, 3 text
 INSERT INTO OpcoesCampos (Opcao, Campo, Descricao, Tipo) VALUES
-  (120, 'Ano', 'Ano', 1), (301, 'NumeroEmpregado', 'Número', 1), (301, 'Nome', 'Nome', 3), (301, 'Data', 'Data', 2);
+  (120, 'Ano', 'Ano', 1), (301, 'NumeroEmpregado', 'Número', 1), (301, 'Nome', 'Nome', 3), (301, 'Data', 'Data', 2),
+  (15, 'Pessoal.NumeroEmpregado', 'Número', 1), (15, 'Pessoal.Nome', 'Nome', 3);
 -- Operators (OpcoesFiltrosLinhas.Condicao) and conjunctions (OpcoesFiltrosLinhas.Conjuncao)
 INSERT INTO FixaFiltrosOperadores (Codigo, Descricao) VALUES (1, '='), (2, '<>'), (3, '>'), (4, '<'), (5, '>='), (6, '<='), (7, 'Semelhante');
 INSERT INTO FixaFiltrosCondicoes (Codigo, Descricao) VALUES (1, 'And'), (2, 'Or');
@@ -101,3 +102,15 @@ INSERT INTO CoresGrelha (Codigo, Descricao, Cor) VALUES
 INSERT INTO FixaTiposHora (TipoHora, Descricao) VALUES (6, 'Banco de horas');
 INSERT INTO sisConfiguracaoRelogios (Relogio, TipoRelogio, EnderecoIP, Descricao) VALUES (1, 1, '127.0.0.1', 'Relógio ZK');
 INSERT INTO Moedas (Moeda, Descricao, Simbolo, MoedaDefault) VALUES ('EUR', 'Euro', '€', -1);
+-- The condominium report's year filter (Opcao 120): one line on Ano that asks for its value
+INSERT INTO OpcoesFiltros (Filtro, Descricao, Opcao, Web, FiltroDefault) VALUES (120, 'Ano', 120, -1, 0);
+INSERT INTO OpcoesFiltrosLinhas (Filtro, Contador, Opcao, Campo, Condicao, Valor) VALUES (120, 1, 120, 'Ano', 1, '?');
+UPDATE OpcoesCampos SET LookupSql = 'Select Distinct Ano, ''Exercício'' As Descricao From MesesAberturaFecho Order By Ano' WHERE Opcao = 120 AND Campo = 'Ano';
+-- Its items (CodigoTipo 7 owners' fees, 9 payments, 10 term deposits), so that movements can be entered
+INSERT INTO MeiosMateriais (CodigoMaterial, Descricao, CodigoTipo, ImprimirEtiquetas) VALUES ('Q1', 'Quotas', 7, 1), ('L1', 'Limpeza', 1, 2), ('S1', 'Seguro', 9, 3), ('D1', 'Depósito a prazo', 10, 4);
+-- UNION without ORDER BY: sort rather than hash, so rows come out in column order as SQL Server's sort-based UNION gives them (totals rows last)
+ALTER DATABASE "Ponto" SET enable_hashagg = off;
+-- Meal types (the booking picks 1, 2 or 3 by the hour, by these names) and a few meals of each
+INSERT INTO FixaTipoRefeicao (TipoRefeicao, Descricao, Activo) VALUES (1, 'Pequeno Almoço', 1), (2, 'Almoço', 1), (3, 'Jantar', 1);
+INSERT INTO Refeicoes (Refeicao, Descricao, Abreviatura, Valor, TipoRefeicao) VALUES
+  (1, 'Pequeno almoço', 'P. almoço', 2, 1), (2, 'Prato de carne', 'Carne', 5, 2), (3, 'Prato de peixe', 'Peixe', 5, 2), (4, 'Jantar', 'Jantar', 5, 3);
