@@ -401,6 +401,7 @@ Partial Class RelatorioAnual
             TotalRegistos = FastExecNonQuery(strSQL)
 
         End If
+        If TotalRegistos > 0 Then CarregaGrelha() : CarregaGrelhaEdit(lblOrigemDados.Text)
 
     End Sub
 

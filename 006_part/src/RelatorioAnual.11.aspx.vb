@@ -199,7 +199,6 @@ Partial Public Class RelatorioAnual
                 End If
             End If
             If e.Row.RowType = DataControlRowType.Header Or e.Row.RowType = DataControlRowType.DataRow Then
-                e.Row.Cells(e.Row.Cells.Count - 9).Visible = False
                 e.Row.Cells(e.Row.Cells.Count - 8).Visible = False
                 e.Row.Cells(e.Row.Cells.Count - 7).Visible = False
                 e.Row.Cells(e.Row.Cells.Count - 6).Visible = False

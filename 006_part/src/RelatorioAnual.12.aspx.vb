@@ -12,7 +12,7 @@ Partial Public Class RelatorioAnual
     ''' one step's inserts never affect another step's check.
     ''' </summary>
     Protected Sub btnImportarPrevisao_Click(ByVal sender As Object, ByVal e As ImageClickEventArgs) Handles btnImportarPrevisao.Click
-        Dim Ligacao As New RVirtual.DAL.OLEDB.LigacaoOLEDB
+        Dim Ligacao As New LordaVex.DAL.OLEDB.LigacaoOLEDB
         Dim dtEntradasCorrente As New DataTable
         Dim dtEntradasAnoAnterior As New DataTable
         Dim dtSaidasCorrente As New DataTable
@@ -72,10 +72,10 @@ Partial Public Class RelatorioAnual
             AnoAlvo = AnoPrevisao - 1
             ' The year bounds come from MesesAberturaFecho rather than the calendar year, and only
             ' the first row returned for each year is used.
-            DataInicioAlvo = RVirtual.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Top 1 DataInicio From MesesAberturaFecho Where MesesAberturaFecho.Ano=" & AnoAlvo)
-            DataFimAlvo = RVirtual.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Top 1 DataFim From MesesAberturaFecho Where MesesAberturaFecho.Ano=" & AnoAlvo)
-            DataInicioPrevisao = RVirtual.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Top 1 DataInicio From MesesAberturaFecho Where MesesAberturaFecho.Ano=" & AnoPrevisao)
-            DataFimPrevisao = RVirtual.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Top 1 DataFim From MesesAberturaFecho Where MesesAberturaFecho.Ano=" & AnoPrevisao)
+            DataInicioAlvo = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Top 1 DataInicio From MesesAberturaFecho Where MesesAberturaFecho.Ano=" & AnoAlvo)
+            DataFimAlvo = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Top 1 DataFim From MesesAberturaFecho Where MesesAberturaFecho.Ano=" & AnoAlvo)
+            DataInicioPrevisao = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Top 1 DataInicio From MesesAberturaFecho Where MesesAberturaFecho.Ano=" & AnoPrevisao)
+            DataFimPrevisao = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Top 1 DataFim From MesesAberturaFecho Where MesesAberturaFecho.Ano=" & AnoPrevisao)
 
             ' Existence check for the target year. It uses the same joins and filters as the copy
             ' query below, so rows copied by an earlier click match it and stop a second copy.
@@ -88,7 +88,7 @@ Partial Public Class RelatorioAnual
 
             ' The first column is a constant, so any matching row gives a non-empty result. Only
             ' an empty result, turned into "" by the concatenation, lets the copy go ahead.
-            If RVirtual.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar(SqlPrevisaoCorrente) & "" = "" Then
+            If LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar(SqlPrevisaoCorrente) & "" = "" Then
                 ' Source query for the previous year. Adding CodigoTipo, Armazem and TipoEntrada
                 ' to the select and the grouping gives one row per material and warehouse. For
                 ' example, lines of 40 and 60 for one material in one warehouse become a single
@@ -100,13 +100,13 @@ Partial Public Class RelatorioAnual
                 SqlPrevisaoCorrente += " And MeiosMateriaisEntradasLinhas.Data>='" & Format(DataInicioAlvo, "yyyy-MM-dd") & "'"
                 SqlPrevisaoCorrente += " And MeiosMateriaisEntradasLinhas.Data<='" & Format(DataFimAlvo, "yyyy-MM-dd") & "'"
                 SqlPrevisaoCorrente += " GROUP BY MeiosMateriais.ImprimirEtiquetas, MeiosMateriais.CodigoMaterial, MeiosMateriais.Descricao, MeiosMateriais.CodigoTipo, MeiosMateriaisEntradas.Armazem, MeiosMateriaisEntradas.TipoEntrada"
-                dtEntradasCorrente = RVirtual.DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(SqlPrevisaoCorrente)
+                dtEntradasCorrente = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(SqlPrevisaoCorrente)
                 ' With no source rows, nothing is inserted and no number is reserved.
                 If dtEntradasCorrente.Rows.Count > 0 Then
                     Empregado = login.NumeroEmpregado
                     ' The header number is taken once for the whole step, so every row in the loop
                     ' below is written under this same Entrada value.
-                    Concorrencia = RVirtual.FuncoesWeb.ProximoNumero("Entrada", "MeiosMateriaisEntradas", 1, "", 0, 1)
+                    Concorrencia = LordaVex.FuncoesWeb.ProximoNumero("Entrada", "MeiosMateriaisEntradas", 1, "", 0, 1)
                     ' Every copied movement is dated on the last day of the target year. That date
                     ' falls inside the range the existence check reads, so the check sees these
                     ' rows on the next run.
@@ -121,17 +121,17 @@ Partial Public Class RelatorioAnual
                         ' This header carries the logged-in employee number. The issue header in
                         ' the second step does not set NumeroEmpregado.
                         SqlInsert = "Insert Into MeiosMateriaisEntradas(Entrada, Armazem, TipoEntrada, Data, NumeroEmpregado) Values(" & Concorrencia & ", '" & Armazem & "', " & TipoMovimento & ", '" & Format(DataMovimento, "yyyy-MM-dd") & "', " & Empregado & ")"
-                        Resultado = RVirtual.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SqlInsert)
+                        Resultado = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SqlInsert)
 
                         ' The line counter is numbered within this Entrada and Armazem pair. It is
                         ' fetched after the header insert, once per row.
-                        Contador = RVirtual.FuncoesWeb.ProximoNumero("Contador", "MeiosMateriaisEntradasLinhas", 1, "Entrada=" & Concorrencia & " And Armazem='" & Armazem & "'", 0, 1)
+                        Contador = LordaVex.FuncoesWeb.ProximoNumero("Contador", "MeiosMateriaisEntradasLinhas", 1, "Entrada=" & Concorrencia & " And Armazem='" & Armazem & "'", 0, 1)
                         Valor = Val(dtEntradasCorrente.Rows(Itens)("Receita"))
                         ' Str always writes a period as the decimal separator and puts a leading
                         ' space before positive values. For example, 12.5 becomes " 12.5". The
                         ' Replace keeps the literal free of commas.
                         SqlInsert = "Insert Into MeiosMateriaisEntradasLinhas(Entrada, Armazem, Contador, CodigoMaterial, Data, Preco) Values(" & Concorrencia & ", '" & Armazem & "', " & Contador & ", '" & Codigo & "', '" & Format(DataMovimento, "yyyy-MM-dd") & "', " & Str(Valor).Replace(",", ".") & ")"
-                        Resultado = RVirtual.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SqlInsert)
+                        Resultado = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SqlInsert)
                     Next Itens
                 End If
             End If
@@ -145,7 +145,7 @@ Partial Public Class RelatorioAnual
             SqlPrevisaoCorrente += " And MeiosMateriaisSaidasLinhas.Data<='" & Format(DataFimPrevisao, "yyyy-MM-dd") & "'"
             SqlPrevisaoCorrente += " GROUP BY MeiosMateriais.ImprimirEtiquetas, MeiosMateriais.CodigoMaterial, MeiosMateriais.Descricao"
 
-            If RVirtual.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar(SqlPrevisaoCorrente) & "" = "" Then
+            If LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar(SqlPrevisaoCorrente) & "" = "" Then
                 ' Source query for previous-year issues, grouped per material and warehouse, with
                 ' the summed Preco taken as Despesa.
                 SqlPrevisaoCorrente = "SELECT 1 AS Ordem, 1 AS Tipo, MeiosMateriais.ImprimirEtiquetas As Ordem2, Min(MeiosMateriaisSaidasLinhas.Data) As Data, MeiosMateriais.CodigoMaterial As Codigo, MeiosMateriais.Descricao, Null As Totais, Null AS Receita, Sum(MeiosMateriaisSaidasLinhas.Preco) AS Despesa"
@@ -159,11 +159,11 @@ Partial Public Class RelatorioAnual
 
                 ' The issue rows reuse dtEntradasCorrente, which replaces the table read by the
                 ' first step.
-                dtEntradasCorrente = RVirtual.DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(SqlPrevisaoCorrente)
+                dtEntradasCorrente = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(SqlPrevisaoCorrente)
                 If dtEntradasCorrente.Rows.Count > 0 Then
                     Empregado = login.NumeroEmpregado
                     ' One Saida number is shared by every row of this step.
-                    Concorrencia = RVirtual.FuncoesWeb.ProximoNumero("Saida", "MeiosMateriaisSaidas", 1, "", 0, 1)
+                    Concorrencia = LordaVex.FuncoesWeb.ProximoNumero("Saida", "MeiosMateriaisSaidas", 1, "", 0, 1)
                     DataMovimento = DataFimPrevisao
                     For Itens = 0 To dtEntradasCorrente.Rows.Count - 1
                         Armazem = CType(dtEntradasCorrente.Rows(Itens)("Armazem"), String).Replace("'", "''")
@@ -171,14 +171,14 @@ Partial Public Class RelatorioAnual
                         CodigoTipo = CType(dtEntradasCorrente.Rows(Itens)("CodigoTipo"), Integer)
                         TipoMovimento = CType(dtEntradasCorrente.Rows(Itens)("TipoSaida"), Integer)
                         SqlInsert = "Insert Into MeiosMateriaisSaidas(Saida, Armazem, TipoSaida, Data) Values(" & Concorrencia & ", '" & Armazem & "', " & TipoMovimento & ", '" & Format(DataMovimento, "yyyy-MM-dd") & "')"
-                        Resultado = RVirtual.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SqlInsert)
+                        Resultado = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SqlInsert)
 
                         Valor = Val(dtEntradasCorrente.Rows(Itens)("Despesa"))
                         ' MaxEntradas is set to 0 at the start of the method and never changes
                         ' here, so every copied issue line gets UnidadeMovimentacao 0. Issue lines
                         ' are written without a Contador.
                         SqlInsert = "Insert Into MeiosMateriaisSaidasLinhas(Saida, Armazem, UnidadeMovimentacao, CodigoMaterial, Data, Preco) Values(" & Concorrencia & ", '" & Armazem & "', " & MaxEntradas & ", '" & Codigo & "', '" & Format(DataMovimento, "yyyy-MM-dd") & "', " & Str(Valor).Replace(",", ".") & ")"
-                        Resultado = RVirtual.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SqlInsert)
+                        Resultado = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SqlInsert)
                     Next Itens
                 End If
             End If
@@ -192,7 +192,7 @@ Partial Public Class RelatorioAnual
             SqlPrevisaoCorrente += " And MeiosMateriaisEntradasLinhas.Data<='" & Format(DataFimPrevisao, "yyyy-MM-dd") & "'"
             SqlPrevisaoCorrente += " GROUP BY MeiosMateriais.ImprimirEtiquetas, MeiosMateriais.CodigoMaterial, MeiosMateriais.Descricao"
 
-            If RVirtual.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar(SqlPrevisaoCorrente) & "" = "" Then
+            If LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar(SqlPrevisaoCorrente) & "" = "" Then
                 ' Source query for type 9 entries, grouped per material and warehouse.
                 SqlPrevisaoCorrente = "SELECT 0 AS Ordem, 0 AS Tipo, MeiosMateriais.ImprimirEtiquetas As Ordem2, Min(MeiosMateriaisEntradasLinhas.Data) As Data, MeiosMateriais.CodigoMaterial As Codigo, MeiosMateriais.Descricao, Sum(MeiosMateriaisEntradasLinhas.Preco) AS Anual, Sum(MeiosMateriaisEntradasLinhas.Preco)/2 AS Prestacao"
                 SqlPrevisaoCorrente += ", MeiosMateriais.CodigoTipo, MeiosMateriaisEntradas.Armazem, MeiosMateriaisEntradas.TipoEntrada"
@@ -202,10 +202,10 @@ Partial Public Class RelatorioAnual
                 SqlPrevisaoCorrente += " And MeiosMateriaisEntradasLinhas.Data<='" & Format(DataFimAlvo, "yyyy-MM-dd") & "'"
                 SqlPrevisaoCorrente += " GROUP BY MeiosMateriais.ImprimirEtiquetas, MeiosMateriais.CodigoMaterial, MeiosMateriais.Descricao"
                 SqlPrevisaoCorrente += ", MeiosMateriais.CodigoTipo, MeiosMateriaisEntradas.Armazem, MeiosMateriaisEntradas.TipoEntrada"
-                dtEntradasCorrente = RVirtual.DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(SqlPrevisaoCorrente)
+                dtEntradasCorrente = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(SqlPrevisaoCorrente)
                 If dtEntradasCorrente.Rows.Count > 0 Then
                     Empregado = login.NumeroEmpregado
-                    Concorrencia = RVirtual.FuncoesWeb.ProximoNumero("Entrada", "MeiosMateriaisEntradas", 1, "", 0, 1)
+                    Concorrencia = LordaVex.FuncoesWeb.ProximoNumero("Entrada", "MeiosMateriaisEntradas", 1, "", 0, 1)
                     DataMovimento = DataFimPrevisao
                     For Itens = 0 To dtEntradasCorrente.Rows.Count - 1
                         Armazem = CType(dtEntradasCorrente.Rows(Itens)("Armazem"), String).Replace("'", "''")
@@ -213,13 +213,13 @@ Partial Public Class RelatorioAnual
                         CodigoTipo = CType(dtEntradasCorrente.Rows(Itens)("CodigoTipo"), Integer)
                         TipoMovimento = CType(dtEntradasCorrente.Rows(Itens)("TipoEntrada"), Integer)
                         SqlInsert = "Insert Into MeiosMateriaisEntradas(Entrada, Armazem, TipoEntrada, Data) Values(" & Concorrencia & ", '" & Armazem & "', " & TipoMovimento & ", '" & Format(DataMovimento, "yyyy-MM-dd") & "')"
-                        Resultado = RVirtual.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SqlInsert)
+                        Resultado = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SqlInsert)
                         ' The copied line takes the full Anual sum, not Prestacao. A previous-year
                         ' total of 300 is copied as 300.
                         Valor = Val(dtEntradasCorrente.Rows(Itens)("Anual"))
-                        Contador = RVirtual.FuncoesWeb.ProximoNumero("Contador", "MeiosMateriaisEntradasLinhas", 1, "Entrada=" & Concorrencia & " And Armazem='" & Armazem & "'", 0, 1)
+                        Contador = LordaVex.FuncoesWeb.ProximoNumero("Contador", "MeiosMateriaisEntradasLinhas", 1, "Entrada=" & Concorrencia & " And Armazem='" & Armazem & "'", 0, 1)
                         SqlInsert = "Insert Into MeiosMateriaisEntradasLinhas(Entrada, Armazem, Contador, CodigoMaterial, Data, Preco) Values(" & Concorrencia & ", '" & Armazem & "', " & Contador & ", '" & Codigo & "', '" & Format(DataMovimento, "yyyy-MM-dd") & "', " & Str(Valor).Replace(",", ".") & ")"
-                        Resultado = RVirtual.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SqlInsert)
+                        Resultado = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SqlInsert)
                     Next Itens
                 End If
             End If
@@ -233,7 +233,7 @@ Partial Public Class RelatorioAnual
             SqlPrevisaoCorrente += " And MeiosMateriaisEntradasLinhas.Data<='" & Format(DataFimPrevisao, "yyyy-MM-dd") & "'"
             SqlPrevisaoCorrente += " GROUP BY MeiosMateriais.ImprimirEtiquetas, MeiosMateriais.CodigoMaterial, MeiosMateriais.Descricao"
 
-            If RVirtual.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar(SqlPrevisaoCorrente) & "" = "" Then
+            If LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar(SqlPrevisaoCorrente) & "" = "" Then
                 ' Source query for type 10 entries, grouped per material and warehouse.
                 SqlPrevisaoCorrente = "SELECT 0 AS Ordem, 0 AS Tipo, MeiosMateriais.ImprimirEtiquetas As Ordem2, Min(MeiosMateriaisEntradasLinhas.Data) As Data, MeiosMateriais.CodigoMaterial As Codigo, MeiosMateriais.Descricao, Null As Totais, Sum(MeiosMateriaisEntradasLinhas.Preco) AS Receita, Null AS Despesa"
                 SqlPrevisaoCorrente += ", MeiosMateriais.CodigoTipo, MeiosMateriaisEntradas.Armazem, MeiosMateriaisEntradas.TipoEntrada"
@@ -243,10 +243,10 @@ Partial Public Class RelatorioAnual
                 SqlPrevisaoCorrente += " And MeiosMateriaisEntradasLinhas.Data<='" & Format(DataFimAlvo, "yyyy-MM-dd") & "'"
                 SqlPrevisaoCorrente += " GROUP BY MeiosMateriais.ImprimirEtiquetas, MeiosMateriais.CodigoMaterial, MeiosMateriais.Descricao"
                 SqlPrevisaoCorrente += ", MeiosMateriais.CodigoTipo, MeiosMateriaisEntradas.Armazem, MeiosMateriaisEntradas.TipoEntrada"
-                dtEntradasCorrente = RVirtual.DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(SqlPrevisaoCorrente)
+                dtEntradasCorrente = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(SqlPrevisaoCorrente)
                 If dtEntradasCorrente.Rows.Count > 0 Then
                     Empregado = login.NumeroEmpregado
-                    Concorrencia = RVirtual.FuncoesWeb.ProximoNumero("Entrada", "MeiosMateriaisEntradas", 1, "", 0, 1)
+                    Concorrencia = LordaVex.FuncoesWeb.ProximoNumero("Entrada", "MeiosMateriaisEntradas", 1, "", 0, 1)
                     DataMovimento = DataFimPrevisao
                     For Itens = 0 To dtEntradasCorrente.Rows.Count - 1
                         Armazem = CType(dtEntradasCorrente.Rows(Itens)("Armazem"), String).Replace("'", "''")
@@ -254,16 +254,16 @@ Partial Public Class RelatorioAnual
                         CodigoTipo = CType(dtEntradasCorrente.Rows(Itens)("CodigoTipo"), Integer)
                         TipoMovimento = CType(dtEntradasCorrente.Rows(Itens)("TipoEntrada"), Integer)
                         SqlInsert = "Insert Into MeiosMateriaisEntradas(Entrada, Armazem, TipoEntrada, Data) Values(" & Concorrencia & ", '" & Armazem & "', " & TipoMovimento & ", '" & Format(DataMovimento, "yyyy-MM-dd") & "')"
-                        Resultado = RVirtual.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SqlInsert)
+                        Resultado = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SqlInsert)
                         ' The value copied is the summed Receita for the material and warehouse.
                         Valor = Val(dtEntradasCorrente.Rows(Itens)("Receita"))
-                        Contador = RVirtual.FuncoesWeb.ProximoNumero("Contador", "MeiosMateriaisEntradasLinhas", 1, "Entrada=" & Concorrencia & " And Armazem='" & Armazem & "'", 0, 1)
+                        Contador = LordaVex.FuncoesWeb.ProximoNumero("Contador", "MeiosMateriaisEntradasLinhas", 1, "Entrada=" & Concorrencia & " And Armazem='" & Armazem & "'", 0, 1)
                         SqlInsert = "Insert Into MeiosMateriaisEntradasLinhas(Entrada, Armazem, Contador, CodigoMaterial, Data, Preco) Values(" & Concorrencia & ", '" & Armazem & "', " & Contador & ", '" & Codigo & "', '" & Format(DataMovimento, "yyyy-MM-dd") & "', " & Str(Valor).Replace(",", ".") & ")"
-                        Resultado = RVirtual.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SqlInsert)
+                        Resultado = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SqlInsert)
                     Next Itens
                 End If
             End If
-
+            CarregaGrelha()
 
         Catch ex As Exception
             ' No transaction is opened in this method, so rows inserted before an exception

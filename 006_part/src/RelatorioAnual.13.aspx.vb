@@ -1,7 +1,7 @@
 Imports System.Data.OleDb
 Imports System.Data.SqlClient
-Imports RVirtual
-Imports RVirtual.FuncoesWeb
+Imports LordaVex
+Imports LordaVex.FuncoesWeb
 Imports System.Drawing
 Imports System.Web.UI
 Imports System.Web.UI.WebControls
@@ -25,8 +25,7 @@ Partial Public Class RelatorioAnual
         If grdDadosEdit.SelectedRow.Cells(1).Text.Replace("&nbsp;", "") <> "" Then
             If permissoes.Alterar Then
                 If (grdDadosEdit.SelectedIndex > -1) Then
-                    lblTipo.Text = grdDadosEdit.SelectedRow.Cells(indexEditTipo).Text.Replace("&nbsp;", "")
-                    lblTipoMovimento.Text = "10"
+                    lblTipo.Text = Val(grdDadosEdit.SelectedRow.Cells(indexEditTipo).Text.Replace("&nbsp;", "")) - 1
                     Dim TipoDefaultComboBox As String = grdDadosEdit.SelectedRow.Cells(8).Text.Replace("&nbsp;", "")
                     ' This converts the cell text to a Date using the current culture. Text that
                     ' is not a date raises an exception, which nothing here catches.
@@ -48,8 +47,8 @@ Partial Public Class RelatorioAnual
     End Sub
 
     Protected Sub grdDadosEdit_RowDeleting(ByVal sender As Object, ByVal e As GridViewDeleteEventArgs) Handles grdDadosEdit.RowDeleting
-        Dim TipoEntrada As Integer = RelatorioAnual.IndexFiltrosCamposgrdFiltro
-        Dim TipoSaida As Integer = RelatorioAnual.IndexFiltrosCamposgrdFiltro
+        Dim TipoEntrada As Integer = Val(lblTipoMovimento.Text)
+        Dim TipoSaida As Integer = Val(lblTipoMovimento.Text)
         Dim Codigo As Long
         Dim Linhas As Long
         Dim Cod As String
@@ -69,7 +68,7 @@ Partial Public Class RelatorioAnual
                 Cod = e.Values(7)
 
                 '----DATA---
-                If InStr(RVirtual.FuncoesWeb.LerWebConfig("ConnStr"), "sqloledb") Then
+                If InStr(LordaVex.FuncoesWeb.LerWebConfig("ConnStr"), "sqloledb") Then
                     DelimitDataInicio = "'"
                 Else
                     DelimitDataInicio = "#"
@@ -108,8 +107,8 @@ Partial Public Class RelatorioAnual
                 CodSql = Replace(Cod, "'", "''")
 
                 'pesquisa se existe uma materia
-                pesquisaDevolucao = e.Values(lblTipo.Text)
-                ' The value read with lblTipo.Text as the key picks the header table. 0 searches
+                pesquisaDevolucao = e.Values(indexEditTipo - 1) - 1
+                ' The row's Tipo (1 entry, 2 exit) less one picks the header table. 0 searches
                 ' entries; any other value searches exits.
                 If pesquisaDevolucao = 0 Then
                     q = "Select Top 1 MeiosMateriaisEntradas.Entrada From MeiosMateriaisEntradas "
@@ -127,7 +126,7 @@ Partial Public Class RelatorioAnual
                     Codigo = DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar(q)
                 End If
 
-                pesquisa = e.Values(lblTipo.Text)
+                pesquisa = e.Values(indexEditTipo - 1) - 1
                 ' Only 0 (entry lines) and 1 (exit lines) delete anything. Any other value leaves
                 ' Linhas at 0, so the grid is not reloaded.
                 If pesquisa = 0 Then
@@ -159,6 +158,7 @@ Partial Public Class RelatorioAnual
     End Sub
 
     Protected Sub txtPagamentosAnual_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtPagamentosAnual.TextChanged
+        If Not IsDate(txtData.Text) Then Exit Sub
         Dim DeputadoDataInicio As Date = txtData.Text
 
         Dim q As String

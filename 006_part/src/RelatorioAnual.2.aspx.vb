@@ -1,8 +1,8 @@
-Imports RVirtual.DAL
-Imports RVirtual.DAL.OLEDB
-Imports RVirtual.DAL.SQL
-Imports RVirtual.Classes
-Imports RVirtual
+Imports LordaVex.DAL
+Imports LordaVex.DAL.OLEDB
+Imports LordaVex.DAL.SQL
+Imports LordaVex.Classes
+Imports LordaVex
 
 Partial Public Class RelatorioAnual
     Inherits System.Web.UI.Page

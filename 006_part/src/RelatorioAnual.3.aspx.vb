@@ -64,23 +64,23 @@ Partial Public Class RelatorioAnual
 
             ' Entries and exits both use type 0 and type 11 for the report and type 10 for the
             ' forecast, so the queries below depend on these codes.
-            If FuncoesWeb.LerCampoTabela("FixaMeiosMateriaisEntradasTipos", "TipoEntrada", "FixaMeiosMateriaisMovimentosTipos.TipoEntrada=10", 0) = 0 Then
+            If FuncoesWeb.LerCampoTabela("FixaMeiosMateriaisEntradasTipos", "TipoEntrada", "FixaMeiosMateriaisEntradasTipos.TipoEntrada=10", 0) = 0 Then
                 SqlInsereFiltro = "Insert Into FixaMeiosMateriaisEntradasTipos(TipoEntrada, Descricao) Values(10, 'Previsões')"
                 lngRetorno = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SqlInsereFiltro)
             End If
 
-            If FuncoesWeb.LerCampoTabela("FixaMeiosMateriaisEntradasTipos", "TipoEntrada", "FixaMeiosMateriaisMovimentosTipos.TipoEntrada=11", 0) = 0 Then
+            If FuncoesWeb.LerCampoTabela("FixaMeiosMateriaisEntradasTipos", "TipoEntrada", "FixaMeiosMateriaisEntradasTipos.TipoEntrada=11", 0) = 0 Then
                 SqlInsereFiltro = "Insert Into FixaMeiosMateriaisEntradasTipos(TipoEntrada, Descricao) Values(11, 'Relatório anual')"
                 lngRetorno = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SqlInsereFiltro)
             End If
 
             If FuncoesWeb.LerCampoTabela("FixaMeiosMateriaisSaidasTipos", "TipoSaida", "FixaMeiosMateriaisSaidasTipos.TipoSaida=10", 0) = 0 Then
-                SqlInsereFiltro = "Insert Into FixaMeiosMateriaisSaidasTipos(TipoSaidas, Descricao, Activo) Values(10, 'Previsões', -1)"
+                SqlInsereFiltro = "Insert Into FixaMeiosMateriaisSaidasTipos(TipoSaida, Descricao, Activo) Values(10, 'Previsões', -1)"
                 lngRetorno = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SqlInsereFiltro)
             End If
 
             If FuncoesWeb.LerCampoTabela("FixaMeiosMateriaisSaidasTipos", "TipoSaida", "FixaMeiosMateriaisSaidasTipos.TipoSaida=11", 0) = 0 Then
-                SqlInsereFiltro = "Insert Into FixaMeiosMateriaisSaidasTipos(TipoSaidas, Descricao, Activo) Values(11, 'Relatório anual', -1)"
+                SqlInsereFiltro = "Insert Into FixaMeiosMateriaisSaidasTipos(TipoSaida, Descricao, Activo) Values(11, 'Relatório anual', -1)"
                 lngRetorno = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SqlInsereFiltro)
             End If
 
@@ -111,7 +111,7 @@ Partial Public Class RelatorioAnual
             ' Without a filter, both period dates keep Date's default value. Every query below
             ' then filters on 0001-01-01, which leaves the totals rows with NULL sums as the only
             ' rows shown.
-            If strSqlFiltro <> "" Then
+            If strSqlFiltro <> "" And txtFiltroValor1.Text <> "" Then
                 ' The first filter value is taken as the report year.
                 lblAno.Text = txtFiltroValor1.Text
                 lblAnoRelatorio.Text = lblAno.Text

@@ -43,7 +43,7 @@ Partial Public Class RelatorioAnual
 
             If e.Row.RowType = DataControlRowType.DataRow Then
 
-                Dim bolEstado As Boolean = IIf(e.Row.Cells(e.Row.Cells.Count - 1).Text = "True", True, False)
+                Dim bolEstado As Boolean = IIf(e.Row.Cells(e.Row.Cells.Count - 1).Text = "True" Or Val(e.Row.Cells(e.Row.Cells.Count - 1).Text) <> 0, True, False)
 
                 Dim chk As CheckBox = CType(e.Row.Cells(e.Row.Cells.Count - 3).FindControl("chkFiltroActivo"), CheckBox)
                 chk.Checked = bolEstado
@@ -229,12 +229,12 @@ TrataErro:
                     End If
 
 
-                    strDescricao = e.Row.Cells(e.Row.Cells.Count - 2).Text.Replace("&nbsp;", "") & ""
+                    strDescricao = e.Row.Cells(e.Row.Cells.Count - 7).Text.Replace("&nbsp;", "") & ""
                     If strDescricao <> "" Then
                         CType(e.Row.Cells(3).FindControl("DropOperacao"), DropDownList).SelectedValue = strDescricao
                     End If
 
-                    strDescricao = e.Row.Cells(e.Row.Cells.Count - 1).Text.Replace("&nbsp;", "") & ""
+                    strDescricao = e.Row.Cells(e.Row.Cells.Count - 6).Text.Replace("&nbsp;", "") & ""
                     If strDescricao <> "" Then
                         CType(e.Row.Cells(5).FindControl("DropConjuncao"), DropDownList).SelectedValue = strDescricao
                     End If

@@ -2,8 +2,8 @@ Imports System.Data.OleDb
 Imports System.Web.UI
 Imports System.Web.UI.WebControls
 Imports System.Web
-Imports RVirtual.DAL.OLEDB.LigacaoFastOLEDB
-Imports RVirtual.FuncoesWeb
+Imports LordaVex.DAL.OLEDB.LigacaoFastOLEDB
+Imports LordaVex.FuncoesWeb
 
 Partial Public Class RelatorioAnual
     Inherits System.Web.UI.Page
@@ -23,7 +23,7 @@ Partial Public Class RelatorioAnual
                 SQL &= " Union SELECT FixaFiltrosCondicoes.Codigo, FixaFiltrosCondicoes.Descricao"
                 SQL &= " FROM FixaFiltrosCondicoes"
                 SQL &= " Order By Codigo"
-                dtDados = RVirtual.DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(SQL)
+                dtDados = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(SQL)
                 For i = 0 To (dtDados.Rows.Count - 1)
                     If (dtDados.Rows(i).Item("Descricao") = "") Then
                         DirectCast(sender, System.Web.UI.WebControls.DropDownList).Items.Add(New ListItem("", -1))
@@ -56,9 +56,9 @@ Partial Public Class RelatorioAnual
                 SQL = "Update OpcoesFiltrosLinhas Set OpcoesFiltrosLinhas.Conjuncao=" & IIf(strConjuncao = "", "Null", strConjuncao)
                 SQL &= " Where OpcoesFiltrosLinhas.Filtro=" & codFiltro & " And OpcoesFiltrosLinhas.Campo='" & strCampo & "' And OpcoesFiltrosLinhas.Contador=" & Contador & " And OpcoesFiltrosLinhas.Opcao=" & intEsta_Opcao
 
-                RVirtual.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SQL)
+                LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SQL)
 
-                txtContador.Text = RVirtual.FuncoesWeb.ProximoNumero("Contador", "OpcoesFiltrosLinhas", 1, "OpcoesFiltrosLinhas.Filtro=" & codFiltro & " And OpcoesFiltrosLinhas.Opcao=" & intEsta_Opcao, 0, 1)
+                txtContador.Text = LordaVex.FuncoesWeb.ProximoNumero("Contador", "OpcoesFiltrosLinhas", 1, "OpcoesFiltrosLinhas.Filtro=" & codFiltro & " And OpcoesFiltrosLinhas.Opcao=" & intEsta_Opcao, 0, 1)
 
                 CarregaGrelhaOpcoesFiltrosCampos(codFiltro)
             Else
@@ -108,11 +108,11 @@ Partial Public Class RelatorioAnual
                     strCodigo = txtNumero.Text
                 Case "FixaSubsidios" 'Esta tabela não mostra a grelha de dados
                 Case "JustificacaoExtras"
-                    codReg = RVirtual.FuncoesWeb.ProximoNumero("JustificacaoExtra", "JustificacaoExtras", -1, "JustificacaoExtras.JustificacaoExtra < 0", 0, 1)
+                    codReg = LordaVex.FuncoesWeb.ProximoNumero("JustificacaoExtra", "JustificacaoExtras", -1, "JustificacaoExtras.JustificacaoExtra < 0", 0, 1)
                     strCodigo = codReg
                 Case "OpcoesFiltros"
                     If blnNovoRegisto = True Then
-                        strReg = RVirtual.FuncoesWeb.ProximoNumero("Filtro", "OpcoesFiltros", 1, "", 0, 1)
+                        strReg = LordaVex.FuncoesWeb.ProximoNumero("Filtro", "OpcoesFiltros", 1, "", 0, 1)
                         strCodigo = strReg
                     Else
                         strCodigo = txtTabelaAuxiliarCodigo.Text
@@ -137,7 +137,7 @@ Partial Public Class RelatorioAnual
                     strCampoWhere = "Codigo=" & Val(strCodigo)
                 End If
 
-                strResultado = RVirtual.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select " & strCampoID & " From " & cboTabela.SelectedValue & " Where " & strCampoWhere)
+                strResultado = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select " & strCampoID & " From " & cboTabela.SelectedValue & " Where " & strCampoWhere)
 
                 If lblAccao.Text = "" Then
                     lblAccao.Text = ";"
@@ -157,7 +157,7 @@ Partial Public Class RelatorioAnual
                 Else
                     If cboTabela.SelectedValue <> "FixaSubsidios" Then 'Esta tabela não mostra a grelha de dados
                         If cboTabela.SelectedValue = "Objectos" Then
-                            strCodigo = RVirtual.FuncoesWeb.ProximoNumero("IdObjecto", "Objectos", 1, "", 0, 1)
+                            strCodigo = LordaVex.FuncoesWeb.ProximoNumero("IdObjecto", "Objectos", 1, "", 0, 1)
                         End If
 
                         'Inserir
@@ -184,7 +184,7 @@ Partial Public Class RelatorioAnual
                     End If
                 End If
 
-                RVirtual.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(strSQL)
+                LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(strSQL)
             Else
                 If txtDescricaoTabelaAuxiliar.Text = "" Then
                     lblMsg.ForeColor = System.Drawing.Color.Blue
@@ -208,7 +208,7 @@ Partial Public Class RelatorioAnual
         Dim SQL As String
         Dim strCampoCase As String
         Dim SQLNome As String = ""
-        Dim lngNumeroIdioma As String = RVirtual.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("SELECT Idioma From logUtilizadores Where Contador = (SELECT Max(Contador) As Num FROM logUtilizadores WHERE logUtilizadores.NumeroEmpregado=" & HttpContext.Current.Session("NumeroEmpregado") & ")") & ""
+        Dim lngNumeroIdioma As String = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("SELECT Idioma From logUtilizadores Where Contador = (SELECT Max(Contador) As Num FROM logUtilizadores WHERE logUtilizadores.NumeroEmpregado=" & HttpContext.Current.Session("NumeroEmpregado") & ")") & ""
 
         strCampoCase = "Case When OpcoesCampos.Descricao" & lngNumeroIdioma & " Is Null Then OpcoesCampos.Descricao Else OpcoesCampos.Descricao" & lngNumeroIdioma & " End"
 
@@ -220,7 +220,7 @@ Partial Public Class RelatorioAnual
 
         cboCamposOpcoesFiltros.DataValueField = "Campo"
         cboCamposOpcoesFiltros.DataTextField = "Descricao"
-        cboCamposOpcoesFiltros.DataSource = RVirtual.DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(SQL)
+        cboCamposOpcoesFiltros.DataSource = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(SQL)
         cboCamposOpcoesFiltros.DataBind()
 
     End Sub
@@ -231,7 +231,7 @@ Partial Public Class RelatorioAnual
         Dim Resultado As String
         Dim SQLDefault As String = ""
         SQLDefault &= "OpcoesCampos.Campo Like '%NumeroEmpregado' Or OpcoesCampos.Campo Like '%Nome'"
-        Dim lngNumeroIdioma As String = RVirtual.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("SELECT Idioma From logUtilizadores Where Contador = (SELECT Max(Contador) As Num FROM logUtilizadores WHERE logUtilizadores.NumeroEmpregado=" & HttpContext.Current.Session("NumeroEmpregado") & ")") & ""
+        Dim lngNumeroIdioma As String = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("SELECT Idioma From logUtilizadores Where Contador = (SELECT Max(Contador) As Num FROM logUtilizadores WHERE logUtilizadores.NumeroEmpregado=" & HttpContext.Current.Session("NumeroEmpregado") & ")") & ""
         SQLNome = "Case When OpcoesCampos.Descricao" & lngNumeroIdioma & " Is Null Then OpcoesCampos.Descricao Else OpcoesCampos.Descricao" & lngNumeroIdioma & " End"
 
         SQL = "SELECT TOP 1 Null AS Campo, '' AS Descricao FROM OpcoesCampos UNION SELECT OpcoesCampos.Campo, " & SQLNome & " As Descricao"
@@ -241,11 +241,11 @@ Partial Public Class RelatorioAnual
 
         cboCampo1Ordenacao.DataValueField = "Campo"
         cboCampo1Ordenacao.DataTextField = "Descricao"
-        cboCampo1Ordenacao.DataSource = RVirtual.DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(SQL)
+        cboCampo1Ordenacao.DataSource = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(SQL)
         cboCampo1Ordenacao.DataBind()
 
         'Preencher o valor defalt
-        Resultado = RVirtual.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select OpcoesFiltros.Ordenacao from OpcoesFiltros Where OpcoesFiltros.Filtro=" & Val(txtTabelaAuxiliarCodigo.Text)) & ""
+        Resultado = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select OpcoesFiltros.Ordenacao from OpcoesFiltros Where OpcoesFiltros.Filtro=" & Val(txtTabelaAuxiliarCodigo.Text)) & ""
         cboCampo1Ordenacao.SelectedValue = Resultado
     End Sub
 
@@ -258,7 +258,7 @@ Partial Public Class RelatorioAnual
 
         cboOperadores.DataValueField = "Codigo"
         cboOperadores.DataTextField = "Descricao"
-        cboOperadores.DataSource = RVirtual.DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(SQL)
+        cboOperadores.DataSource = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(SQL)
         cboOperadores.DataBind()
     End Sub
 
@@ -271,7 +271,7 @@ Partial Public Class RelatorioAnual
 
         cboCondicao.DataValueField = "Codigo"
         cboCondicao.DataTextField = "Descricao"
-        cboCondicao.DataSource = RVirtual.DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(SQL)
+        cboCondicao.DataSource = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(SQL)
         cboCondicao.DataBind()
     End Sub
 
@@ -284,7 +284,7 @@ Partial Public Class RelatorioAnual
         End If
 
         If intCodigoExibicao > 0 And cboCamposOpcoesFiltros.SelectedValue <> "" And cboOperadores.SelectedValue <> "" And txtValorOpcoesFiltros.Text.Replace("&nbsp;", "") <> "" Then
-            intEstaExibicao = RVirtual.FuncoesWeb.ProximoNumero("Contador", "OpcoesFiltrosLinhas", 1, "OpcoesFiltrosLinhas.Filtro=" & intCodigoExibicao & " And OpcoesFiltrosLinhas.Opcao=" & intEsta_Opcao, 0, 1)
+            intEstaExibicao = LordaVex.FuncoesWeb.ProximoNumero("Contador", "OpcoesFiltrosLinhas", 1, "OpcoesFiltrosLinhas.Filtro=" & intCodigoExibicao & " And OpcoesFiltrosLinhas.Opcao=" & intEsta_Opcao, 0, 1)
 
             SQL = "Insert into OpcoesFiltrosLinhas(Filtro, Contador, Opcao, Parenteses1, Campo, Condicao, Valor, Parenteses2, Conjuncao)"
             SQL &= "Values(" & intCodigoExibicao & ", " & intEstaExibicao & ", " & intEsta_Opcao & ", " & _
@@ -292,7 +292,7 @@ Partial Public Class RelatorioAnual
 
             SQL &= "'" & txtValorOpcoesFiltros.Text.Replace("&nbsp;", "").Replace("'", "''") & "', " & IIf(txtParenteses2.Text.Replace("&nbsp;", "") <> "", "'" & txtParenteses2.Text.Replace("&nbsp;", "").Replace("'", "''") & "'", "Null") & ", " & IIf(cboCondicao.SelectedValue <> "", cboCondicao.SelectedValue, "Null") & ")"
 
-            RVirtual.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SQL)
+            LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SQL)
 
             If txtContador.Text.Replace("&nbsp;", "") <> "" Then
                 Contador = CInt(Val(txtContador.Text.Replace("&nbsp;", "")))
@@ -335,15 +335,15 @@ Partial Public Class RelatorioAnual
 
             SQL &= ", OpcoesFiltrosLinhas.Valor='" & txtValorOpcoesFiltros.Text.Replace("&nbsp;", "").Replace("'", "''") & "', OpcoesFiltrosLinhas.Parenteses2=" & IIf(txtParenteses2.Text.Replace("&nbsp;", "") <> "", "'" & txtParenteses2.Text.Replace("&nbsp;", "").Replace("'", "''") & "'", "Null")
 
-            SQL &= " Where OpcoesFiltrosLinhas.Filtro=" & intCodigoExibicao & " And OpcoesFiltrosLinhas.Campo='" & strCampo & "' And OpcoesFiltrosLinhas.Contador=" & intContadorActual & " And OpcoesFiltrosLinhas.Opcao=" & intEsta_Opcao
+            SQL &= " Where OpcoesFiltrosLinhas.Filtro=" & intCodigoExibicao & " And OpcoesFiltrosLinhas.Campo='" & strCampo & "' And OpcoesFiltrosLinhas.Contador=" & intContadorModificar & " And OpcoesFiltrosLinhas.Opcao=" & intEsta_Opcao
 
-            RVirtual.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SQL)
+            LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SQL)
 
             If intContadorModificar <> intContadorActual Then 'Actualizar a ordem
                 actualizarOrdemFiltrosOpcoesCampos(intEsta_Opcao, intCodigoExibicao, intContadorModificar, intContadorActual)
             End If
 
-            txtContador.Text = RVirtual.FuncoesWeb.ProximoNumero("Contador", "OpcoesFiltrosLinhas", 1, "OpcoesFiltrosLinhas.Filtro=" & intCodigoExibicao & " And OpcoesFiltrosLinhas.Opcao=" & intEsta_Opcao, 0, 1)
+            txtContador.Text = LordaVex.FuncoesWeb.ProximoNumero("Contador", "OpcoesFiltrosLinhas", 1, "OpcoesFiltrosLinhas.Filtro=" & intCodigoExibicao & " And OpcoesFiltrosLinhas.Opcao=" & intEsta_Opcao, 0, 1)
 
             CarregaGrelhaOpcoesFiltrosCampos(intCodigoExibicao)
             OpcoesFiltrosCamposEdicao(True, True, intCodigoExibicao) 'Visibilidade dos campos de Acção

@@ -1,7 +1,7 @@
 Imports System.Data
 Imports System.Web
 Imports System.Web.UI.WebControls
-Imports RVirtual
+Imports LordaVex
 
 Partial Public Class RelatorioAnual
     Inherits System.Web.UI.Page

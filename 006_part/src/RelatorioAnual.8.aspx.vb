@@ -23,6 +23,7 @@ Partial Public Class RelatorioAnual
     ''' </summary>
     Private Sub CarregaEdicao(strCodigoMaterial As String, dtData As Date, strDespesa As String, strReceita As String)
         Dim strOrigemDados As String = lblOrigemDados.Text
+        strDespesa = Replace(strDespesa, strMoedaSimbolo, "") : strReceita = Replace(strReceita, strMoedaSimbolo, "")
 
         grdDadosEdit.Visible = True
         CarregaGrelhaEdit(strOrigemDados)
@@ -381,9 +382,8 @@ Partial Public Class RelatorioAnual
 
             If e.Row.RowType = DataControlRowType.DataRow Then
 
-                ' DataItemIndex counts rows in the data source, not on the page, so only the very
-                ' first payment row keeps its buttons.
-                If e.Row.DataItemIndex <> 0 Then
+                ' Only a row without a material code loses its buttons.
+                If IsDBNull(e.Row.DataItem("Codigo")) Then
                     CType(e.Row.Cells(0).FindControl("btnPagamentosEliminarMovimento"), ImageButton).Visible = False
                     CType(e.Row.Cells(0).FindControl("btnPagamentosEditarMovimento"), ImageButton).Visible = False
                 End If

@@ -380,13 +380,13 @@ Partial Class RelatorioAnual
 
             If permissoes.Apagar = True Then
 
-                ' This reads cells 5, 7 and 8, the same positions as the report grid delete. The
-                ' tag, material and date must be in those cells for this grid.
-                TipoMovimentoTag = row.Cells(5).Text.Replace("&nbsp;", "") 'Tabela 0 -> Entradas, 1 -> Saidas
-                TipoMovimento = "11" 'lblmov
-                CodigoMaterial = row.Cells(7).Text.Replace("&nbsp;", "") 'CodigoMaterial
+                ' Payments are type 10 entries; this grid holds the material in cell 4 and the date
+                ' in cell 5.
+                TipoMovimentoTag = 0 'Tabela 0 -> Entradas, 1 -> Saidas
+                TipoMovimento = "10" 'lblmov
+                CodigoMaterial = row.Cells(4).Text.Replace("&nbsp;", "") 'CodigoMaterial
                 'Validar data
-                DataMovimento = row.Cells(8).Text.Replace("&nbsp;", "") 'Data
+                DataMovimento = row.Cells(5).Text.Replace("&nbsp;", "") 'Data
                 If InStr(LerWebConfig("ConnStr"), "sqloledb") <> 0 Then
                     Delim = "'"
                 Else
