@@ -50,6 +50,9 @@ public partial class pontopessoal
     // Colunas técnicas no fim da listagem (CentroCusto2 ... Tipo), ocultas na grelha
     public const int ColunasTecnicas = 7;
 
+    // Colunas de registos da grelha ([01] ...), a partir da coluna 8
+    private int intPontosGrelha;
+
     private LordaVex.Classes.login login = new LordaVex.Classes.login();
 
     protected void Page_Load(object sender, EventArgs e)
@@ -202,14 +205,36 @@ public partial class pontopessoal
             lblSqlMaxPontos.Text = "Select Ponto.NumeroEmpregado, Ponto.Data, Count(Ponto.DataHoraHorario) As Pontos" + strFrom + strWhere
                 + " Group By Ponto.NumeroEmpregado, Ponto.Data Order By Ponto.NumeroEmpregado, Ponto.Data";
 
-            // Uma coluna por registo do dia ([01], [02] ...), com a hora HH:mm.
+            // Uma coluna por registo do dia ([01], [02] ...), com a hora HH:mm seguida do código Manual (0 relógio, -1 manual), como no resumo mensal.
             int maxPontosDia = LordaVex.Variaveis.LermaxPontosDia();
+            intPontosGrelha = maxPontosDia;
             string strHora = "right('0' + ltrim(str(DatePart(Hour, {0}))),2) + ':' + right('0' + ltrim(str(DatePart(Minute, {0}))),2)";
             string strPontos = "";
             for (int i = 1; i <= maxPontosDia; i++)
             {
                 strPontos += ", Min(Case When Ponto.OrdemEntradaDia=" + Conversions.ToString(i) + " Then " + string.Format(strHora, "Ponto.DataHoraHorario")
-                    + " End) As [" + Strings.Right("0" + Conversions.ToString(i), 2) + "]";
+                    + " + cast(Coalesce(Ponto.Manual, 0) as varchar(2)) End) As [" + Strings.Right("0" + Conversions.ToString(i), 2) + "]";
+            }
+
+            // As horas do dia de cada categoria de extras ([E_categoria]) e de cada falta ([F_abreviatura]) que há nos dias listados, como no resumo mensal.
+            string strDias = " And Exists (Select Ponto.Data" + strFrom + strWhere + " And Ponto.NumeroEmpregado=HorasEmpregado.NumeroEmpregado And Ponto.Data=HorasEmpregado.Data)";
+            string strDoDia = " And HorasEmpregado.NumeroEmpregado=Ponto.NumeroEmpregado And HorasEmpregado.Data=Ponto.Data) As [";
+            string strMinutos = "(Select right('0' + ltrim(str(Sum(HorasEmpregado.Minutos)/60)),2) + ':' + right('0' + ltrim(str(Sum(HorasEmpregado.Minutos)%60)),2)";
+            string strExtras = " From JustificacaoExtras RIGHT JOIN (EspecialidadesEscaloes RIGHT JOIN HorasEmpregado ON EspecialidadesEscaloes.Escalao = HorasEmpregado.CodigoExtra) ON JustificacaoExtras.JustificacaoExtra = HorasEmpregado.JustificacaoExtra"
+                + " Where (HorasEmpregado.TipoHora=2 Or HorasEmpregado.TipoHora=3) And JustificacaoExtras.Valor=1";
+            string strFaltas = " From Faltas INNER JOIN HorasEmpregado ON HorasEmpregado.CodigoFalta=Faltas.CodigoFalta Where HorasEmpregado.TipoHora=1";
+            string strExtrasFaltas = "";
+            foreach (DataRow categoria in LigacaoFastOLEDB.FastExecReader("Select EspecialidadesEscaloes.Escalao, EspecialidadesEscaloes.Descricao" + strExtras + strDias
+                + " Group By EspecialidadesEscaloes.Escalao, EspecialidadesEscaloes.Descricao Order By EspecialidadesEscaloes.Escalao").Rows)
+            {
+                // Extras de um código sem categoria não têm coluna.
+                if (categoria["Escalao"] is DBNull) continue;
+                strExtrasFaltas += ", " + strMinutos + strExtras + " And HorasEmpregado.CodigoExtra=" + Conversions.ToString(categoria["Escalao"]) + strDoDia + "E_" + (categoria["Descricao"] + "").Replace("]", "]]") + "]";
+            }
+            foreach (DataRow falta in LigacaoFastOLEDB.FastExecReader("Select Faltas.CodigoFalta, Faltas.Abreviatura" + strFaltas + strDias + " Group By Faltas.CodigoFalta, Faltas.Abreviatura Order By Faltas.CodigoFalta").Rows)
+            {
+                string abreviatura = falta["Abreviatura"] + "" != "" ? falta["Abreviatura"] + "" : Conversions.ToString(falta["CodigoFalta"]);
+                strExtrasFaltas += ", " + strMinutos + strFaltas + " And Faltas.CodigoFalta=" + Conversions.ToString(falta["CodigoFalta"]) + strDoDia + "F_" + abreviatura.Replace("]", "]]") + "]";
             }
 
             string strSqlSelect = "SELECT Ponto.NumeroEmpregado As [Núm], Pessoal.Nome";
@@ -217,9 +242,11 @@ public partial class pontopessoal
             strSqlSelect += ", Pessoal.Oficina, Null As Horario, Null As Localizacao, dbo.DiaSemana(DatePart(dw, Ponto.Data)) As Dia, Ponto.Data" + strPontos;
             strSqlSelect += ", (Select Min(" + string.Format(strHora, "HorasEmpregado.Horas") + ") From HorasEmpregado Where HorasEmpregado.TipoHora=0 And HorasEmpregado.NumeroEmpregado=Ponto.NumeroEmpregado And HorasEmpregado.Data=Ponto.Data) As Total";
             strSqlSelect += ", Coalesce((Select Min(Case When HorasEmpregado.Sinal=-1 Then '-' Else '' End + " + string.Format(strHora, "HorasEmpregado.Horas") + ") From HorasEmpregado Where HorasEmpregado.TipoHora=4 And HorasEmpregado.NumeroEmpregado=Ponto.NumeroEmpregado And HorasEmpregado.Data=Ponto.Data), '') As Saldo";
+            strSqlSelect += strExtrasFaltas;
             strSqlSelect += ", Coalesce(dbo.FaltasAbreviatura(Ponto.NumeroEmpregado, Ponto.Data), '') As Obs";
             strSqlSelect += ", Pessoal.CentroCusto As CentroCusto2, Pessoal.Nome As Nome2, DatePart(dw, Ponto.Data) As DiadeSemana, 0 As Feriado";
-            strSqlSelect += ", Ponto.NumeroEmpregado As NumeroEmpregado2, Ponto.Data As Data2, 0 As Tipo";
+            // Tipo 1: a linha de um dia, que o relatório por empregado formata (0 traz o saldo do banco de horas, 2 os totais).
+            strSqlSelect += ", Ponto.NumeroEmpregado As NumeroEmpregado2, Ponto.Data As Data2, 1 As Tipo";
             strSqlSelect += strFrom + strWhere;
             strSqlSelect += " Group By Ponto.NumeroEmpregado, Pessoal.Nome, Pessoal.CentroCusto, Pessoal.Oficina, Ponto.Data";
             strSqlSelect += " Order By [Núm], Data";
@@ -262,9 +289,22 @@ public partial class pontopessoal
                 e.Row.Cells[i].Visible = false;
             }
         }
+        if (e.Row.RowType == DataControlRowType.Header)
+        {
+            foreach (TableCell celula in e.Row.Cells)
+            {
+                if (celula.Text.StartsWith("E_") || celula.Text.StartsWith("F_")) celula.Text = celula.Text.Substring(2);
+            }
+        }
         if (e.Row.RowType == DataControlRowType.DataRow)
         {
             e.Row.Cells[7].Text = Strings.Format(DataBinder.Eval(e.Row.DataItem, "Data"), "dd-MM-yyyy");
+            // Os registos mostram só a hora HH:mm, sem o código Manual.
+            DataRowView linha = (DataRowView)e.Row.DataItem;
+            for (int i = 8; i < 8 + intPontosGrelha; i++)
+            {
+                if (!(linha[i] is DBNull)) e.Row.Cells[i].Text = Strings.Left(linha[i] + "", 5);
+            }
         }
     }
 

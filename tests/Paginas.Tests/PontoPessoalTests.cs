@@ -122,6 +122,8 @@ namespace Paginas.Tests
         {
             Empregado(93031, "Impressao Um");
             Registo(93031, "2030-06-03", "08:00", 1);
+            // The page adds the reports again, with none chosen (another test may have chosen one).
+            Sql("Delete From FixaRelatorios Where Modulo='CronosWeb' And Opcao=11");
             Navegador n = Listar("01-06-2030", "30-06-2030");
 
             // The default report: the general report shows the title and rows of the listing.

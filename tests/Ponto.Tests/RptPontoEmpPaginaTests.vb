@@ -22,7 +22,7 @@ Public Class RptPontoEmpPaginaTests
         Next
     End Sub
 
-    ''' <summary>Employees 8501..8513: Friday 5 punched 08:00 and 17:30 (8 hours worked, 30 minutes short), Saturday 6 punched 09:00.</summary>
+    ''' <summary>Employees 8501..8513: Friday 5 punched 08:00 and 17:30 (8 hours worked, 30 minutes short, 1:30 of overtime of category 8501), Saturday 6 punched 09:00 (2:00 of absence C85).</summary>
     Private Shared Sub Empregados()
         Exec("Delete From Ponto Where NumeroEmpregado Between 8501 And 8513", "Delete From Pessoal Where NumeroEmpregado Between 8501 And 8513",
              "Delete From HorasEmpregado Where NumeroEmpregado Between 8501 And 8513",
@@ -31,7 +31,12 @@ Public Class RptPontoEmpPaginaTests
              "Insert Into Ponto(NumeroEmpregado, Data, DataHoraHorario, OrdemEntradaDia, Anulado, Manual) Select n, '2032-11-05', '2032-11-05 17:30', 2, 0, 0 From generate_series(8501, 8513) As n",
              "Insert Into Ponto(NumeroEmpregado, Data, DataHoraHorario, OrdemEntradaDia, Anulado, Manual) Select n, '2032-11-06', '2032-11-06 09:00', 1, 0, 0 From generate_series(8501, 8513) As n",
              "Insert Into HorasEmpregado(NumeroEmpregado, Data, TipoHora, Minutos, Sinal, Horas) Select n, '2032-11-05', 0, 480, 1, '1900-01-01 08:00' From generate_series(8501, 8513) As n",
-             "Insert Into HorasEmpregado(NumeroEmpregado, Data, TipoHora, Minutos, Sinal, Horas) Select n, '2032-11-05', 4, 30, -1, '1900-01-01 00:30' From generate_series(8501, 8513) As n")
+             "Insert Into HorasEmpregado(NumeroEmpregado, Data, TipoHora, Minutos, Sinal, Horas) Select n, '2032-11-05', 4, 30, -1, '1900-01-01 00:30' From generate_series(8501, 8513) As n",
+             "Insert Into HorasEmpregado(NumeroEmpregado, Data, TipoHora, Minutos, Sinal, CodigoExtra, JustificacaoExtra) Select n, '2032-11-05', 2, 90, 1, 8501, 8501 From generate_series(8501, 8513) As n",
+             "Insert Into HorasEmpregado(NumeroEmpregado, Data, TipoHora, Minutos, Sinal, CodigoFalta) Select n, '2032-11-06', 1, 120, 1, 8501 From generate_series(8501, 8513) As n")
+        Exec("Delete From EspecialidadesEscaloes Where Escalao=8501", "Insert Into EspecialidadesEscaloes(Escalao, Descricao) Values(8501, 'Extra 8501')",
+             "Delete From JustificacaoExtras Where JustificacaoExtra=8501", "Insert Into JustificacaoExtras(JustificacaoExtra, Descricao, TipoHora, Activa, Valor) Values(8501, 'Urgente 8501', 2, -1, 1)",
+             "Delete From Faltas Where CodigoFalta=8501", "Insert Into Faltas(CodigoFalta, Descricao, Abreviatura, TipoFalta) Values(8501, 'Consulta 8501', 'C85', 0)")
         ' Filter 8501 of the punches page (option 11): Data >= ? And Data <= ?.
         Exec("Delete From OpcoesFiltros Where Filtro=8501", "Delete From OpcoesFiltrosLinhas Where Filtro=8501",
              "Insert Into OpcoesFiltros(Filtro, Descricao, Opcao, Web) Values(8501, 'Novembro 2032', 11, -1)",
@@ -72,8 +77,11 @@ Public Class RptPontoEmpPaginaTests
             Assert.Contains("<td>" & (8500 + i) & "</td><td>Relatorio " & (8500 + i) & "</td>", S)
             Assert.Matches("<th scope=""col"">Entrada</th><th scope=""col"">Saída</th>", S)
             Assert.Matches("<td>Sexta</td><td>05-11-2032</td><td>08:00</td><td>17:30</td>", S)
-            Assert.Matches("<td>08:00</td><td style=""color:Red;"">-00:30</td>", S)
+            ' Then the overtime of its category in green and the absence of its code in indian red.
+            Assert.Matches("<th scope=""col"">Extra 8501</th><th scope=""col"">C85</th>", S)
+            Assert.Matches("<td>08:00</td><td style=""color:Red;"">-00:30</td><td style=""color:Green;"">01:30</td><td style=""color:IndianRed;"">&nbsp;</td>", S)
             Assert.Matches("<td style=""color:Red;"">Sábado</td><td>06-11-2032</td><td>09:00</td>", S)
+            Assert.Matches("<td style=""color:Green;"">&nbsp;</td><td style=""color:IndianRed;"">02:00</td>", S)
             ' The technical columns at the end of the listing are hidden.
             Assert.DoesNotContain(">NumeroEmpregado2<", S)
         Next
