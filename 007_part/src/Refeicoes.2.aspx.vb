@@ -91,7 +91,7 @@ Partial Class Refeicoes
             campoCodigoReporte = "'"
             campoDescricao = " Pessoal.CentroCusto + Case When Not Pessoal.CentroCusto Is Null Then '-' + (Select Descricao From CentroCusto Where CentroCusto= Pessoal.CentroCusto ) End As CentroCusto,"
 
-            strSqlSelect = "SELECT RefeicoesUtente.NumeroEmpregado As Utente, Pessoal.Nome," & campoDescricao & " dbo.DiaSemana(datePart(dw,RefeicoesUtente.DataHora)) As DiaRegisto, RefeicoesUtente.DataHora, dbo.DiaSemana(datePart(dw,RefeicoesUtente.Data)) As DiaRefeicao, RefeicoesUtente.Data, Refeicoes.Descricao As DescRefeicao, Case When RefeicoesUtente.Efectuada<>0 Then 'Efectuada' Else Case When RefeicoesUtente.Anulada<>0 Then 'Anulada' Else 'Marcada' End End As Situacao, FixaTipoRefeicao.Descricao As DescTipoRefeicao, RefeicoesUtente.TipoRefeicao, FixaTipoRefeicao.Descricao As DescTipoRefeicao " &
+            strSqlSelect = "SELECT RefeicoesUtente.NumeroEmpregado As Utente, Pessoal.Nome," & campoDescricao & " dbo.DiaSemana(datePart(dw,RefeicoesUtente.DataHora)) As DiaRegisto, RefeicoesUtente.DataHora, dbo.DiaSemana(datePart(dw,RefeicoesUtente.Data)) As DiaRefeicao, RefeicoesUtente.Data, Refeicoes.Descricao As DescRefeicao, Case When RefeicoesUtente.Efectuada<>0 Then 'Efectuada' Else Case When RefeicoesUtente.Anulada<>0 Then 'Anulada' Else 'Marcada' End End As Situacao, FixaTipoRefeicao.Descricao As DescTipoRefeicao, RefeicoesUtente.TipoRefeicao " &
                             "FROM Refeicoes INNER JOIN (Pessoal INNER JOIN (FixaTipoRefeicao INNER JOIN (Cursos RIGHT JOIN (CursosAccoes RIGHT JOIN (RefeicoesUtente LEFT JOIN PessoalIefp ON RefeicoesUtente.NumeroEmpregado = PessoalIefp.NumeroEmpregado) ON (CursosAccoes.Accao = PessoalIefp.Accao) AND (CursosAccoes.Curso = PessoalIefp.Curso)) ON Cursos.Curso = CursosAccoes.Curso) ON FixaTipoRefeicao.TipoRefeicao = RefeicoesUtente.TipoRefeicao) ON Pessoal.NumeroEmpregado = RefeicoesUtente.NumeroEmpregado) ON Refeicoes.Refeicao = RefeicoesUtente.Refeicao"
 
             strSqlSelectExport = strSqlSelect
@@ -136,7 +136,7 @@ Partial Class Refeicoes
 
             End If
 
-            If strSqlFiltro <> "" Then strSqlSelect &= " And " & strSqlFiltro
+            If strSqlFiltro <> "" Then strSqlSelect &= " And (" & strSqlFiltro & ")"
 
             strSqlSelect &= " Order By PessoalIefp.Curso, PessoalIefp.Accao, RefeicoesUtente.NumeroEmpregado, RefeicoesUtente.Data"
 
@@ -296,6 +296,7 @@ Partial Class Refeicoes
             txtDataProximaRefeicao.Visible = False
             lblMarcacoes.Text = "1"
         Else
+            txtData.Text = Format(Now, "dd-MM-yyyy")
             RotuloRefeicoes.Text = "Efectuar Refeições"
             RotuloRefeicao.Text = "Refeição p/ hoje:"
 

@@ -89,9 +89,9 @@ Partial Class Refeicoes
                     LocalizacaoCodigoInterno = "Refeicao=" & CodigoNumerico(controlo)
                 End If
 
-                ' The lookup's default is "", so any other result means an employee in Pessoal
-                ' still uses this code. The delete must then be refused.
-                If LordaVex.FuncoesWeb.LerCampoTabela("Pessoal", strFieldName, LocalizacaoCodigoInterno, "") <> "" Then
+                ' The lookup's default is "", so any other result means a meal booked (an employee in
+                ' Pessoal, for employee types) still uses this code. The delete must then be refused.
+                If LordaVex.FuncoesWeb.LerCampoTabela(IIf(Tabela = "FixaTipoEmpregados", "Pessoal", "RefeicoesUtente"), strFieldName, LocalizacaoCodigoInterno, "") <> "" Then
                     lblMsg.ForeColor = System.Drawing.Color.Blue
                     lblMsg.Text = "Registo associado a Empregados, não pode ser eliminado."
                     lblMsg.Visible = True
@@ -145,6 +145,8 @@ Partial Class Refeicoes
                     strCodigo = "TipoRefeicao=" & txtTabelaAuxiliarCodigo.Text
                 ElseIf Tabela = "Refeicoes" Then
                     strCodigo = "Refeicao=" & txtTabelaAuxiliarCodigo.Text
+                ElseIf Tabela = "FixaTipoEmpregados" Then
+                    strCodigo = "TipoEmpregado=" & txtTabelaAuxiliarCodigo.Text
                 End If
                 txtTabelaAuxiliarDescricao.Text = LordaVex.FuncoesWeb.LerCampoTabela(Tabela, "Descricao", strCodigo, "")
                 btnTabelaAuxiliarAlterarFiltro.Visible = True
@@ -341,6 +343,8 @@ Partial Class Refeicoes
             strFiltroGrelha = "Select FixaTipoRefeicao.TipoRefeicao As Codigo, FixaTipoRefeicao.Descricao, Null As Valor, " & " Null As Abreviatura, FixaTipoRefeicao.TipoRefeicao, FixaTipoRefeicao.Activo, FixaTipoRefeicao.HoraInicio, FixaTipoRefeicao.HoraFim" & " From FixaTipoRefeicao Order By FixaTipoRefeicao.TipoRefeicao"
         ElseIf Me.cboTabela.SelectedValue = "Refeicoes" Then
             strFiltroGrelha = "Select Refeicoes.Refeicao As Codigo, Refeicoes.Descricao, Refeicoes.Valor," & " Refeicoes.Abreviatura, Refeicoes.TipoRefeicao, Null As Activo, Null As HoraInicio, Null As HoraFim" & " From Refeicoes Order By Refeicoes.Refeicao"
+        ElseIf Me.cboTabela.SelectedValue = "FixaTipoEmpregados" Then
+            strFiltroGrelha = "Select TipoEmpregado As Codigo, Descricao, Null As Valor, Null As Abreviatura, Null As TipoRefeicao, Null As Activo, Null As HoraInicio, Null As HoraFim From FixaTipoEmpregados Order By TipoEmpregado"
         End If
 
         If strFiltroGrelha <> "" Then

@@ -81,8 +81,8 @@ Partial Class Refeicoes
                     strCampoID = "Filtro"
                     strTabelaCodigo = "Filtro<>0 and Filtro=" & Val(strCodigo)
                 Else
-                    strCampoID = "Codigo"
-                    strTabelaCodigo = "Codigo=" & Val(strCodigo)
+                    strCampoID = IIf(strTabela = "Refeicoes", "Refeicao", IIf(strTabela = "FixaTipoRefeicao", "TipoRefeicao", "TipoEmpregado"))
+                    strTabelaCodigo = strCampoID & "=" & Val(strCodigo)
                 End If
 
                 strReg = FastExecScalar("Select " & strCampoID & " From " & strTabela & " Where " & strTabelaCodigo)
@@ -277,7 +277,7 @@ Partial Class Refeicoes
                 int2ContadorAtual = CInt(Val(txtContador.Text.Replace("&nbsp;", "")))
             End If
             strCampo = grdDadosOpcoesFiltrosCampos.SelectedRow.Cells(IndexFiltrosCamposgrdCampo).Text.Replace("&nbsp;", "")
-            strOpcoesFiltros = "Update OpcoesFiltrosLinhas Set OpcoesFiltrosLinhas.Parenteses1=" & IIf(txtParenteses1.Text.Replace("&nbsp;", "") <> "", "'" & txtParenteses1.Text.Replace("&nbsp;", "").Replace("'", "''") & "'", "Null") & ", OpcoesFiltrosLinhas.Valor='" & txtValor.Text.Replace("&nbsp;", "").Replace("'", "''") & "', OpcoesFiltrosLinhas.Parenteses2=" & IIf(txtParenteses2.Text.Replace("&nbsp;", "") <> "", "'" & txtParenteses2.Text.Replace("&nbsp;", "").Replace("'", "''") & "'", "Null") & " Where OpcoesFiltrosLinhas.Filtro=" & int2Filtro & " And OpcoesFiltrosLinhas.Campo='" & strCampo.Replace("'", "''") & "' And OpcoesFiltrosLinhas.Contador=" & int2ContadorAtual & " And OpcoesFiltrosLinhas.Opcao=" & intEsta_Opcao
+            strOpcoesFiltros = "Update OpcoesFiltrosLinhas Set OpcoesFiltrosLinhas.Parenteses1=" & IIf(txtParenteses1.Text.Replace("&nbsp;", "") <> "", "'" & txtParenteses1.Text.Replace("&nbsp;", "").Replace("'", "''") & "'", "Null") & ", OpcoesFiltrosLinhas.Valor='" & txtValor.Text.Replace("&nbsp;", "").Replace("'", "''") & "', OpcoesFiltrosLinhas.Parenteses2=" & IIf(txtParenteses2.Text.Replace("&nbsp;", "") <> "", "'" & txtParenteses2.Text.Replace("&nbsp;", "").Replace("'", "''") & "'", "Null") & " Where OpcoesFiltrosLinhas.Filtro=" & int2Filtro & " And OpcoesFiltrosLinhas.Campo='" & strCampo.Replace("'", "''") & "' And OpcoesFiltrosLinhas.Contador=" & int2Contador & " And OpcoesFiltrosLinhas.Opcao=" & intEsta_Opcao
             FastExecNonQuery(strOpcoesFiltros)
             If int2Contador <> int2ContadorAtual Then
                 actualizarOrdemFiltrosOpcoesCampos(intEsta_Opcao, int2Filtro, int2Contador, int2ContadorAtual)
@@ -289,8 +289,8 @@ Partial Class Refeicoes
     End Sub
 
     Protected Sub btnGravarOpoes_Click(ByVal sender As Object, ByVal e As System.Web.UI.ImageClickEventArgs) Handles btnGravarOpoes.Click
-        If txtLinhasPagina.Text <> "" Then
-            FastExecNonQuery("Update OpcoesFiltrosLinhasValores Set OpcoesFiltrosLinhasValores.LinhasPagina = " & Val(txtLinhasPagina.Text) & " Where OpcoesFiltrosLinhasValores.Filtro = " & Val(txtFiltro.Text) & " And OpcoesFiltrosLinhasValores.NumeroEmpregado=" & Context.Current.Session("NumeroEmpregado"))
+        If Val(txtLinhasPagina.Text) > 0 Then
+            If FastExecNonQuery("Update OpcoesFiltrosLinhasValores Set OpcoesFiltrosLinhasValores.LinhasPagina = " & Val(txtLinhasPagina.Text) & " Where OpcoesFiltrosLinhasValores.Filtro = " & Val(txtFiltro.Text) & " And OpcoesFiltrosLinhasValores.NumeroEmpregado=" & Context.Current.Session("NumeroEmpregado")) = 0 Then FastExecNonQuery("Insert Into OpcoesFiltrosLinhasValores(Filtro, NumeroEmpregado, LinhasPagina) Values(" & Val(txtFiltro.Text) & ", " & Context.Current.Session("NumeroEmpregado") & ", " & Val(txtLinhasPagina.Text) & ")")
             grdDados.PageSize = Val(txtLinhasPagina.Text)
 
             FastExecNonQuery("Update OpcoesFiltrosLinhasValores Set OpcoesFiltrosLinhasValores.PaginacaoPosicao = " & Val(cboPaginacaoPosicao.SelectedValue) & " Where OpcoesFiltrosLinhasValores.Filtro = " & Val(txtFiltro.Text) & " And OpcoesFiltrosLinhasValores.NumeroEmpregado=" & Context.Current.Session("NumeroEmpregado"))

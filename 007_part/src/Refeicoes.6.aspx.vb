@@ -1,10 +1,10 @@
 Imports System.Data.OleDb
 Imports System.Web.UI.WebControls
-Imports RVirtual.Classes
-Imports RVirtual.FuncoesWeb
+Imports LordaVex.Classes
+Imports LordaVex.FuncoesWeb
 Imports System.Drawing
 Imports System.Net.Mail
-Imports RVirtual.DAL.OLEDB
+Imports LordaVex.DAL.OLEDB
 
 Partial Public Class Refeicoes
     Inherits System.Web.UI.Page
@@ -58,7 +58,7 @@ Partial Public Class Refeicoes
         Else
             txtSQL = "SELECT FixaTipoRefeicao.TipoRefeicao, FixaTipoRefeicao.Descricao, FixaTipoRefeicao.Activo, FixaTipoRefeicao.HoraInicio, FixaTipoRefeicao.HoraFim " & _
                                      "FROM FixaTipoRefeicao " & _
-                                     "WHERE FixaTipoRefeicao.Activo=true"
+                                     "WHERE FixaTipoRefeicao.Activo<>0"
         End If
         cboTipoRefeicao.DataValueField = "TipoRefeicao"
         cboTipoRefeicao.DataTextField = "Descricao"
@@ -209,6 +209,7 @@ L0:
                 row = sender.parent.parent
                 Dim txtSQL As String = "SELECT FixaTipoRefeicao.TipoRefeicao, FixaTipoRefeicao.Descricao, FixaTipoRefeicao.Activo FROM FixaTipoRefeicao"
                 result = LigacaoFastOLEDB.FastExecReader(txtSQL)
+                CType(sender, DropDownList).Items.Add(New ListItem("", "")) 'Sem tipo (Null)
 
                 For index = 0 To result.Rows.Count - 1
                     CType(sender, DropDownList).Items.Add(New ListItem(Left(result.Rows(index)("Descricao"), 40), "" & result.Rows(index)("TipoRefeicao")))
@@ -273,7 +274,7 @@ L0:
         Sqlstring = "UPDATE RefeicoesUtente SET RefeicoesUtente.Anulada=" & IIf(Estado, -1, 0) & " WHERE RefeicoesUtente.NumeroEmpregado=" & NumeroEmpregado & " And RefeicoesUtente.DataHora=" & DataHora
         result = LigacaoFastOLEDB.FastExecNonQuery(Sqlstring)
 
-        CarregaGrelhaOpcoesFiltros() 'Update na Grelha
+        CarregaGrelhaRefeicoesUtente(lblMarcacoes.Text = "1") 'Update na Grelha
     End Sub
 
     Protected Sub grdDadosRefeicoes_RowDataBound(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewRowEventArgs) Handles grdDadosRefeicoesUtente.RowDataBound
@@ -423,6 +424,7 @@ L0:
 
     Protected Sub cboTipoRefeicao_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboTipoRefeicao.SelectedIndexChanged
 
+        CarregaComboRefeicao()
         CarregaGrelhaRefeicoesUtente(lblMarcacoes.Text = "1") 'Carrega Grelha se Efectuar o Marcar Refeiçãoes
 
     End Sub

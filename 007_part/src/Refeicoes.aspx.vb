@@ -29,11 +29,11 @@ Partial Public Class Refeicoes
     Public dtDataFimFiltro As DateTime
     Public strFiltroData As String
 
-    Public Exportacao As New RVirtual.FuncoesWeb.StringWriter
+    Public Exportacao As New LordaVex.FuncoesWeb.StringWriter
 
-    Private login As New RVirtual.Classes.login
-    Private permissoes As New RVirtual.Classes.Permissoes
-    Private permissoesTabelasAuxiliares As New RVirtual.Classes.Permissoes
+    Private login As New LordaVex.Classes.login
+    Private permissoes As New LordaVex.Classes.Permissoes
+    Private permissoesTabelasAuxiliares As New LordaVex.Classes.Permissoes
 
     Private maxPontosDia As Integer
 
