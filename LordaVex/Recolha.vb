@@ -29,7 +29,7 @@ Public Module Recolha
         Dim Status As Integer = 2
 
         ' Event numbers come back (ProximoNumero is Max + 1): users recorded under an earlier event of this number go first.
-        Executar("Delete From sisEventosPessoal Where Evento=@p0", Evento)
+        LigacaoOLEDB.Executar("Delete From sisEventosPessoal Where Evento=@Evento", "@Evento", Evento)
         If Relogio.Rows.Count = 0 Then
             Info = "Relógio nº (" & IdRelogio & ") não existe."
         Else
@@ -53,7 +53,7 @@ Public Module Recolha
                 Info = "Erro: " & Erro.Message
             End Try
         End If
-        Executar("Update sisEventos Set Status=@p0 Where Contador=@p1", Status, Evento)
+        LigacaoOLEDB.Executar("Update sisEventos Set Status=@Status Where Contador=@Evento", "@Status", Status, "@Evento", Evento)
     End Sub
 
     Private Sub LerUtilizadores(ByVal Zk As Object, ByVal Numero As Integer, ByVal Digitais As Boolean, ByVal Evento As Long)
@@ -69,42 +69,24 @@ Public Module Recolha
                 Cartao = ""
                 Zk.GetStrCardNumber(Cartao)
                 If Val(Cartao) = 0 Then Cartao = Utilizador
-                Executar("Delete From ConversaoNumCartaoNumEmp Where NumeroEmpregado=@p0 And NumeroRelogio=@p1", Empregado, Numero)
-                Executar("Insert Into ConversaoNumCartaoNumEmp (NumeroCartaoPonto, NumeroEmpregado, TipoUtilizador, Activo, NumeroRelogio) Values (@p0, @p1, @p2, @p3, @p4)",
-                         CLng(Val(Cartao)), Empregado, Privilegio, CShort(If(Activo, -1, 0)), Numero)
+                LigacaoOLEDB.Executar("Delete From ConversaoNumCartaoNumEmp Where NumeroEmpregado=@Empregado And NumeroRelogio=@Relogio", "@Empregado", Empregado, "@Relogio", Numero)
+                LigacaoOLEDB.Executar("Insert Into ConversaoNumCartaoNumEmp (NumeroCartaoPonto, NumeroEmpregado, TipoUtilizador, Activo, NumeroRelogio) Values (@Cartao, @Empregado, @Tipo, @Activo, @Relogio)",
+                                      "@Cartao", CLng(Val(Cartao)), "@Empregado", Empregado, "@Tipo", Privilegio, "@Activo", CShort(If(Activo, -1, 0)), "@Relogio", Numero)
             Else
                 For Indice As Integer = 0 To 9
                     If Zk.SSR_GetUserTmpStr(Numero, Utilizador, Indice, Modelo, Tamanho) Then GuardaModelo(Empregado, Indice, "Digital " & Indice, Modelo)
                 Next
                 If Zk.GetUserFaceStr(Numero, Utilizador, IndiceFace, Modelo, Tamanho) Then GuardaModelo(Empregado, IndiceFace, "Face", Modelo)
             End If
-            Executar("Insert Into sisEventosPessoal (Evento, NumeroEmpregado) Values (@p0, @p1)", Evento, Empregado)
+            LigacaoOLEDB.Executar("Insert Into sisEventosPessoal (Evento, NumeroEmpregado) Values (@Evento, @Empregado)", "@Evento", Evento, "@Empregado", Empregado)
         End While
     End Sub
 
     ''' <summary>One template of a user, replacing the one kept with the same Indice.</summary>
     Private Sub GuardaModelo(ByVal Empregado As Long, ByVal Indice As Integer, ByVal Descricao As String, ByVal Modelo As String)
-        Executar("Delete From ObjectosImagens Where NumeroEmpregado=@p0 And Indice=@p1", Empregado, Indice)
-        Executar("Insert Into ObjectosImagens (IdObjecto, NumeroEmpregado, Indice, Data, Descricao, ObjectoStream) Values (@p0, @p1, @p2, @p3, @p4, @p5)",
-                 ProximoNumero("IdObjecto", "ObjectosImagens", 1, "", 0, 1), Empregado, Indice, Now, Descricao, System.Text.Encoding.ASCII.GetBytes(Modelo))
-    End Sub
-
-    ''' <summary>A statement with its values as parameters @p0, @p1 …</summary>
-    Private Sub Executar(ByVal Sql As String, ByVal ParamArray Valores() As Object)
-        Dim Comando As DbCommand = New LigacaoOLEDB().DataAdapter.SelectCommand
-        Comando.CommandText = Sql
-        For i As Integer = 0 To Valores.Length - 1
-            Dim Parametro As DbParameter = Comando.CreateParameter()
-            Parametro.ParameterName = "@p" & i
-            Parametro.Value = Valores(i)
-            Comando.Parameters.Add(Parametro)
-        Next
-        Comando.Connection.Open()
-        Try
-            Comando.ExecuteNonQuery()
-        Finally
-            Comando.Connection.Close()
-        End Try
+        LigacaoOLEDB.Executar("Delete From ObjectosImagens Where NumeroEmpregado=@Empregado And Indice=@Indice", "@Empregado", Empregado, "@Indice", Indice)
+        LigacaoOLEDB.Executar("Insert Into ObjectosImagens (IdObjecto, NumeroEmpregado, Indice, Data, Descricao, ObjectoStream) Values (@Objecto, @Empregado, @Indice, @Data, @Descricao, @Modelo)",
+                              "@Objecto", ProximoNumero("IdObjecto", "ObjectosImagens", 1, "", 0, 1), "@Empregado", Empregado, "@Indice", Indice, "@Data", Now, "@Descricao", Descricao, "@Modelo", System.Text.Encoding.ASCII.GetBytes(Modelo))
     End Sub
 
 End Module

@@ -1,6 +1,5 @@
 using System;
 using System.Data;
-using System.Data.Common;
 using System.Drawing;
 using System.Web.UI;
 using System.Web.UI.WebControls;
@@ -371,12 +370,12 @@ public partial class pontopessoal
             : Ler("Select Ponto.Data From Ponto Where Ponto.NumeroEmpregado=@Numero And Ponto.DataHoraHorario=@Original", "@Numero", numeroEmpregado, "@Original", dataHoraOriginal);
         if (original.Rows.Count == 0)
         {
-            Executar("Insert Into Ponto (NumeroEmpregado, Data, DataHoraHorario, Anulado, Manual, IdObjecto) Values (@Numero, @Data, @DataHora, @Anulado, -1, @Objecto)",
+            LigacaoOLEDB.Executar("Insert Into Ponto (NumeroEmpregado, Data, DataHoraHorario, Anulado, Manual, IdObjecto) Values (@Numero, @Data, @DataHora, @Anulado, -1, @Objecto)",
                 "@Numero", numeroEmpregado, "@Data", dataProcessamento, "@DataHora", dataHora, "@Anulado", anulado ? -1 : 0, "@Objecto", objecto);
         }
         else
         {
-            Executar("Update Ponto Set Data=@Data, DataHoraHorario=@DataHora, Anulado=@Anulado, Manual=-1, IdObjecto=@Objecto Where NumeroEmpregado=@Numero And DataHoraHorario=@Original",
+            LigacaoOLEDB.Executar("Update Ponto Set Data=@Data, DataHoraHorario=@DataHora, Anulado=@Anulado, Manual=-1, IdObjecto=@Objecto Where NumeroEmpregado=@Numero And DataHoraHorario=@Original",
                 "@Data", dataProcessamento, "@DataHora", dataHora, "@Anulado", anulado ? -1 : 0, "@Objecto", objecto, "@Numero", numeroEmpregado, "@Original", dataHoraOriginal);
             OrdenarRegistos(numeroEmpregado, Conversions.ToDate(original.Rows[0][0]));
         }
@@ -388,11 +387,11 @@ public partial class pontopessoal
     {
         if (dataHora == DateTime.MinValue)
         {
-            Executar("Delete From Ponto Where NumeroEmpregado=@Numero And Data=@Data", "@Numero", numeroEmpregado, "@Data", dataDia);
+            LigacaoOLEDB.Executar("Delete From Ponto Where NumeroEmpregado=@Numero And Data=@Data", "@Numero", numeroEmpregado, "@Data", dataDia);
         }
         else
         {
-            Executar("Delete From Ponto Where NumeroEmpregado=@Numero And Data=@Data And DataHoraHorario=@DataHora", "@Numero", numeroEmpregado, "@Data", dataDia, "@DataHora", dataHora);
+            LigacaoOLEDB.Executar("Delete From Ponto Where NumeroEmpregado=@Numero And Data=@Data And DataHoraHorario=@DataHora", "@Numero", numeroEmpregado, "@Data", dataDia, "@DataHora", dataHora);
             OrdenarRegistos(numeroEmpregado, dataDia);
         }
     }
@@ -400,45 +399,17 @@ public partial class pontopessoal
     // OrdemEntradaDia: a posição de cada registo válido do dia pela hora.
     private static void OrdenarRegistos(long numeroEmpregado, DateTime dataDia)
     {
-        Executar("Update Ponto Set OrdemEntradaDia=(Select Count(*) From Ponto As P Where P.NumeroEmpregado=Ponto.NumeroEmpregado And P.Data=Ponto.Data And P.Anulado=0 And P.DataHoraHorario<=Ponto.DataHoraHorario)"
+        LigacaoOLEDB.Executar("Update Ponto Set OrdemEntradaDia=(Select Count(*) From Ponto As P Where P.NumeroEmpregado=Ponto.NumeroEmpregado And P.Data=Ponto.Data And P.Anulado=0 And P.DataHoraHorario<=Ponto.DataHoraHorario)"
             + " Where NumeroEmpregado=@Numero And Data=@Data And Anulado=0", "@Numero", numeroEmpregado, "@Data", dataDia);
-    }
-
-    private static DbCommand Comando(LigacaoOLEDB ligacao, string sql, object[] parametros)
-    {
-        DbCommand comando = ligacao.DataAdapter.SelectCommand;
-        comando.CommandText = sql;
-        for (int i = 0; i < parametros.Length; i += 2)
-        {
-            DbParameter parametro = comando.CreateParameter();
-            parametro.ParameterName = Conversions.ToString(parametros[i]);
-            parametro.Value = parametros[i + 1];
-            comando.Parameters.Add(parametro);
-        }
-        return comando;
     }
 
     private static DataTable Ler(string sql, params object[] parametros)
     {
         LigacaoOLEDB ligacao = new LigacaoOLEDB();
-        Comando(ligacao, sql, parametros);
+        ligacao.DefinirComando(sql, parametros);
         DataTable dados = new DataTable();
         ligacao.DataAdapter.Fill(dados);
         return dados;
-    }
-
-    private static int Executar(string sql, params object[] parametros)
-    {
-        DbCommand comando = Comando(new LigacaoOLEDB(), sql, parametros);
-        comando.Connection.Open();
-        try
-        {
-            return comando.ExecuteNonQuery();
-        }
-        finally
-        {
-            comando.Connection.Close();
-        }
     }
 
     // ********************************************************************************

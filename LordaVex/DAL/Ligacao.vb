@@ -87,6 +87,31 @@ Namespace DAL.OLEDB
             DataAdapter.SelectCommand = CriarComando(Ligacao, "")
         End Sub
 
+        ''' <summary>Sets the select command to Sql with its parameters given as name, value pairs ("@Numero", 1, …).</summary>
+        Public Sub DefinirComando(ByVal Sql As String, ByVal ParamArray Parametros() As Object)
+            Dim Comando As DbCommand = DataAdapter.SelectCommand
+            Comando.CommandText = Sql
+            For i As Integer = 0 To Parametros.Length - 2 Step 2
+                Dim Parametro As DbParameter = Comando.CreateParameter()
+                Parametro.ParameterName = CStr(Parametros(i))
+                Parametro.Value = Parametros(i + 1)
+                Comando.Parameters.Add(Parametro)
+            Next
+        End Sub
+
+        ''' <summary>Runs Sql with its parameters (name, value pairs) and returns the rows affected; an error is thrown.</summary>
+        Public Shared Function Executar(ByVal Sql As String, ByVal ParamArray Parametros() As Object) As Integer
+            Dim Ligacao As New LigacaoOLEDB()
+            Ligacao.DefinirComando(Sql, Parametros)
+            Dim Comando As DbCommand = Ligacao.DataAdapter.SelectCommand
+            Comando.Connection.Open()
+            Try
+                Return Comando.ExecuteNonQuery()
+            Finally
+                Comando.Connection.Close()
+            End Try
+        End Function
+
     End Class
 
 End Namespace

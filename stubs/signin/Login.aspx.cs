@@ -3,7 +3,6 @@
 // (the pages read the user's language there) and returns to the page asked for.
 using System;
 using System.Data;
-using System.Data.Common;
 using System.Web.UI.WebControls;
 using LordaVex.DAL.OLEDB;
 
@@ -15,29 +14,23 @@ public class Login : System.Web.UI.Page
     protected void btnEntrar_Click(object sender, EventArgs e)
     {
         long numero;
-        if (!long.TryParse(txtNumeroEmpregado.Text.Trim(), out numero) ||
-            Executar("Select Count(*) From Pessoal Where NumeroEmpregado=@Numero", numero, true) == 0)
+        if (!long.TryParse(txtNumeroEmpregado.Text.Trim(), out numero) || !Existe(numero))
         {
             lblMsg.Text = "Número de empregado desconhecido.";
             return;
         }
         Session["NumeroEmpregado"] = numero;
-        Executar("Insert Into logUtilizadores (NumeroEmpregado, Idioma) Values (@Numero, '')", numero, false);
+        LigacaoOLEDB.Executar("Insert Into logUtilizadores (NumeroEmpregado, Idioma) Values (@Numero, '')", "@Numero", numero);
         string destino = Request.QueryString["ReturnUrl"];
         Response.Redirect(string.IsNullOrEmpty(destino) ? "~/pontopessoal.aspx" : destino, false);
     }
 
-    static long Executar(string sql, long numero, bool contar)
+    static bool Existe(long numero)
     {
-        DbCommand comando = new LigacaoOLEDB().DataAdapter.SelectCommand;
-        comando.CommandText = sql;
-        DbParameter parametro = comando.CreateParameter();
-        parametro.ParameterName = "@Numero";
-        parametro.DbType = DbType.Int64;
-        parametro.Value = numero;
-        comando.Parameters.Add(parametro);
-        comando.Connection.Open();
-        try { return contar ? Convert.ToInt64(comando.ExecuteScalar()) : comando.ExecuteNonQuery(); }
-        finally { comando.Connection.Close(); }
+        LigacaoOLEDB ligacao = new LigacaoOLEDB();
+        ligacao.DefinirComando("Select NumeroEmpregado From Pessoal Where NumeroEmpregado=@Numero", "@Numero", numero);
+        DataTable empregado = new DataTable();
+        ligacao.DataAdapter.Fill(empregado);
+        return empregado.Rows.Count > 0;
     }
 }
