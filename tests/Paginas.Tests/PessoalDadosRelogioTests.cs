@@ -11,46 +11,37 @@ namespace Paginas.Tests
     {
         const string Pagina = "Pessoal_DadosRelogio.aspx";
 
-        static long Sql(string sql) { return LigacaoFastOLEDB.FastExecNonQuery(sql); }
         static string Valor(string sql) { return LigacaoFastOLEDB.FastExecScalar(sql) + ""; }
 
         /// <summary>Staff 9201, 9202 (in the filter) and 9215 (out of it), each with one card on clock 1, Activo 0.</summary>
         static void Cartoes()
         {
-            Sql("Delete From ConversaoNumCartaoNumEmp");
-            Sql("Delete From Pessoal Where NumeroEmpregado Between 9201 And 9215");
+            Navegador.Exec("Delete From ConversaoNumCartaoNumEmp");
+            Navegador.Exec("Delete From Pessoal Where NumeroEmpregado Between 9201 And 9215");
             foreach (int numero in new[] { 9201, 9202, 9203, 9215 })
-                Sql("Insert Into Pessoal (NumeroEmpregado, Nome, CentroCusto) Values (" + numero + ", 'Pessoa " + numero + "', '1')");
+                Navegador.Exec("Insert Into Pessoal (NumeroEmpregado, Nome, CentroCusto) Values (" + numero + ", 'Pessoa " + numero + "', '1')");
             foreach (int numero in new[] { 9201, 9202, 9215 })
-                Sql("Insert Into ConversaoNumCartaoNumEmp (NumeroCartaoPonto, NumeroEmpregado, Activo, NumeroRelogio) Values (" + (numero + 70000) + ", " + numero + ", 0, 1)");
+                Navegador.Exec("Insert Into ConversaoNumCartaoNumEmp (NumeroCartaoPonto, NumeroEmpregado, Activo, NumeroRelogio) Values (" + (numero + 70000) + ", " + numero + ", 0, 1)");
         }
 
         /// <summary>A saved filter of option 15 made the default of employee 1; a line with Valor "?" asks for its value.</summary>
         static void Filtro(int filtro, params string[] linhas)
         {
-            Sql("Delete From OpcoesFiltros Where Opcao=15");
-            Sql("Delete From OpcoesFiltrosLinhas Where Opcao=15");
-            Sql("Delete From OpcoesFiltrosLinhasValores Where Filtro Between 9200 And 9299");
-            Sql("Delete From OpcoesFiltrosDefault Where Opcao=15");
-            Sql("Insert Into OpcoesFiltros (Filtro, Descricao, Opcao, Web) Values (" + filtro + ", 'Filtro " + filtro + "', 15, -1)");
-            Sql("Insert Into OpcoesFiltrosDefault (Filtro, Opcao, NumeroEmpregado) Values (" + filtro + ", 15, 1)");
+            Navegador.Exec("Delete From OpcoesFiltros Where Opcao=15");
+            Navegador.Exec("Delete From OpcoesFiltrosLinhas Where Opcao=15");
+            Navegador.Exec("Delete From OpcoesFiltrosLinhasValores Where Filtro Between 9200 And 9299");
+            Navegador.Exec("Delete From OpcoesFiltrosDefault Where Opcao=15");
+            Navegador.Exec("Insert Into OpcoesFiltros (Filtro, Descricao, Opcao, Web) Values (" + filtro + ", 'Filtro " + filtro + "', 15, -1)");
+            Navegador.Exec("Insert Into OpcoesFiltrosDefault (Filtro, Opcao, NumeroEmpregado) Values (" + filtro + ", 15, 1)");
             for (int i = 0; i < linhas.Length; i++)
             {
                 string[] l = linhas[i].Split(' ');
-                Sql("Insert Into OpcoesFiltrosLinhas (Filtro, Contador, Opcao, Campo, Condicao, Valor, Conjuncao) Values (" + filtro + ", " + (i + 1) + ", 15, '" + l[0] + "', " + l[1] + ", '" + l[2] + "', 1)");
+                Navegador.Exec("Insert Into OpcoesFiltrosLinhas (Filtro, Contador, Opcao, Campo, Condicao, Valor, Conjuncao) Values (" + filtro + ", " + (i + 1) + ", 15, '" + l[0] + "', " + l[1] + ", '" + l[2] + "', 1)");
             }
         }
 
         /// <summary>Employees 9201 to 9209.</summary>
         static void FiltroIntervalo() { Filtro(9201, "Pessoal.NumeroEmpregado 5 9201", "Pessoal.NumeroEmpregado 6 9209"); }
-
-        static string Clicar(Navegador n, string botao, Dictionary<string, string> campos = null)
-        {
-            campos = campos ?? new Dictionary<string, string>();
-            campos[botao + ".x"] = "1";
-            campos[botao + ".y"] = "1";
-            return n.Enviar("", campos);
-        }
 
         static string Link(Navegador n, string link) { return n.Enviar(link, null, null, true); }
 
@@ -84,8 +75,8 @@ namespace Paginas.Tests
         {
             Cartoes();
             FiltroIntervalo();
-            Sql("Delete From PermissoesUtilizadores Where NumeroEmpregado=9203");
-            Sql("Insert Into PermissoesUtilizadores (NumeroEmpregado, Opcao, Executar, Alterar, Inserir, Apagar, Pessoal, NotPessoal) Values (9203, 15, -1, 0, 0, 0, 0, 0)");
+            Navegador.Exec("Delete From PermissoesUtilizadores Where NumeroEmpregado=9203");
+            Navegador.Exec("Insert Into PermissoesUtilizadores (NumeroEmpregado, Opcao, Executar, Alterar, Inserir, Apagar, Pessoal, NotPessoal) Values (9203, 15, -1, 0, 0, 0, 0, 0)");
             Navegador n = Navegador.Entrar(Pagina, 9203);
             Assert.Contains("Aviso: Não tem permissão para eliminar dados.", n.Enviar("grdDados", null, "Delete$0"));
             Assert.Contains("Aviso: Não tem permissão para eliminar dados.", n.Enviar("grdDados", null, "Delete$0"));
@@ -97,20 +88,20 @@ namespace Paginas.Tests
         {
             Cartoes();
             FiltroIntervalo();
-            Sql("Delete From ObjectosImagens Where NumeroEmpregado Between 9201 And 9215");
-            Sql("Insert Into ObjectosImagens (IdObjecto, NumeroEmpregado, Indice, Descricao) Values (929201, 9201, 0, 'Digital 0'), (929215, 9215, 0, 'Digital 0')");
+            Navegador.Exec("Delete From ObjectosImagens Where NumeroEmpregado Between 9201 And 9215");
+            Navegador.Exec("Insert Into ObjectosImagens (IdObjecto, NumeroEmpregado, Indice, Descricao) Values (929201, 9201, 0, 'Digital 0'), (929215, 9215, 0, 'Digital 0')");
             Navegador n = Navegador.Entrar(Pagina);
-            Assert.Contains("Confirma eliminar todos os dados seleccionados?", Clicar(n, "lnkEliminarBloco"));
+            Assert.Contains("Confirma eliminar todos os dados seleccionados?", n.Clicar("lnkEliminarBloco"));
             Link(n, "lnkCancelarEliminacao");
             Assert.Equal("3", Valor("Select Count(*) From ConversaoNumCartaoNumEmp"));
 
-            Clicar(n, "lnkEliminarBloco");
+            n.Clicar("lnkEliminarBloco");
             string pagina = Link(n, "lnkConfirmarEliminacao");
             Assert.Equal("79215", Valor("Select NumeroCartaoPonto From ConversaoNumCartaoNumEmp"));
             Assert.Contains("Não existem registos para o filtro indicado", pagina);
 
-            Assert.Contains("<td>929201</td>", Clicar(n, "btnDigitaisFacesRelogio"));
-            Clicar(n, "lnkEliminarBloco");
+            Assert.Contains("<td>929201</td>", n.Clicar("btnDigitaisFacesRelogio"));
+            n.Clicar("lnkEliminarBloco");
             Assert.DoesNotContain("929201", Link(n, "lnkConfirmarEliminacao"));
             Assert.Equal("929215", Valor("Select IdObjecto From ObjectosImagens Where NumeroEmpregado Between 9201 And 9215"));
         }
@@ -120,9 +111,9 @@ namespace Paginas.Tests
         {
             Cartoes();
             Filtro(9299);
-            Sql("Delete From OpcoesFiltros Where Opcao=15");
+            Navegador.Exec("Delete From OpcoesFiltros Where Opcao=15");
             Navegador n = Navegador.Entrar(Pagina);
-            Assert.Contains("Seleccionar primeiro os dados a eliminar.", Clicar(n, "lnkEliminarBloco"));
+            Assert.Contains("Seleccionar primeiro os dados a eliminar.", n.Clicar("lnkEliminarBloco"));
             Assert.Equal("3", Valor("Select Count(*) From ConversaoNumCartaoNumEmp"));
         }
 
@@ -146,7 +137,7 @@ namespace Paginas.Tests
             Assert.Equal("3", Valor("Select Min(TipoUtilizador) From ConversaoNumCartaoNumEmp Where NumeroEmpregado=9202"));
             Assert.Equal("", Valor("Select TipoUtilizador From ConversaoNumCartaoNumEmp Where NumeroEmpregado=9215"));
 
-            Sql("Update ConversaoNumCartaoNumEmp Set SincronizarDados=0");
+            Navegador.Exec("Update ConversaoNumCartaoNumEmp Set SincronizarDados=0");
             AlterarDePara(n, "SincronizarDados", "0", "-1");
             Assert.Equal("2", Valor("Select Count(*) From ConversaoNumCartaoNumEmp Where SincronizarDados=-1 And NumeroEmpregado In (9201, 9202)"));
             Assert.Equal("0", Valor("Select SincronizarDados From ConversaoNumCartaoNumEmp Where NumeroEmpregado=9215"));
@@ -164,7 +155,7 @@ namespace Paginas.Tests
 
         static string LerRelogio(Navegador n, string relogio)
         {
-            Clicar(n, "btnRelogioLer", new Dictionary<string, string> { { "cboRelogios", relogio } });
+            n.Clicar("btnRelogioLer", "cboRelogios", relogio);
             return Link(n, "lnkConfirmarLerRelogio");
         }
 
@@ -173,16 +164,16 @@ namespace Paginas.Tests
         {
             Cartoes();
             Filtro(9203, "Pessoal.NumeroEmpregado 1 ?");
-            Sql("Delete From ObjectosImagens Where NumeroEmpregado In (1, 2, 3) And (Descricao Like 'Digital%' Or Descricao='Face')");
+            Navegador.Exec("Delete From ObjectosImagens Where NumeroEmpregado In (1, 2, 3) And (Descricao Like 'Digital%' Or Descricao='Face')");
             Navegador n = Navegador.Entrar(Pagina);
-            Assert.Contains("Confirma ler dados de todos os utilizadores, do relógio nº (1)?", Clicar(n, "btnRelogioLer", new Dictionary<string, string> { { "cboRelogios", "1" } }));
+            Assert.Contains("Confirma ler dados de todos os utilizadores, do relógio nº (1)?", n.Clicar("btnRelogioLer", "cboRelogios", "1"));
             string pagina = Link(n, "lnkConfirmarLerRelogio");
             Assert.Contains("Dados de (3) de utilizadores lidos.", pagina);
             Assert.Matches("<td>1001</td><td>1</td><td>Administrador</td><td>3</td><td>-1</td>", pagina);
             Assert.Matches("<td>1003</td><td>3</td><td>[^<]*</td><td>0</td><td>0</td>", pagina);
             Assert.Equal("0", Valor("Select Count(*) From sisEventos Where TipoEvento=20 And NumeroEmpregado=1"));
 
-            Clicar(n, "btnDigitaisFacesRelogio");
+            n.Clicar("btnDigitaisFacesRelogio");
             Assert.Contains("Dados de (3) de utilizadores lidos.", LerRelogio(n, "1"));
             Assert.Equal("Digital 0;Digital 6;Face", Valor("Select string_agg(Descricao, ';' Order By Indice) From ObjectosImagens Where NumeroEmpregado=1 And (Descricao Like 'Digital%' Or Descricao='Face')"));
             Assert.Equal("RkFDRTAxAAAB", Valor("Select convert_from(ObjectoStream, 'SQL_ASCII') From ObjectosImagens Where NumeroEmpregado=1 And Indice=50"));
@@ -194,16 +185,16 @@ namespace Paginas.Tests
         {
             Cartoes();
             Filtro(9203, "Pessoal.NumeroEmpregado 1 ?");
-            Sql("Delete From sisConfiguracaoRelogios Where TipoRelogio In (8, 9)");
-            Sql("Insert Into sisConfiguracaoRelogios (Relogio, TipoRelogio, EnderecoIP, Descricao) Values (9, 9, '10.9.9.9', 'Sem rede'), (8, 8, '127.0.0.1', 'Retirado')");
+            Navegador.Exec("Delete From sisConfiguracaoRelogios Where TipoRelogio In (8, 9)");
+            Navegador.Exec("Insert Into sisConfiguracaoRelogios (Relogio, TipoRelogio, EnderecoIP, Descricao) Values (9, 9, '10.9.9.9', 'Sem rede'), (8, 8, '127.0.0.1', 'Retirado')");
             Navegador n = Navegador.Entrar(Pagina);
             Assert.Contains("Sem ligação ao relógio nº (9) em 10.9.9.9.", LerRelogio(n, "9"));
             Link(n, "lnkCancelarLerRelogio");
-            Sql("Delete From sisConfiguracaoRelogios Where TipoRelogio=8");
+            Navegador.Exec("Delete From sisConfiguracaoRelogios Where TipoRelogio=8");
             Assert.Contains("Relógio nº (8) não existe.", LerRelogio(n, "8"));
             Assert.Equal("2", Valor("Select Status From sisEventos Where TipoEvento=20 And NumeroEmpregado=1"));
             Assert.Equal("3", Valor("Select Count(*) From ConversaoNumCartaoNumEmp"));
-            Sql("Delete From sisConfiguracaoRelogios Where TipoRelogio=9");
+            Navegador.Exec("Delete From sisConfiguracaoRelogios Where TipoRelogio=9");
         }
 
         [Fact]
@@ -213,9 +204,9 @@ namespace Paginas.Tests
             Filtro(9204, "Pessoal.NumeroEmpregado 5 1", "Pessoal.NumeroEmpregado 6 9999", "Pessoal.Nome 7 Pessoa", "Pessoal.NumeroEmpregado 5 ?");
             Navegador n = Navegador.Entrar(Pagina);
             Assert.Matches("name=\"btnEditPesquisaCampo4\"[^>]*alt=\"Editar\"", n.Pagina);
-            Assert.Matches("name=\"btnEditPesquisaCampo4\"[^>]*alt=\"Editar\"", Clicar(n, "btnEditPesquisaCampo4"));
+            Assert.Matches("name=\"btnEditPesquisaCampo4\"[^>]*alt=\"Editar\"", n.Clicar("btnEditPesquisaCampo4"));
             Assert.Equal("-2", Valor("Select PesquisarCampo From OpcoesFiltrosLinhasValores Where Filtro=9204 And Contador=4 And NumeroEmpregado=1"));
-            Assert.Matches("name=\"btnEditPesquisaCampo4\"[^>]*alt=\"Pesquisar\"", Clicar(n, "btnEditPesquisaCampo4"));
+            Assert.Matches("name=\"btnEditPesquisaCampo4\"[^>]*alt=\"Pesquisar\"", n.Clicar("btnEditPesquisaCampo4"));
             Assert.Equal("-1", Valor("Select PesquisarCampo From OpcoesFiltrosLinhasValores Where Filtro=9204 And Contador=4 And NumeroEmpregado=1"));
         }
 
@@ -224,7 +215,7 @@ namespace Paginas.Tests
         {
             Cartoes();
             FiltroIntervalo();
-            Sql("Update OpcoesCampos Set Ocultar=0 Where Opcao=15");
+            Navegador.Exec("Update OpcoesCampos Set Ocultar=0 Where Opcao=15");
             Navegador n = Navegador.Entrar(Pagina);
             Assert.Contains("<th scope=\"col\">Nome</th>", n.Pagina);
             string caixa = Regex.Match(n.Pagina, "name=\"([^\"]*chkVisualizar)\"[^>]*checked[^>]*/></td><td>Nome</td><td>Pessoal.Nome</td>").Groups[1].Value;

@@ -11,30 +11,29 @@ namespace Paginas.Tests
     {
         const string Pagina = "pontopessoal.aspx";
 
-        static long Sql(string sql) { return LigacaoFastOLEDB.FastExecNonQuery(sql); }
         static string Valor(string sql) { return LigacaoFastOLEDB.FastExecScalar(sql) + ""; }
 
         static void Empregado(int numero, string nome)
         {
-            Sql("Delete From Ponto Where NumeroEmpregado=" + numero);
-            Sql("Delete From Pessoal Where NumeroEmpregado=" + numero);
-            Sql("Insert Into Pessoal (NumeroEmpregado, Nome, CentroCusto) Values (" + numero + ", '" + nome + "', '1')");
+            Navegador.Exec("Delete From Ponto Where NumeroEmpregado=" + numero);
+            Navegador.Exec("Delete From Pessoal Where NumeroEmpregado=" + numero);
+            Navegador.Exec("Insert Into Pessoal (NumeroEmpregado, Nome, CentroCusto) Values (" + numero + ", '" + nome + "', '1')");
         }
 
         static void Registo(int numero, string dia, string hora, int ordem)
         {
-            Sql("Insert Into Ponto (NumeroEmpregado, Data, DataHoraHorario, OrdemEntradaDia, Anulado, Manual) Values (" + numero + ", '" + dia + "', '" + dia + " " + hora + "', " + ordem + ", 0, 0)");
+            Navegador.Exec("Insert Into Ponto (NumeroEmpregado, Data, DataHoraHorario, OrdemEntradaDia, Anulado, Manual) Values (" + numero + ", '" + dia + "', '" + dia + " " + hora + "', " + ordem + ", 0, 0)");
         }
 
         /// <summary>A saved filter of the page's option (11): Data &gt;= ? And Data &lt;= ?.</summary>
         static int FiltroPeriodo()
         {
-            Sql("Delete From OpcoesFiltros Where Filtro=9301");
-            Sql("Delete From OpcoesFiltrosLinhas Where Filtro=9301");
-            Sql("Insert Into OpcoesFiltros (Filtro, Descricao, Opcao, Web) Values (9301, 'Período', 11, -1)");
+            Navegador.Exec("Delete From OpcoesFiltros Where Filtro=9301");
+            Navegador.Exec("Delete From OpcoesFiltrosLinhas Where Filtro=9301");
+            Navegador.Exec("Insert Into OpcoesFiltros (Filtro, Descricao, Opcao, Web) Values (9301, 'Período', 11, -1)");
             if (Valor("Select Count(*) From OpcoesCampos Where Opcao=11 And Campo='Data'") == "0")
-                Sql("Insert Into OpcoesCampos (Opcao, Campo, Descricao, Tipo) Values (11, 'Data', 'Data', 2)");
-            Sql("Insert Into OpcoesFiltrosLinhas (Filtro, Contador, Opcao, Campo, Condicao, Valor, Conjuncao) Values (9301, 1, 11, 'Data', 5, '?', 1), (9301, 2, 11, 'Data', 6, '?', 1)");
+                Navegador.Exec("Insert Into OpcoesCampos (Opcao, Campo, Descricao, Tipo) Values (11, 'Data', 'Data', 2)");
+            Navegador.Exec("Insert Into OpcoesFiltrosLinhas (Filtro, Contador, Opcao, Campo, Condicao, Valor, Conjuncao) Values (9301, 1, 11, 'Data', 5, '?', 1), (9301, 2, 11, 'Data', 6, '?', 1)");
             return 9301;
         }
 
@@ -43,16 +42,8 @@ namespace Paginas.Tests
         {
             Navegador n = Navegador.Entrar(Pagina);
             n.Enviar("txtFiltro", new Dictionary<string, string> { { "txtFiltro", FiltroPeriodo().ToString() } }, null, true);
-            Clicar(n, "Pesquisar", new Dictionary<string, string> { { "txtFiltroData1", de }, { "txtFiltroData2", ate } });
+            n.Clicar("Pesquisar", "txtFiltroData1", de, "txtFiltroData2", ate);
             return n;
-        }
-
-        static string Clicar(Navegador n, string botao, Dictionary<string, string> campos = null)
-        {
-            campos = campos ?? new Dictionary<string, string>();
-            campos[botao + ".x"] = "1";
-            campos[botao + ".y"] = "1";
-            return n.Enviar("", campos);
         }
 
         static string Campo(Navegador n, string id)
@@ -88,17 +79,17 @@ namespace Paginas.Tests
             Dia(n, 93021, "06-05-2030");
             Assert.Equal("16:00", Campo(n, "txtHoraDia9"));
 
-            Clicar(n, "btnAlterarRegistoDia9", new Dictionary<string, string> { { "txtHoraDia9", "1630" } });
+            n.Clicar("btnAlterarRegistoDia9", "txtHoraDia9", "1630");
             Assert.Equal("16:30", Campo(n, "txtHoraDia9"));
             Assert.Equal("9", Valor("Select Count(*) From Ponto Where NumeroEmpregado=93021"));
             Assert.Equal("-1", Valor("Select Manual From Ponto Where NumeroEmpregado=93021 And OrdemEntradaDia=9"));
 
             // A time that is not one is refused and nothing changes.
-            string pagina = Clicar(n, "btnAlterarRegistoDia9", new Dictionary<string, string> { { "txtHoraDia9", "25:70" } });
+            string pagina = n.Clicar("btnAlterarRegistoDia9", "txtHoraDia9", "25:70");
             Assert.Contains("Hora inválida.", pagina);
             Assert.Equal("16:30", Campo(n, "txtHoraDia9"));
 
-            Clicar(n, "btnEliminarDiaTodosRegistos");
+            n.Clicar("btnEliminarDiaTodosRegistos");
             Assert.Equal("0", Valor("Select Count(*) From Ponto Where NumeroEmpregado=93021"));
             Assert.Equal("", Campo(n, "txtHoraDia1"));
         }
@@ -111,7 +102,7 @@ namespace Paginas.Tests
             Registo(93022, "2030-05-07", "17:00", 2);
             Navegador n = Navegador.Entrar(Pagina);
             Dia(n, 93022, "07-05-2030");
-            Clicar(n, "btnAlterarRegistoDia9", new Dictionary<string, string> { { "txtHoraDia9", "12:00" } });
+            n.Clicar("btnAlterarRegistoDia9", "txtHoraDia9", "12:00");
             Assert.Equal("12:00", Campo(n, "txtHoraDia2"));
             Assert.Equal("17:00", Campo(n, "txtHoraDia3"));
             Assert.Equal("", Campo(n, "txtHoraDia9"));
@@ -123,11 +114,11 @@ namespace Paginas.Tests
             Empregado(93031, "Impressao Um");
             Registo(93031, "2030-06-03", "08:00", 1);
             // The page adds the reports again, with none chosen (another test may have chosen one).
-            Sql("Delete From FixaRelatorios Where Modulo='CronosWeb' And Opcao=11");
+            Navegador.Exec("Delete From FixaRelatorios Where Modulo='CronosWeb' And Opcao=11");
             Navegador n = Listar("01-06-2030", "30-06-2030");
 
             // The default report: the general report shows the title and rows of the listing.
-            Clicar(n, "btnImprimir");
+            n.Clicar("btnImprimir");
             Assert.EndsWith("relatorios/rptPonto.aspx?Filtro=9301", n.Url);
             Assert.Contains("Registos de ponto", n.Pagina);
             Assert.Contains("Impressao Um", n.Pagina);
@@ -136,12 +127,12 @@ namespace Paginas.Tests
             n.Enviar("cboTipoMapa", new Dictionary<string, string> { { "cboTipoMapa", "3" } }, null, true);
             Assert.Equal("0", Valor("Select NumOrdem From FixaRelatorios Where Modulo='CronosWeb' And Opcao=11 And Numero=3"));
             Assert.Equal("4", Valor("Select NumOrdem From FixaRelatorios Where Modulo='CronosWeb' And Opcao=11 And Numero=4"));
-            Clicar(n, "btnImprimir");
+            n.Clicar("btnImprimir");
             Assert.EndsWith("relatorios/rptPontoEmpPagina.aspx?Filtro=9301", n.Url);
 
             n = Listar("01-06-2030", "30-06-2030");
             n.Enviar("cboTipoMapa", new Dictionary<string, string> { { "cboTipoMapa", "4" } }, null, true);
-            Clicar(n, "btnImprimir");
+            n.Clicar("btnImprimir");
             Assert.EndsWith("relatorios/rptPontoResumoMensalEmpPagina.aspx?Filtro=9301", n.Url);
             Assert.Equal("4", Valor("Select Count(*) From FixaRelatorios Where Modulo='CronosWeb' And Opcao=11"));
         }
@@ -149,37 +140,37 @@ namespace Paginas.Tests
         [Fact]
         public void RecusaImprimirMaisDeTrezentosEmpregados()
         {
-            Sql("Delete From Ponto Where NumeroEmpregado Between 93101 And 93401");
-            Sql("Delete From Pessoal Where NumeroEmpregado Between 93101 And 93401");
-            Sql("Insert Into Pessoal (NumeroEmpregado, Nome) Select n, 'Massa ' || n From generate_series(93101, 93401) As n");
-            Sql("Insert Into Ponto (NumeroEmpregado, Data, DataHoraHorario, OrdemEntradaDia, Anulado) Select n, '2030-07-01', '2030-07-01 08:00', 1, 0 From generate_series(93101, 93401) As n");
+            Navegador.Exec("Delete From Ponto Where NumeroEmpregado Between 93101 And 93401");
+            Navegador.Exec("Delete From Pessoal Where NumeroEmpregado Between 93101 And 93401");
+            Navegador.Exec("Insert Into Pessoal (NumeroEmpregado, Nome) Select n, 'Massa ' || n From generate_series(93101, 93401) As n");
+            Navegador.Exec("Insert Into Ponto (NumeroEmpregado, Data, DataHoraHorario, OrdemEntradaDia, Anulado) Select n, '2030-07-01', '2030-07-01 08:00', 1, 0 From generate_series(93101, 93401) As n");
             try
             {
                 Navegador n = Listar("01-07-2030", "01-07-2030");
                 n.Enviar("cboTipoMapa", new Dictionary<string, string> { { "cboTipoMapa", "3" } }, null, true);
-                string pagina = Clicar(n, "btnImprimir");
+                string pagina = n.Clicar("btnImprimir");
                 Assert.Contains("Seleccionar até 300 empregados p/ imprimir.", pagina);
                 Assert.EndsWith(Pagina, n.Url);
             }
             finally
             {
-                Sql("Delete From Ponto Where NumeroEmpregado Between 93101 And 93401");
-                Sql("Delete From Pessoal Where NumeroEmpregado Between 93101 And 93401");
+                Navegador.Exec("Delete From Ponto Where NumeroEmpregado Between 93101 And 93401");
+                Navegador.Exec("Delete From Pessoal Where NumeroEmpregado Between 93101 And 93401");
             }
         }
 
         [Fact]
         public void MostraAsTabelasAuxiliaresEOsRelogios()
         {
-            Sql("Delete From JustificacaoExtras Where JustificacaoExtra In (-931, -932)");
-            Sql("Insert Into JustificacaoExtras (JustificacaoExtra, Descricao, TipoHora, Activa) Values (-931, 'Activa 931', 0, -1), (-932, 'Inactiva 932', 0, 0)");
-            Sql("Delete From Objectos Where IdObjecto=9341");
-            Sql("Insert Into Objectos (IdObjecto, TipoObjecto, Numero, Descricao) Values (9341, 57, 4, 'Porta.Sul')");
+            Navegador.Exec("Delete From JustificacaoExtras Where JustificacaoExtra In (-931, -932)");
+            Navegador.Exec("Insert Into JustificacaoExtras (JustificacaoExtra, Descricao, TipoHora, Activa) Values (-931, 'Activa 931', 0, -1), (-932, 'Inactiva 932', 0, 0)");
+            Navegador.Exec("Delete From Objectos Where IdObjecto=9341");
+            Navegador.Exec("Insert Into Objectos (IdObjecto, TipoObjecto, Numero, Descricao) Values (9341, 57, 4, 'Porta.Sul')");
             // The clocks list adds these columns itself when they are missing.
-            Sql("Alter Table Objectos Drop Column If Exists Localizacao, Drop Column If Exists Activo");
+            Navegador.Exec("Alter Table Objectos Drop Column If Exists Localizacao, Drop Column If Exists Activo");
 
             Navegador n = Navegador.Entrar(Pagina);
-            string pagina = Clicar(n, "btnTabelasAuxiliares");
+            string pagina = n.Clicar("btnTabelasAuxiliares");
             Assert.Matches("checked=\"checked\"[^<]*</span></td><td>[ -]*931 - Activa 931", pagina);
             Assert.DoesNotMatch("checked=\"checked\"[^<]*</span></td><td>[ -]*932 - Inactiva", pagina);
             Assert.Contains("932 - Inactiva 932", pagina);

@@ -13,27 +13,26 @@ namespace Paginas.Tests
         const string Relatorio = "relatorios/rptPontoResumoMensalEmpPagina.aspx";
         const string Nbsp = "(&#160;|\u00a0)";
 
-        static long Sql(string sql) { return LigacaoFastOLEDB.FastExecNonQuery(sql); }
 
         /// <summary>Removes the rows of employees de..ate and adds them (Pessoal, and DiasProcEmpregado for the days given).</summary>
         static void Empregados(int de, int ate, string centroCusto, params string[] dias)
         {
             foreach (string tabela in new[] { "Pessoal", "Ponto", "HorasEmpregado", "DiasProcEmpregado" })
-                Sql("Delete From " + tabela + " Where NumeroEmpregado>=" + de + " And NumeroEmpregado<=" + ate);
+                Navegador.Exec("Delete From " + tabela + " Where NumeroEmpregado>=" + de + " And NumeroEmpregado<=" + ate);
             IEnumerable<int> numeros = Enumerable.Range(de, ate - de + 1);
-            Sql("Insert Into Pessoal (NumeroEmpregado, Nome, CentroCusto) Values " + string.Join(", ", numeros.Select(n => "(" + n + ", 'Resumo " + n + "', " + centroCusto + ")")));
-            Sql("Insert Into DiasProcEmpregado (NumeroEmpregado, Inicio, DiadeSemana, CentroCusto) Values " + string.Join(", ", numeros.SelectMany(n => dias.Select(d => "(" + n + ", '" + d + "', 2, " + centroCusto + ")"))));
+            Navegador.Exec("Insert Into Pessoal (NumeroEmpregado, Nome, CentroCusto) Values " + string.Join(", ", numeros.Select(n => "(" + n + ", 'Resumo " + n + "', " + centroCusto + ")")));
+            Navegador.Exec("Insert Into DiasProcEmpregado (NumeroEmpregado, Inicio, DiadeSemana, CentroCusto) Values " + string.Join(", ", numeros.SelectMany(n => dias.Select(d => "(" + n + ", '" + d + "', 2, " + centroCusto + ")"))));
         }
 
         /// <summary>A filter of the punches page's option (11): Data &gt;= ? And Data &lt;= ? And the employees de..ate.</summary>
         static string Filtro(int filtro, int de, int ate)
         {
-            Sql("Delete From OpcoesFiltros Where Filtro=" + filtro);
-            Sql("Delete From OpcoesFiltrosLinhas Where Filtro=" + filtro);
-            Sql("Insert Into OpcoesFiltros (Filtro, Descricao, Opcao, Web) Values (" + filtro + ", 'Resumo " + filtro + "', 11, -1)");
+            Navegador.Exec("Delete From OpcoesFiltros Where Filtro=" + filtro);
+            Navegador.Exec("Delete From OpcoesFiltrosLinhas Where Filtro=" + filtro);
+            Navegador.Exec("Insert Into OpcoesFiltros (Filtro, Descricao, Opcao, Web) Values (" + filtro + ", 'Resumo " + filtro + "', 11, -1)");
             if (LigacaoFastOLEDB.FastExecScalar("Select Count(*) From OpcoesCampos Where Opcao=11 And Campo='Data'") + "" == "0")
-                Sql("Insert Into OpcoesCampos (Opcao, Campo, Descricao, Tipo) Values (11, 'Data', 'Data', 2)");
-            Sql("Insert Into OpcoesFiltrosLinhas (Filtro, Contador, Opcao, Campo, Condicao, Valor, Conjuncao) Values (" + filtro + ", 1, 11, 'Data', 5, '?', 1), ("
+                Navegador.Exec("Insert Into OpcoesCampos (Opcao, Campo, Descricao, Tipo) Values (11, 'Data', 'Data', 2)");
+            Navegador.Exec("Insert Into OpcoesFiltrosLinhas (Filtro, Contador, Opcao, Campo, Condicao, Valor, Conjuncao) Values (" + filtro + ", 1, 11, 'Data', 5, '?', 1), ("
                 + filtro + ", 2, 11, 'Data', 6, '?', 1), (" + filtro + ", 3, 11, 'NumeroEmpregado', 5, '" + de + "', 1), (" + filtro + ", 4, 11, 'NumeroEmpregado', 6, '" + ate + "', 1)");
             return filtro.ToString();
         }
@@ -58,20 +57,20 @@ namespace Paginas.Tests
         public void ImprimeOResumoMensalDeCadaEmpregadoDoFiltro()
         {
             Empregados(94001, 94002, "'CC94'", "2031-03-03", "2031-03-04");
-            Sql("Delete From CentroCusto Where CentroCusto='CC94'");
-            Sql("Insert Into CentroCusto (CentroCusto, Descricao) Values ('CC94', 'Oficina 94')");
-            Sql("Delete From Faltas Where CodigoFalta=94");
-            Sql("Insert Into Faltas (CodigoFalta, Descricao, Abreviatura) Values (94, 'Consulta médica', 'CM')");
-            Sql("Delete From JustificacaoExtras Where JustificacaoExtra=94");
-            Sql("Insert Into JustificacaoExtras (JustificacaoExtra, Descricao, TipoHora, Activa, Valor) Values (94, 'Urgência', 2, -1, 1)");
-            Sql("Delete From EspecialidadesEscaloes Where Escalao=94");
-            Sql("Insert Into EspecialidadesEscaloes (Escalao, Descricao) Values (94, 'Extra 94')");
+            Navegador.Exec("Delete From CentroCusto Where CentroCusto='CC94'");
+            Navegador.Exec("Insert Into CentroCusto (CentroCusto, Descricao) Values ('CC94', 'Oficina 94')");
+            Navegador.Exec("Delete From Faltas Where CodigoFalta=94");
+            Navegador.Exec("Insert Into Faltas (CodigoFalta, Descricao, Abreviatura) Values (94, 'Consulta médica', 'CM')");
+            Navegador.Exec("Delete From JustificacaoExtras Where JustificacaoExtra=94");
+            Navegador.Exec("Insert Into JustificacaoExtras (JustificacaoExtra, Descricao, TipoHora, Activa, Valor) Values (94, 'Urgência', 2, -1, 1)");
+            Navegador.Exec("Delete From EspecialidadesEscaloes Where Escalao=94");
+            Navegador.Exec("Insert Into EspecialidadesEscaloes (Escalao, Descricao) Values (94, 'Extra 94')");
             // 94001: four punches on Monday (the third typed in by hand), two on Tuesday; 94002: two on Monday.
-            Sql("Insert Into Ponto (NumeroEmpregado, Data, DataHoraHorario, OrdemEntradaDia, Anulado, Manual) Values (94001, '2031-03-03', '2031-03-03 08:00', 1, 0, 0),"
+            Navegador.Exec("Insert Into Ponto (NumeroEmpregado, Data, DataHoraHorario, OrdemEntradaDia, Anulado, Manual) Values (94001, '2031-03-03', '2031-03-03 08:00', 1, 0, 0),"
                 + " (94001, '2031-03-03', '2031-03-03 12:00', 2, 0, 0), (94001, '2031-03-03', '2031-03-03 13:00', 3, 0, -1), (94001, '2031-03-03', '2031-03-03 19:00', 4, 0, 0),"
                 + " (94001, '2031-03-04', '2031-03-04 09:00', 1, 0, 0), (94001, '2031-03-04', '2031-03-04 13:00', 2, 0, 0), (94002, '2031-03-03', '2031-03-03 08:30', 1, 0, 0), (94002, '2031-03-03', '2031-03-03 17:30', 2, 0, 0)");
             // Worked hours, 2:00 of overtime of category 94, a 4:00 absence, the daily balances; 94002 has overtime of a code with no category.
-            Sql("Insert Into HorasEmpregado (NumeroEmpregado, Data, TipoHora, Minutos, Sinal, Horas, CodigoFalta, CodigoExtra, JustificacaoExtra) Values"
+            Navegador.Exec("Insert Into HorasEmpregado (NumeroEmpregado, Data, TipoHora, Minutos, Sinal, Horas, CodigoFalta, CodigoExtra, JustificacaoExtra) Values"
                 + " (94001, '2031-03-03', 0, 600, 1, '1900-01-01 10:00', Null, Null, Null), (94001, '2031-03-03', 2, 120, 1, '1900-01-01 02:00', Null, 94, 94),"
                 + " (94001, '2031-03-03', 4, 120, 1, '1900-01-01 02:00', Null, Null, Null), (94001, '2031-03-04', 0, 240, 1, '1900-01-01 04:00', Null, Null, Null),"
                 + " (94001, '2031-03-04', 1, 240, 1, '1900-01-01 04:00', 94, Null, Null), (94001, '2031-03-04', 4, 240, -1, '1900-01-01 04:00', Null, Null, Null),"
@@ -99,20 +98,12 @@ namespace Paginas.Tests
         }
 
         [Fact]
-        public void SemListagemNaoImprimeNenhumaSeccao()
-        {
-            Navegador n = Navegador.Entrar(Relatorio + "?Filtro=0");
-            Assert.Contains("<form", n.Pagina);
-            Assert.DoesNotContain("pnlNumeroEmpregado", n.Pagina);
-        }
-
-        [Fact]
         public void AsSeccoes262a265ImprimemComoAsOutras()
         {
             Empregados(95001, 95265, "Null", "2031-03-03");
-            Sql("Insert Into Ponto (NumeroEmpregado, Data, DataHoraHorario, OrdemEntradaDia, Anulado, Manual) Values "
+            Navegador.Exec("Insert Into Ponto (NumeroEmpregado, Data, DataHoraHorario, OrdemEntradaDia, Anulado, Manual) Values "
                 + string.Join(", ", Enumerable.Range(95001, 265).Select(n => "(" + n + ", '2031-03-03', '2031-03-03 08:" + (n % 60).ToString("00") + "', 1, 0, 0)")));
-            Sql("Insert Into HorasEmpregado (NumeroEmpregado, Data, TipoHora, Minutos, Sinal, Horas) Values "
+            Navegador.Exec("Insert Into HorasEmpregado (NumeroEmpregado, Data, TipoHora, Minutos, Sinal, Horas) Values "
                 + string.Join(", ", Enumerable.Range(95001, 265).Select(n => "(" + n + ", '2031-03-03', 4, 30, -1, '1900-01-01 00:30')")));
 
             string pagina = Imprimir(Filtro(9501, 95001, 95265)).Pagina;

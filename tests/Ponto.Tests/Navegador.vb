@@ -1,6 +1,7 @@
 Imports System.Collections.Generic
 Imports System.IO
 Imports System.Net
+Imports System.Reflection
 Imports System.Text
 Imports System.Text.RegularExpressions
 
@@ -24,6 +25,22 @@ Public Class Navegador
         N.Enviar("btnEntrar", New Dictionary(Of String, String) From {{"txtNumeroEmpregado", CStr(NumeroEmpregado)}})
         Return N
     End Function
+
+    ''' <summary>Runs each statement on the test database.</summary>
+    Public Shared Sub Exec(ByVal ParamArray Sqls() As String)
+        For Each Sql As String In Sqls
+            LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(Sql)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' A page or a request context starts Mono's HttpRuntime, which turns ConfigurationManager to the
+    ''' configuration of a web application (there is none here): this puts back the test assembly's.
+    ''' </summary>
+    Public Shared Sub ConfiguracaoDoTeste()
+        Dim Sistema As FieldInfo = GetType(System.Configuration.ConfigurationManager).GetField("configSystem", BindingFlags.NonPublic Or BindingFlags.Static)
+        Sistema.SetValue(Nothing, Activator.CreateInstance(Sistema.FieldType.Assembly.GetType("System.Configuration.ClientConfigurationSystem"), True))
+    End Sub
 
     Public Function Abrir(ByVal Caminho As String) As String
         Return Pedir(New Uri(New Uri(Base), Caminho), Nothing)
@@ -55,6 +72,18 @@ Public Class Navegador
         Dim Accao As Match = Regex.Match(Pagina, "<form[^>]*action=""([^""]*)""", RegexOptions.IgnoreCase)
         Dim Destino As New Uri(New Uri(Url), WebUtility.HtmlDecode(Accao.Groups(1).Value))
         Return Pedir(Destino, Corpo.ToString())
+    End Function
+
+    ''' <summary>Clicks an image button (its ID, or its full name in a grid) after typing the fields given as name, value pairs.</summary>
+    Public Function Clicar(ByVal Botao As String, ByVal ParamArray Campos() As String) As String
+        Dim Valores As New Dictionary(Of String, String)
+        For i As Integer = 0 To Campos.Length - 2 Step 2
+            Valores(Campos(i)) = Campos(i + 1)
+        Next
+        Dim Nome As String = NomeDoCampo(Botao)
+        Valores(Nome & ".x") = "1"
+        Valores(Nome & ".y") = "1"
+        Return Enviar("", Valores)
     End Function
 
     ''' <summary>The full name of a control of the form whose name ends with the ID given ($ separated).</summary>

@@ -9,12 +9,6 @@ Public Class RefeicoesTests
 
     Private Const Pagina As String = "Refeicoes.aspx"
 
-    Private Shared Sub Exec(ByVal ParamArray Sqls() As String)
-        For Each Sql As String In Sqls
-            LigacaoFastOLEDB.FastExecNonQuery(Sql)
-        Next
-    End Sub
-
     Private Shared Function Ler(ByVal Sql As String) As String
         Return LigacaoFastOLEDB.FastExecScalar(Sql) & ""
     End Function
@@ -24,7 +18,7 @@ Public Class RefeicoesTests
     ''' 7001 Bolo (of Ceia sete) and 7002 Fruta (of no type); no bookings, filters or grid options of theirs.
     ''' </summary>
     Private Shared Sub Dados()
-        Exec("Delete From Pessoal Where NumeroEmpregado Between 7001 And 7099", "Delete From PermissoesUtilizadores Where NumeroEmpregado Between 7001 And 7099",
+        Navegador.Exec("Delete From Pessoal Where NumeroEmpregado Between 7001 And 7099", "Delete From PermissoesUtilizadores Where NumeroEmpregado Between 7001 And 7099",
              "Delete From RefeicoesUtente Where NumeroEmpregado Between 7001 And 7099", "Delete From FixaTipoRefeicao Where TipoRefeicao Between 7001 And 7099",
              "Delete From Refeicoes Where Refeicao Between 7001 And 7099", "Delete From FixaTipoEmpregados Where TipoEmpregado Between 7001 And 7099",
              "Delete From OpcoesFiltrosLinhasValores Where NumeroEmpregado Between 7001 And 7099 Or Filtro Between 7001 And 7099",
@@ -38,32 +32,24 @@ Public Class RefeicoesTests
     ''' <summary>The rights of an employee on the page (option 40) and its lookup tables (63); exports (100, 102) with Executar.</summary>
     Private Shared Sub Direitos(ByVal Empregado As Integer, ByVal Alterar As Integer, ByVal Apagar As Integer, ByVal Pessoal As Integer)
         For Each Opcao As Integer In {40, 63, 100, 102}
-            Exec("Insert Into PermissoesUtilizadores(NumeroEmpregado, Opcao, Executar, Alterar, Inserir, Apagar, Pessoal, NotPessoal) Values(" &
+            Navegador.Exec("Insert Into PermissoesUtilizadores(NumeroEmpregado, Opcao, Executar, Alterar, Inserir, Apagar, Pessoal, NotPessoal) Values(" &
                  Empregado & ", " & Opcao & ", -1, " & Alterar & ", -1, " & Apagar & ", " & Pessoal & ", 0)")
         Next
     End Sub
 
     ''' <summary>A booking of today (Efectuada 0) of the employee, of meal 7001 of type 7002.</summary>
     Private Shared Sub Marcacao(ByVal Empregado As Integer, ByVal Segundos As Integer)
-        Exec("Insert Into RefeicoesUtente(NumeroEmpregado, TipoRefeicao, Refeicao, Data, DataHora, Efectuada, Anulada) Values(" & Empregado & ", 7002, 7001, '" &
+        Navegador.Exec("Insert Into RefeicoesUtente(NumeroEmpregado, TipoRefeicao, Refeicao, Data, DataHora, Efectuada, Anulada) Values(" & Empregado & ", 7002, 7001, '" &
              Format(Today, "yyyy-MM-dd") & "', '" & Format(Today.AddSeconds(Segundos), "yyyy-MM-dd HH:mm:ss") & "', 0, 0)")
     End Sub
 
     ''' <summary>Filter 7001 of the page (option 301), shared and for the Web, with one line: Campo Condicao Valor.</summary>
     Private Shared Sub Filtro(ByVal Campo As String, ByVal Condicao As Integer, ByVal Valor As String)
-        Exec("Insert Into OpcoesFiltros(Filtro, Descricao, Opcao, Web) Values(7001, 'Filtro 7001', 301, -1)",
+        Navegador.Exec("Insert Into OpcoesFiltros(Filtro, Descricao, Opcao, Web) Values(7001, 'Filtro 7001', 301, -1)",
              "Insert Into OpcoesFiltrosLinhas(Filtro, Contador, Opcao, Campo, Condicao, Valor) Values(7001, 1, 301, '" & Campo & "', " & Condicao & ", '" & Valor & "')")
     End Sub
 
     ' ---- the page as a browser sees it ----
-
-    ''' <summary>Clicks an image button (the browser sends the point clicked).</summary>
-    Private Shared Function Clicar(ByVal N As Navegador, ByVal Botao As String, Optional ByVal Campos As Dictionary(Of String, String) = Nothing) As String
-        Dim Valores As New Dictionary(Of String, String)(If(Campos, New Dictionary(Of String, String)))
-        Valores(Botao & ".x") = "1"
-        Valores(Botao & ".y") = "1"
-        Return N.Enviar("", Valores)
-    End Function
 
     ''' <summary>An AutoPostBack control (check box or list) set to Valor, or a grid command when Valor is Nothing.</summary>
     Private Shared Function Evento(ByVal N As Navegador, ByVal Controlo As String, Optional ByVal Valor As String = Nothing, Optional ByVal Argumento As String = Nothing) As String
@@ -99,14 +85,6 @@ Public Class RefeicoesTests
         Return WebUtility.HtmlDecode(Regex.Match(N.Pagina, "<select name=""" & Lista & """.*?</select>", RegexOptions.Singleline).Value)
     End Function
 
-    Private Shared Function Campos(ByVal ParamArray Pares() As String) As Dictionary(Of String, String)
-        Dim D As New Dictionary(Of String, String)
-        For i As Integer = 0 To Pares.Length - 2 Step 2
-            D(Pares(i)) = Pares(i + 1)
-        Next
-        Return D
-    End Function
-
     ' ---- 1. the list, under a saved filter, paged, scoped ----
 
     <Fact>
@@ -118,7 +96,7 @@ Public Class RefeicoesTests
         Dim N As Navegador = Navegador.Entrar(Pagina, 7001)
         Evento(N, "txtFiltro", "7001")
         Assert.Contains("Número =:", WebUtility.HtmlDecode(N.Pagina))
-        Clicar(N, "Pesquisar", Campos("txtFiltroValor1", "7001"))
+        N.Clicar("Pesquisar", "txtFiltroValor1", "7001")
         Assert.Contains("<td>Utente Sete</td>", N.Pagina)
         Assert.DoesNotContain("Outro Utente", N.Pagina)
         Assert.Contains("<td>Marcada</td>", N.Pagina)
@@ -134,7 +112,7 @@ Public Class RefeicoesTests
         Filtro("Nome", 7, "?")
         Dim N As Navegador = Navegador.Entrar(Pagina, 7001)
         Evento(N, "txtFiltro", "7001")
-        Clicar(N, "Pesquisar", Campos("txtFiltroValor1", "sete"))
+        N.Clicar("Pesquisar", "txtFiltroValor1", "sete")
         Assert.Contains("<td>Utente Sete</td>", N.Pagina)
         Assert.DoesNotContain("Outro Utente", N.Pagina)
     End Sub
@@ -142,12 +120,12 @@ Public Class RefeicoesTests
     <Fact>
     Public Sub UtentePessoalSoVeAsSuas()
         Dados()
-        Exec("Insert Into Pessoal(NumeroEmpregado, Nome, CentroCusto) Values(7003, 'Utente Tres', '1')")
+        Navegador.Exec("Insert Into Pessoal(NumeroEmpregado, Nome, CentroCusto) Values(7003, 'Utente Tres', '1')")
         Direitos(7003, 0, 0, -1)
         Marcacao(7001, 1)
         Marcacao(7003, 2)
         ' A filter line joined by Or stays inside the user's scope.
-        Exec("Insert Into OpcoesFiltros(Filtro, Descricao, Opcao, Web) Values(7001, 'Filtro 7001', 301, -1)",
+        Navegador.Exec("Insert Into OpcoesFiltros(Filtro, Descricao, Opcao, Web) Values(7001, 'Filtro 7001', 301, -1)",
              "Insert Into OpcoesFiltrosLinhas(Filtro, Contador, Opcao, Campo, Condicao, Valor, Conjuncao) Values(7001, 1, 301, 'NumeroEmpregado', 1, '7003', 2), (7001, 2, 301, 'NumeroEmpregado', 1, '7001', Null)")
         Dim N As Navegador = Navegador.Entrar(Pagina, 7003)
         Assert.Contains("<td>Utente Tres</td>", N.Pagina)
@@ -173,11 +151,11 @@ Public Class RefeicoesTests
         Dados()
         Marcacao(7001, 1)
         Dim N As Navegador = Navegador.Entrar(Pagina, 7001)
-        Clicar(N, "btnExcel")
+        N.Clicar("btnExcel")
         Assert.Contains("application/vnd.ms-excel", N.Tipo)
         Assert.Contains("<td>Utente Sete</td>", N.Pagina)
         N.Abrir(Pagina)
-        Clicar(N, "btnWord")
+        N.Clicar("btnWord")
         Assert.Contains("application/msword", N.Tipo)
         Assert.Contains("<td>Utente Sete</td>", N.Pagina)
     End Sub
@@ -188,23 +166,23 @@ Public Class RefeicoesTests
     Public Sub MarcaEAnulaRefeicao()
         Dados()
         Dim N As Navegador = Navegador.Entrar(Pagina, 7001)
-        Clicar(N, "btnMarcacaoRefeicoes")
+        N.Clicar("btnMarcacaoRefeicoes")
         Assert.Equal(Format(Today, "dd-MM-yyyy"), Texto(N, "txtData"))
         ' The meal type of the hour: breakfast before 10h, lunch before 15h, then dinner.
         Dim Tipo As Integer = If(Hour(Now) < 10, 1, If(Hour(Now) < 15, 2, 3))
         Assert.Contains("<option selected=""selected"" value=""" & Tipo & """>", Opcoes(N, "cboTipoRefeicao"))
         Dim Seguinte As Date = LordaVex.FuncoesWeb.ProximoDiaUtil(Today, False)
-        Clicar(N, "btnDiaMaisDia1")
+        N.Clicar("btnDiaMaisDia1")
         Assert.Equal(Format(Seguinte, "dd-MM-yyyy"), Texto(N, "txtData"))
-        Clicar(N, "btnDiaMenosDia1")
+        N.Clicar("btnDiaMenosDia1")
         Assert.Equal(Format(LordaVex.FuncoesWeb.ProximoDiaUtil(Seguinte, True), "dd-MM-yyyy"), Texto(N, "txtData"))
         ' The meals follow the meal type chosen.
-        Clicar(N, "btnMarcacaoRefeicoes")
+        N.Clicar("btnMarcacaoRefeicoes")
         Evento(N, "cboTipoRefeicao", "7002")
         Assert.Contains(">Bolo<", Opcoes(N, "cboRefeicao"))
         Assert.Contains(">Fruta<", Opcoes(N, "cboRefeicao"))
         Assert.DoesNotContain(">Carne<", Opcoes(N, "cboRefeicao"))
-        Clicar(N, "btnConfirmarRefeicao", Campos("cboUtenteRefeicao", "7001", "cboRefeicao", "7001"))
+        N.Clicar("btnConfirmarRefeicao", "cboUtenteRefeicao", "7001", "cboRefeicao", "7001")
         Assert.Equal("0", Ler("Select Efectuada From RefeicoesUtente Where NumeroEmpregado=7001 And TipoRefeicao=7002 And Refeicao=7001 And Data='" & Format(Today, "yyyy-MM-dd") & "'"))
         Dim i As Integer = Linha(N, "grdDadosRefeicoesUtente", "Utente Sete")
         Assert.True(i >= 0)
@@ -218,9 +196,9 @@ Public Class RefeicoesTests
     Public Sub MarcacaoSemUtenteNaoGrava()
         Dados()
         Dim N As Navegador = Navegador.Entrar(Pagina, 7001)
-        Clicar(N, "btnMarcacaoRefeicoes")
+        N.Clicar("btnMarcacaoRefeicoes")
         Evento(N, "cboTipoRefeicao", "7002")
-        Clicar(N, "btnConfirmarRefeicao", Campos("cboUtenteRefeicao", "", "cboRefeicao", "7001"))
+        N.Clicar("btnConfirmarRefeicao", "cboUtenteRefeicao", "", "cboRefeicao", "7001")
         Assert.Equal("0", Ler("Select Count(*) From RefeicoesUtente Where Refeicao=7001"))
         Assert.Contains("pnlEditRefeicao", N.Pagina)
     End Sub
@@ -231,11 +209,11 @@ Public Class RefeicoesTests
     Public Sub EfectuaRefeicao()
         Dados()
         Dim N As Navegador = Navegador.Entrar(Pagina, 7001)
-        Clicar(N, "btnEfectuarRefeicoes")
+        N.Clicar("btnEfectuarRefeicoes")
         Assert.Contains(">Ceia sete<", Opcoes(N, "cboTipoRefeicao"))
         Assert.Equal(Format(Today, "dd-MM-yyyy"), Texto(N, "txtData"))
         Evento(N, "cboTipoRefeicao", "7002")
-        Clicar(N, "btnConfirmarRefeicao", Campos("cboUtenteRefeicao", "7001", "cboRefeicao", "7001"))
+        N.Clicar("btnConfirmarRefeicao", "cboUtenteRefeicao", "7001", "cboRefeicao", "7001")
         Assert.Equal("-1", Ler("Select Efectuada From RefeicoesUtente Where NumeroEmpregado=7001 And Refeicao=7001 And Data='" & Format(Today, "yyyy-MM-dd") & "'"))
     End Sub
 
@@ -245,7 +223,7 @@ Public Class RefeicoesTests
     Public Sub TabelasAuxiliares()
         Dados()
         Dim N As Navegador = Navegador.Entrar(Pagina, 7001)
-        Clicar(N, "btnTabelasAuxiliares")
+        N.Clicar("btnTabelasAuxiliares")
         ' Meal types: activate one, then select one and save its description.
         Evento(N, "cboTabela", "FixaTipoRefeicao")
         Dim i As Integer = Linha(N, "grdDadosTabelasAuxiliares", "Merenda")
@@ -255,7 +233,7 @@ Public Class RefeicoesTests
         Evento(N, "grdDadosTabelasAuxiliares", Argumento:="Select$" & Linha(N, "grdDadosTabelasAuxiliares", "Ceia sete"))
         Assert.Equal("7002", Texto(N, "txtTabelaAuxiliarCodigo"))
         Assert.Equal("Ceia sete", Texto(N, "txtTabelaAuxiliarDescricao"))
-        Clicar(N, "btnTabelaAuxiliarAlterarFiltro", Campos("txtTabelaAuxiliarDescricao", "Ceia tardia"))
+        N.Clicar("btnTabelaAuxiliarAlterarFiltro", "txtTabelaAuxiliarDescricao", "Ceia tardia")
         Assert.Equal("Ceia tardia", Ler("Select Descricao From FixaTipoRefeicao Where TipoRefeicao=7002"))
         ' Meals: each shows its type; set one.
         Evento(N, "cboTabela", "Refeicoes")
@@ -272,9 +250,9 @@ Public Class RefeicoesTests
     Public Sub ApagaSoOQueNaoEstaEmUso()
         Dados()
         Marcacao(7001, 1)
-        Exec("Insert Into FixaTipoEmpregados(TipoEmpregado, Descricao) Values(7001, 'Tipo sete')")
+        Navegador.Exec("Insert Into FixaTipoEmpregados(TipoEmpregado, Descricao) Values(7001, 'Tipo sete')")
         Dim N As Navegador = Navegador.Entrar(Pagina, 7001)
-        Clicar(N, "btnTabelasAuxiliares")
+        N.Clicar("btnTabelasAuxiliares")
         Evento(N, "cboTabela", "FixaTipoRefeicao")
         Evento(N, "grdDadosTabelasAuxiliares", Argumento:="Delete$" & Linha(N, "grdDadosTabelasAuxiliares", "Ceia sete"))
         Assert.Equal("Registo associado a Empregados, não pode ser eliminado.", Mensagem(N))
@@ -292,10 +270,10 @@ Public Class RefeicoesTests
     <Fact>
     Public Sub ApagarSemPermissao()
         Dados()
-        Exec("Insert Into Pessoal(NumeroEmpregado, Nome, CentroCusto) Values(7004, 'Utente Quatro', '1')")
+        Navegador.Exec("Insert Into Pessoal(NumeroEmpregado, Nome, CentroCusto) Values(7004, 'Utente Quatro', '1')")
         Direitos(7004, 0, 0, 0)
         Dim N As Navegador = Navegador.Entrar(Pagina, 7004)
-        Clicar(N, "btnTabelasAuxiliares")
+        N.Clicar("btnTabelasAuxiliares")
         Evento(N, "cboTabela", "Refeicoes")
         Evento(N, "grdDadosTabelasAuxiliares", Argumento:="Delete$" & Linha(N, "grdDadosTabelasAuxiliares", "Fruta"))
         Assert.Equal("Aviso: Não tem permissão para eliminar dados.", Mensagem(N))
@@ -308,25 +286,25 @@ Public Class RefeicoesTests
     Public Sub DesenhaFiltro()
         Dados()
         Dim N As Navegador = Navegador.Entrar(Pagina, 7001)
-        Clicar(N, "btnTabelasAuxiliares")
-        Clicar(N, "btnTabelaAuxiliarNovoFiltro", Campos("txtTabelaAuxiliarDescricao", ""))
+        N.Clicar("btnTabelasAuxiliares")
+        N.Clicar("btnTabelaAuxiliarNovoFiltro", "txtTabelaAuxiliarDescricao", "")
         Assert.Equal("É necessário indicar uma descrição.", Mensagem(N))
-        Clicar(N, "btnTabelaAuxiliarNovoFiltro", Campos("txtTabelaAuxiliarDescricao", "Filtro 70 novo"))
+        N.Clicar("btnTabelaAuxiliarNovoFiltro", "txtTabelaAuxiliarDescricao", "Filtro 70 novo")
         Dim Filtro As String = Ler("Select Filtro From OpcoesFiltros Where Descricao='Filtro 70 novo' And Opcao=301")
         Assert.NotEqual("", Filtro)
         Evento(N, "grdDadosOpcoesFiltros", Argumento:="Select$" & Linha(N, "grdDadosOpcoesFiltros", "Filtro 70 novo"))
-        Clicar(N, "btnTabelaAuxiliarAlterarFiltro", Campos("txtTabelaAuxiliarDescricao", "Filtro 70"))
+        N.Clicar("btnTabelaAuxiliarAlterarFiltro", "txtTabelaAuxiliarDescricao", "Filtro 70")
         Assert.Equal("Filtro 70", Ler("Select Descricao From OpcoesFiltros Where Filtro=" & Filtro))
         Dim Onde As String = " From OpcoesFiltrosLinhas Where Filtro=" & Filtro & " Order By Contador"
         ' Lines: two added at the end, a third placed first.
-        Clicar(N, "btnNovoCampo", Campos("cboCamposOpcoesFiltros", "NumeroEmpregado", "cboOperadores", "1", "txtValor", "?", "cboCondicao", "1"))
-        Clicar(N, "btnNovoCampo", Campos("cboCamposOpcoesFiltros", "Nome", "cboOperadores", "7", "txtValor", "?", "cboCondicao", ""))
-        Clicar(N, "btnNovoCampo", Campos("cboCamposOpcoesFiltros", "Data", "cboOperadores", "5", "txtValor", "01-01-2020", "cboCondicao", "1", "txtContador", "1"))
+        N.Clicar("btnNovoCampo", "cboCamposOpcoesFiltros", "NumeroEmpregado", "cboOperadores", "1", "txtValor", "?", "cboCondicao", "1")
+        N.Clicar("btnNovoCampo", "cboCamposOpcoesFiltros", "Nome", "cboOperadores", "7", "txtValor", "?", "cboCondicao", "")
+        N.Clicar("btnNovoCampo", "cboCamposOpcoesFiltros", "Data", "cboOperadores", "5", "txtValor", "01-01-2020", "cboCondicao", "1", "txtContador", "1")
         Assert.Equal("Data;NumeroEmpregado;Nome", String.Join(";", LigacaoFastOLEDB.FastExecReader("Select Campo" & Onde).Rows.Cast(Of DataRow)().Select(Function(R) R(0))))
         ' Edit the first line's value and move it to the end.
         Evento(N, "grdDadosOpcoesFiltrosCampos", Argumento:="Select$1")
         Assert.Equal("01-01-2020", Texto(N, "txtValor"))
-        Clicar(N, "btnAlterarCampo", Campos("txtValor", "01-02-2020", "txtContador", "3"))
+        N.Clicar("btnAlterarCampo", "txtValor", "01-02-2020", "txtContador", "3")
         Assert.Equal("1 NumeroEmpregado ?;2 Nome ?;3 Data 01-02-2020", String.Join(";", LigacaoFastOLEDB.FastExecReader("Select Contador, Campo, Valor" & Onde).Rows.Cast(Of DataRow)().Select(Function(R) R(0) & " " & R(1) & " " & R(2))))
         ' Change a line's operator in the grid, then delete a line.
         Evento(N, NaLinha(N, "grdDadosOpcoesFiltrosCampos", 1, "dropOperacao"), "2")
@@ -348,7 +326,7 @@ Public Class RefeicoesTests
             Marcacao(7001, s)
         Next
         Dim N As Navegador = Navegador.Entrar(Pagina, 7001)
-        Clicar(N, "btnGravarOpoes", Campos("txtLinhasPagina", "2"))
+        N.Clicar("btnGravarOpoes", "txtLinhasPagina", "2")
         Assert.Equal("2", Ler("Select Max(LinhasPagina) From OpcoesFiltrosLinhasValores Where NumeroEmpregado=7001"))
         Assert.Contains("Page$2", N.Pagina)
         N.Abrir(Pagina)
@@ -356,7 +334,7 @@ Public Class RefeicoesTests
         Evento(N, "grdDados", Argumento:="Page$2")
         Assert.Contains("Page$1", N.Pagina)
         ' No lines per page is no change.
-        Clicar(N, "btnGravarOpoes", Campos("txtLinhasPagina", "0"))
+        N.Clicar("btnGravarOpoes", "txtLinhasPagina", "0")
         Assert.Contains("id=""grdDados""", N.Pagina)
         Assert.Equal("2", Ler("Select Max(LinhasPagina) From OpcoesFiltrosLinhasValores Where NumeroEmpregado=7001"))
     End Sub

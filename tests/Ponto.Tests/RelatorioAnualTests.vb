@@ -9,12 +9,6 @@ Public Class RelatorioAnualTests
 
     Private Const Pagina As String = "Condominios/RelatorioAnual.aspx"
 
-    Private Shared Sub Exec(ByVal ParamArray Sqls() As String)
-        For Each Sql As String In Sqls
-            LigacaoFastOLEDB.FastExecNonQuery(Sql)
-        Next
-    End Sub
-
     Private Shared Function Ler(ByVal Sql As String) As Double
         Return Val(LigacaoFastOLEDB.FastExecScalar(Sql) & "")
     End Function
@@ -22,7 +16,7 @@ Public Class RelatorioAnualTests
     ''' <summary>Year Ano without movements and open (one period, Situacao 1); the items: owners' fees (type 7), cleaning, insurance payments (9), term deposit (10).</summary>
     Private Shared Sub Ano(ByVal A As Integer)
         Dim Periodo As String = " Where Data>='" & A & "-01-01' And Data<'" & (A + 1) & "-01-01'"
-        Exec("Delete From MeiosMateriaisEntradasLinhas" & Periodo, "Delete From MeiosMateriaisEntradas" & Periodo,
+        Navegador.Exec("Delete From MeiosMateriaisEntradasLinhas" & Periodo, "Delete From MeiosMateriaisEntradas" & Periodo,
              "Delete From MeiosMateriaisSaidasLinhas" & Periodo, "Delete From MeiosMateriaisSaidas" & Periodo,
              "Delete From MesesAberturaFecho Where Ano=" & A,
              "Insert Into MesesAberturaFecho(Ano, Mes, Situacao, Abertura, DataInicio, DataFim) Values(" & A & ", 1, 1, '" & A & "-01-01', '" & A & "-01-01', '" & A & "-12-31')",
@@ -34,7 +28,7 @@ Public Class RelatorioAnualTests
     Private Shared Sub Movimento(ByVal Receita As Boolean, ByVal Tipo As Integer, ByVal Codigo As String, ByVal Data As String, ByVal Preco As Double, Optional ByVal Empregado As Integer = 0)
         Dim T As String = If(Receita, "Entrada", "Saida")
         Dim N As Long = CLng(Ler("Select Max(" & T & ") From MeiosMateriais" & T & "s")) + 1
-        Exec("Insert Into MeiosMateriais" & T & "s(" & T & ", Armazem, Tipo" & T & ", Data, NumeroEmpregado) Values(" & N & ", '1', " & Tipo & ", '" & Data & "', " & Empregado & ")",
+        Navegador.Exec("Insert Into MeiosMateriais" & T & "s(" & T & ", Armazem, Tipo" & T & ", Data, NumeroEmpregado) Values(" & N & ", '1', " & Tipo & ", '" & Data & "', " & Empregado & ")",
              "Insert Into MeiosMateriais" & T & "sLinhas(" & T & ", Armazem, " & If(Receita, "Contador", "UnidadeMovimentacao") & ", CodigoMaterial, Data, Preco) Values(" &
              N & ", '1', " & If(Receita, 1, 0) & ", '" & Codigo & "', '" & Data & "', " & Str(Preco) & ")")
     End Sub
@@ -48,22 +42,10 @@ Public Class RelatorioAnualTests
 
     ''' <summary>Signs in, opens the page and asks for the report of year A (filter Ano, its box typed).</summary>
     Private Shared Function Abrir(ByVal A As String) As Navegador
-        Exec("Update OpcoesFiltrosLinhasValores Set PesquisarCampo=0 Where Filtro=120")
+        Navegador.Exec("Update OpcoesFiltrosLinhasValores Set PesquisarCampo=0 Where Filtro=120")
         Dim N As Navegador = Navegador.Entrar(Pagina)
-        Clicar(N, "Pesquisar3", "txtFiltroValor1", A)
+        N.Clicar("Pesquisar3", "txtFiltroValor1", A)
         Return N
-    End Function
-
-    ''' <summary>Clicks an image button (its ID, or its full name in a grid) after typing the fields given as name, value pairs.</summary>
-    Private Shared Function Clicar(ByVal N As Navegador, ByVal Botao As String, ByVal ParamArray Campos() As String) As String
-        Dim Valores As New Dictionary(Of String, String)
-        For i As Integer = 0 To Campos.Length - 2 Step 2
-            Valores(Campos(i)) = Campos(i + 1)
-        Next
-        Dim Nome As String = N.NomeDoCampo(Botao)
-        Valores(Nome & ".x") = "1"
-        Valores(Nome & ".y") = "1"
-        Return N.Enviar("", Valores)
     End Function
 
     ''' <summary>The HTML of the row of grid Grelha that has a cell reading Texto.</summary>
@@ -147,7 +129,7 @@ Public Class RelatorioAnualTests
 
     <Fact>
     Public Sub Relatorio_PrimeiraVezSemAno_AbreSemErro()
-        Exec("Delete From OpcoesFiltrosLinhasValores Where Filtro=120")
+        Navegador.Exec("Delete From OpcoesFiltrosLinhasValores Where Filtro=120")
         Dim N As Navegador = Navegador.Entrar(Pagina)
 
         Assert.Equal("", Mensagem(N))
@@ -167,25 +149,25 @@ Public Class RelatorioAnualTests
         Ano(2072)
         Movimento(True, 10, "RAL", "2072-04-01", 300)
         Dim N As Navegador = Abrir("2072")
-        Clicar(N, "lnkInserir")
-        Clicar(N, "btnNovoRegisto", "txtData", "15-07-2072", "cboCodigoMaterialDescricao", "RAL", "txtDespesa", "12,50")
+        N.Clicar("lnkInserir")
+        N.Clicar("btnNovoRegisto", "txtData", "15-07-2072", "cboCodigoMaterialDescricao", "RAL", "txtDespesa", "12,50")
 
         Assert.Equal(12.5, Soma(False, 11, "RAL", 2072))
         Assert.Equal("12,50 €", Celulas(N, "grdDadosRelatorio", "Limpeza")(3))
 
         N.Enviar("cboCodigoMaterialDescricao", New Dictionary(Of String, String) From {{"cboCodigoMaterialDescricao", "RAQ"}}, Evento:=True)
         Assert.Contains("name=""cboNumeroEmpregado""", N.Pagina)
-        Clicar(N, "btnNovoRegisto", "txtData", "16-07-2072", "txtDespesa", "", "txtReceita", "80", "cboNumeroEmpregado", "1")
+        N.Clicar("btnNovoRegisto", "txtData", "16-07-2072", "txtDespesa", "", "txtReceita", "80", "cboNumeroEmpregado", "1")
 
         Assert.Equal(80, Soma(True, 11, "RAQ", 2072))
         Assert.Equal("80,00 €", Celulas(N, "grdDadosRelatorio", "Quotas - Administrador")(4))
 
-        Clicar(N, "btnNovoRegisto", "txtData", "", "txtReceita", "99")
+        N.Clicar("btnNovoRegisto", "txtData", "", "txtReceita", "99")
         Assert.Equal(80, Soma(True, 11, "RAQ", 2072))
 
         ' A forecast movement (type 10): inserted from the edit panel opened on the forecast grid.
         Comando(N, "grdDadosPrevisao", "Limpeza", "Select")
-        Clicar(N, "btnNovoRegisto", "txtData", "10-10-2072", "cboCodigoMaterialDescricao", "RAQ", "txtReceita", "70")
+        N.Clicar("btnNovoRegisto", "txtData", "10-10-2072", "cboCodigoMaterialDescricao", "RAQ", "txtReceita", "70")
         Assert.Equal(70, Soma(True, 10, "RAQ", 2072))
         Assert.Equal("70,00 €", Celulas(N, "grdDadosPrevisao", "Quotas")(4))
     End Sub
@@ -200,34 +182,34 @@ Public Class RelatorioAnualTests
         Dim N As Navegador = Abrir("2073")
 
         ' Report grid: the amount comes without the currency symbol, and the grid is reloaded.
-        Clicar(N, NaLinha(N, "grdDadosRelatorio", "Quotas - Administrador", "btnEditarMovimento"))
+        N.Clicar(NaLinha(N, "grdDadosRelatorio", "Quotas - Administrador", "btnEditarMovimento"))
         Assert.Equal("100,00", Campo(N, "txtReceita"))
         Assert.Equal("01-03-2073", Campo(N, "txtData"))
-        Clicar(N, "btnAlterarRegisto", "txtReceita", "150,00")
+        N.Clicar("btnAlterarRegisto", "txtReceita", "150,00")
         Assert.Equal(150, Soma(True, 11, "RAQ", 2073))
         Assert.Equal("150,00 €", Celulas(N, "grdDadosRelatorio", "Quotas - Administrador")(4))
 
         ' The edit panel's grid.
         N.Enviar(NaLinha(N, "grdDadosEdit", "Quotas - Administrador", "lnkSeleccionar"), Nothing, "")
         Assert.Equal("150,00", Campo(N, "txtReceita"))
-        Clicar(N, "btnAlterarRegisto", "txtReceita", "175,00")
+        N.Clicar("btnAlterarRegisto", "txtReceita", "175,00")
         Assert.Equal(175, Soma(True, 11, "RAQ", 2073))
         Assert.Equal({"175,00 €", "175,00 €"}, Celulas(N, "grdDadosEdit", "Quotas - Administrador").Skip(4).Take(2))
 
         ' Forecast, term deposits, payments.
         Comando(N, "grdDadosPrevisao", "Limpeza", "Select")
         Assert.Equal("300,00", Campo(N, "txtReceita"))
-        Clicar(N, "btnAlterarRegisto", "txtReceita", "320,00")
+        N.Clicar("btnAlterarRegisto", "txtReceita", "320,00")
         Assert.Equal(320, Soma(True, 10, "RAL", 2073))
         Assert.Equal("320,00 €", Celulas(N, "grdDadosPrevisao", "Limpeza")(4))
 
         Comando(N, "grdDadosContaPrazo", "Prazo", "Select")
-        Clicar(N, "btnAlterarRegisto", "txtReceita", "5100,00")
+        N.Clicar("btnAlterarRegisto", "txtReceita", "5100,00")
         Assert.Equal(5100, Soma(True, 10, "RAD", 2073))
 
-        Clicar(N, NaLinha(N, "grdDadosPagamentos", "Seguro", "btnPagamentosEditarMovimento"))
+        N.Clicar(NaLinha(N, "grdDadosPagamentos", "Seguro", "btnPagamentosEditarMovimento"))
         Assert.Equal("1200,00", Campo(N, "txtPagamentosAnual"))
-        Clicar(N, "btnAlterarRegisto", "txtPagamentosAnual", "1300,00")
+        N.Clicar("btnAlterarRegisto", "txtPagamentosAnual", "1300,00")
         Assert.Equal(1300, Soma(True, 10, "RAS", 2073))
         Assert.Equal({"1300,00 €", "650,00 €"}, Celulas(N, "grdDadosPagamentos", "Seguro").Skip(2).Take(2))
     End Sub
@@ -239,17 +221,17 @@ Public Class RelatorioAnualTests
         Movimento(False, 11, "RAL", "2074-03-02", 40)
         Dim N As Navegador = Abrir("2074")
 
-        Clicar(N, NaLinha(N, "grdDadosRelatorio", "Limpeza", "btnEliminarMovimento"))
+        N.Clicar(NaLinha(N, "grdDadosRelatorio", "Limpeza", "btnEliminarMovimento"))
         Assert.Equal("Voltar a clicar para confirmar eliminação.", Mensagem(N))
         Assert.Equal(40, Soma(False, 11, "RAL", 2074))
-        Clicar(N, NaLinha(N, "grdDadosRelatorio", "Limpeza", "btnEliminarMovimento"))
+        N.Clicar(NaLinha(N, "grdDadosRelatorio", "Limpeza", "btnEliminarMovimento"))
         Assert.Equal(0, Soma(False, 11, "RAL", 2074))
         Assert.DoesNotContain(">Limpeza<", N.Pagina)
 
-        Exec("Update MesesAberturaFecho Set Situacao=2 Where Ano=2074")
-        Clicar(N, NaLinha(N, "grdDadosRelatorio", "Quotas", "btnEliminarMovimento"))
+        Navegador.Exec("Update MesesAberturaFecho Set Situacao=2 Where Ano=2074")
+        N.Clicar(NaLinha(N, "grdDadosRelatorio", "Quotas", "btnEliminarMovimento"))
         Assert.Contains("fechado", Mensagem(N))
-        Clicar(N, NaLinha(N, "grdDadosRelatorio", "Quotas", "btnEliminarMovimento"))
+        N.Clicar(NaLinha(N, "grdDadosRelatorio", "Quotas", "btnEliminarMovimento"))
         Assert.Equal(100, Soma(True, 11, "RAQ", 2074))
     End Sub
 
@@ -270,9 +252,9 @@ Public Class RelatorioAnualTests
         Assert.Equal(0, Soma(True, 10, "RAD", 2079))
 
         ' The payments grid's own button reads its own cells (item in 4, date in 5).
-        Clicar(N, NaLinha(N, "grdDadosPagamentos", "Seguro", "btnPagamentosEliminarMovimento"))
+        N.Clicar(NaLinha(N, "grdDadosPagamentos", "Seguro", "btnPagamentosEliminarMovimento"))
         Assert.Equal(1200, Soma(True, 10, "RAS", 2079))
-        Clicar(N, NaLinha(N, "grdDadosPagamentos", "Seguro", "btnPagamentosEliminarMovimento"))
+        N.Clicar(NaLinha(N, "grdDadosPagamentos", "Seguro", "btnPagamentosEliminarMovimento"))
         Assert.Equal(0, Soma(True, 10, "RAS", 2079))
         Assert.Equal("", Mensagem(N))
     End Sub
@@ -283,7 +265,7 @@ Public Class RelatorioAnualTests
         Movimento(True, 11, "RAQ", "2080-03-01", 100)
         Movimento(True, 11, "RAL", "2080-03-01", 30)
         Dim N As Navegador = Abrir("2080")
-        Clicar(N, NaLinha(N, "grdDadosRelatorio", "Quotas", "btnEditarMovimento"))
+        N.Clicar(NaLinha(N, "grdDadosRelatorio", "Quotas", "btnEditarMovimento"))
 
         N.Enviar(NaLinha(N, "grdDadosEdit", "Limpeza", "lnkEliminar"), Nothing, "")
         N.Enviar(NaLinha(N, "grdDadosEdit", "Limpeza", "lnkEliminar"), Nothing, "")
@@ -326,8 +308,8 @@ Public Class RelatorioAnualTests
         Movimento(True, 10, "RAD", "2075-06-01", 5000)
         Dim N As Navegador = Abrir("2076")
 
-        Clicar(N, "btnImportarPrevisao")
-        Clicar(N, "btnImportarPrevisao")
+        N.Clicar("btnImportarPrevisao")
+        N.Clicar("btnImportarPrevisao")
 
         Assert.Equal({300.0, 250.0, 1200.0, 5000.0}, {Soma(True, 10, "RAL", 2076), Soma(False, 10, "RAL", 2076), Soma(True, 10, "RAS", 2076), Soma(True, 10, "RAD", 2076)})
         Assert.Equal({"250,00 €", "300,00 €"}, Celulas(N, "grdDadosPrevisao", "Totais:").Skip(3).Take(2))
@@ -337,19 +319,19 @@ Public Class RelatorioAnualTests
 
     <Fact>
     Public Sub Filtros_CriarLinhasOrdenarActivarRenomearEApagar()
-        Exec("Delete From OpcoesFiltrosLinhas Where Filtro In (Select Filtro From OpcoesFiltros Where Descricao Like 'Teste RA%')",
+        Navegador.Exec("Delete From OpcoesFiltrosLinhas Where Filtro In (Select Filtro From OpcoesFiltros Where Descricao Like 'Teste RA%')",
              "Delete From OpcoesFiltros Where Descricao Like 'Teste RA%'")
         Dim N As Navegador = Navegador.Entrar(Pagina)
-        Clicar(N, "btnTabelasAuxiliares")
-        Clicar(N, "btnTabelaAuxiliarNovoFiltro", "txtDescricaoTabelaAuxiliar", "")
+        N.Clicar("btnTabelasAuxiliares")
+        N.Clicar("btnTabelaAuxiliarNovoFiltro", "txtDescricaoTabelaAuxiliar", "")
         Assert.Equal("É necessário indicar uma descrição.", Mensagem(N))
-        Clicar(N, "btnTabelaAuxiliarNovoFiltro", "txtDescricaoTabelaAuxiliar", "Teste RA")
+        N.Clicar("btnTabelaAuxiliarNovoFiltro", "txtDescricaoTabelaAuxiliar", "Teste RA")
         Dim Filtro As Integer = CInt(Ler("Select Filtro From OpcoesFiltros Where Descricao='Teste RA' And Opcao=120"))
         Assert.NotEqual(0, Filtro)
 
         Comando(N, "grdDadosOpcoesFiltros", "Teste RA", "Select")
-        Clicar(N, "btnNovoCampo", "cboCamposOpcoesFiltros", "Ano", "cboOperadores", "5", "txtValorOpcoesFiltros", "2030", "cboCondicao", "")
-        Clicar(N, "btnNovoCampo", "cboCamposOpcoesFiltros", "Ano", "cboOperadores", "1", "txtValorOpcoesFiltros", "?", "cboCondicao", "")
+        N.Clicar("btnNovoCampo", "cboCamposOpcoesFiltros", "Ano", "cboOperadores", "5", "txtValorOpcoesFiltros", "2030", "cboCondicao", "")
+        N.Clicar("btnNovoCampo", "cboCamposOpcoesFiltros", "Ano", "cboOperadores", "1", "txtValorOpcoesFiltros", "?", "cboCondicao", "")
         Assert.Equal("1 5 2030;2 1 ?;", Linhas(Filtro))
 
         ' The grid's drop-downs show each line's operator, and changing one saves it.
@@ -360,13 +342,13 @@ Public Class RelatorioAnualTests
 
         ' Edit line 2 and move it to the top.
         Comando(N, "grdDadosOpcoesFiltrosCampos", "2", "Select")
-        Clicar(N, "btnAlterarCampo", "txtValorOpcoesFiltros", "2031", "txtContador", "1")
+        N.Clicar("btnAlterarCampo", "txtValorOpcoesFiltros", "2031", "txtContador", "1")
         Assert.Equal("1 6 2031;2 5 2030;", Linhas(Filtro))
 
         Comando(N, "grdDadosOpcoesFiltrosCampos", "2", "Delete")
         Assert.Equal("1 6 2031;", Linhas(Filtro))
 
-        Clicar(N, "btnTabelaAuxiliarAlterarFiltro", "txtDescricaoTabelaAuxiliar", "Teste RA 2")
+        N.Clicar("btnTabelaAuxiliarAlterarFiltro", "txtDescricaoTabelaAuxiliar", "Teste RA 2")
         Assert.Equal(Filtro, CInt(Ler("Select Filtro From OpcoesFiltros Where Descricao='Teste RA 2'")))
 
         Dim Activo As String = NaLinha(N, "grdDadosOpcoesFiltros", "Teste RA 2", "chkFiltroActivo")
@@ -388,7 +370,7 @@ Public Class RelatorioAnualTests
         Movimento(False, 11, "RAL", "2077-03-02", 45)
         Dim N As Navegador = Abrir("2077")
 
-        Clicar(N, "btnPesquisarCampo1")
+        N.Clicar("btnPesquisarCampo1")
         Assert.Contains("name=""cboCampo1""", N.Pagina)
         Assert.DoesNotContain("name=""txtFiltroValor1""", N.Pagina)
         Assert.Equal(-1, Ler("Select PesquisarCampo From OpcoesFiltrosLinhasValores Where Filtro=120 And Contador=1 And NumeroEmpregado=1"))
@@ -396,7 +378,7 @@ Public Class RelatorioAnualTests
         N.Enviar("cboCampo1", New Dictionary(Of String, String) From {{"cboCampo1", "2077"}}, Evento:=True)
         Assert.Equal("45,00 €", Celulas(N, "grdDadosRelatorio", "Limpeza")(3))
 
-        Clicar(N, "btnOcultarPesquisarCampo1")
+        N.Clicar("btnOcultarPesquisarCampo1")
         Assert.Contains("name=""txtFiltroValor1""", N.Pagina)
         Assert.Equal(0, Ler("Select PesquisarCampo From OpcoesFiltrosLinhasValores Where Filtro=120 And Contador=1 And NumeroEmpregado=1"))
     End Sub
@@ -407,7 +389,7 @@ Public Class RelatorioAnualTests
         Movimento(False, 11, "RAL", "2078-03-02", 45)
         Dim N As Navegador = Abrir("2078")
 
-        Clicar(N, "btnImprimir")
+        N.Clicar("btnImprimir")
 
         Assert.EndsWith("/Condominios/relatorios/rptRelatorioAnual.aspx", N.Url)
         Assert.Contains(">Documentos</span>", N.Pagina)
@@ -419,14 +401,14 @@ Public Class RelatorioAnualTests
     Public Sub Pdf_DaAtaDoMovimento_EnviaOFicheiro()
         Ano(2081)
         Movimento(True, 11, "RAQ", "2081-03-01", 100)
-        If Ler("Select Count(*) From Objectos Where TipoObjecto=4") = 0 Then Exec("Insert Into Objectos(IdObjecto, TipoObjecto, Numero, Descricao) Values(9081, 4, 1, 'Ata')")
-        Exec("Delete From ObjectosImagens Where Data='2081-03-01'",
+        If Ler("Select Count(*) From Objectos Where TipoObjecto=4") = 0 Then Navegador.Exec("Insert Into Objectos(IdObjecto, TipoObjecto, Numero, Descricao) Values(9081, 4, 1, 'Ata')")
+        Navegador.Exec("Delete From ObjectosImagens Where Data='2081-03-01'",
              "Insert Into ObjectosImagens(IdObjecto, NumeroEmpregado, Indice, Data, Descricao) Select IdObjecto, 1, 1, '2081-03-01', 'ata.pdf' From Objectos Where TipoObjecto=4")
-        Exec("Update ObjectosImagens Set ObjectoStream=convert_to('%PDF-1.4 ata', 'UTF8') Where Data='2081-03-01'")
+        Navegador.Exec("Update ObjectosImagens Set ObjectoStream=convert_to('%PDF-1.4 ata', 'UTF8') Where Data='2081-03-01'")
         Dim N As Navegador = Abrir("2081")
-        Clicar(N, NaLinha(N, "grdDadosRelatorio", "Quotas", "btnEditarMovimento"))
+        N.Clicar(NaLinha(N, "grdDadosRelatorio", "Quotas", "btnEditarMovimento"))
 
-        Clicar(N, NaLinha(N, "grdDadosEdit", "Quotas", "btnPdfAta"))
+        N.Clicar(NaLinha(N, "grdDadosEdit", "Quotas", "btnPdfAta"))
 
         Assert.Equal("application/pdf", N.Tipo)
         Assert.Equal("%PDF-1.4 ata", N.Pagina)

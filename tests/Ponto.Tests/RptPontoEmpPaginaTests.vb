@@ -3,7 +3,6 @@
 ' employee and filter numbers 8501..8513 and days of November 2032.
 Imports System.Collections.Generic
 Imports System.Globalization
-Imports System.Reflection
 Imports System.Text.RegularExpressions
 Imports System.Threading
 Imports System.Web.UI.WebControls
@@ -11,20 +10,9 @@ Imports LordaVex.DAL.OLEDB
 
 Public Class RptPontoEmpPaginaTests
 
-    ' A page starts Mono's HttpRuntime, which turns ConfigurationManager to the configuration of a web
-    ' application (there is none here): the tests keep this assembly's.
-    Private Shared ReadOnly Configuracao As FieldInfo = GetType(Configuration.ConfigurationManager).GetField("configSystem", BindingFlags.NonPublic Or BindingFlags.Static)
-    Private Shared ReadOnly ConfiguracaoDoTeste As Object = Configuracao.GetValue(Nothing)
-
-    Private Shared Sub Exec(ByVal ParamArray Sqls() As String)
-        For Each Sql As String In Sqls
-            LigacaoFastOLEDB.FastExecNonQuery(Sql)
-        Next
-    End Sub
-
     ''' <summary>Employees 8501..8513: Friday 5 punched 08:00 and 17:30 (8 hours worked, 30 minutes short, 1:30 of overtime of category 8501), Saturday 6 punched 09:00 (2:00 of absence C85).</summary>
     Private Shared Sub Empregados()
-        Exec("Delete From Ponto Where NumeroEmpregado Between 8501 And 8513", "Delete From Pessoal Where NumeroEmpregado Between 8501 And 8513",
+        Navegador.Exec("Delete From Ponto Where NumeroEmpregado Between 8501 And 8513", "Delete From Pessoal Where NumeroEmpregado Between 8501 And 8513",
              "Delete From HorasEmpregado Where NumeroEmpregado Between 8501 And 8513",
              "Insert Into Pessoal(NumeroEmpregado, Nome) Select n, 'Relatorio ' || n From generate_series(8501, 8513) As n",
              "Insert Into Ponto(NumeroEmpregado, Data, DataHoraHorario, OrdemEntradaDia, Anulado, Manual) Select n, '2032-11-05', '2032-11-05 08:00', 1, 0, 0 From generate_series(8501, 8513) As n",
@@ -34,24 +22,17 @@ Public Class RptPontoEmpPaginaTests
              "Insert Into HorasEmpregado(NumeroEmpregado, Data, TipoHora, Minutos, Sinal, Horas) Select n, '2032-11-05', 4, 30, -1, '1900-01-01 00:30' From generate_series(8501, 8513) As n",
              "Insert Into HorasEmpregado(NumeroEmpregado, Data, TipoHora, Minutos, Sinal, CodigoExtra, JustificacaoExtra) Select n, '2032-11-05', 2, 90, 1, 8501, 8501 From generate_series(8501, 8513) As n",
              "Insert Into HorasEmpregado(NumeroEmpregado, Data, TipoHora, Minutos, Sinal, CodigoFalta) Select n, '2032-11-06', 1, 120, 1, 8501 From generate_series(8501, 8513) As n")
-        Exec("Delete From EspecialidadesEscaloes Where Escalao=8501", "Insert Into EspecialidadesEscaloes(Escalao, Descricao) Values(8501, 'Extra 8501')",
+        Navegador.Exec("Delete From EspecialidadesEscaloes Where Escalao=8501", "Insert Into EspecialidadesEscaloes(Escalao, Descricao) Values(8501, 'Extra 8501')",
              "Delete From JustificacaoExtras Where JustificacaoExtra=8501", "Insert Into JustificacaoExtras(JustificacaoExtra, Descricao, TipoHora, Activa, Valor) Values(8501, 'Urgente 8501', 2, -1, 1)",
              "Delete From Faltas Where CodigoFalta=8501", "Insert Into Faltas(CodigoFalta, Descricao, Abreviatura, TipoFalta) Values(8501, 'Consulta 8501', 'C85', 0)")
         ' Filter 8501 of the punches page (option 11): Data >= ? And Data <= ?.
-        Exec("Delete From OpcoesFiltros Where Filtro=8501", "Delete From OpcoesFiltrosLinhas Where Filtro=8501",
+        Navegador.Exec("Delete From OpcoesFiltros Where Filtro=8501", "Delete From OpcoesFiltrosLinhas Where Filtro=8501",
              "Insert Into OpcoesFiltros(Filtro, Descricao, Opcao, Web) Values(8501, 'Novembro 2032', 11, -1)",
              "Insert Into OpcoesFiltrosLinhas(Filtro, Contador, Opcao, Campo, Condicao, Valor, Conjuncao) Values(8501, 1, 11, 'Data', 5, '?', 1), (8501, 2, 11, 'Data', 6, '?', 1)")
         If LigacaoFastOLEDB.FastExecScalar("Select Count(*) From OpcoesCampos Where Opcao=11 And Campo='Data'") & "" = "0" Then
-            Exec("Insert Into OpcoesCampos(Opcao, Campo, Descricao, Tipo) Values(11, 'Data', 'Data', 2)")
+            Navegador.Exec("Insert Into OpcoesCampos(Opcao, Campo, Descricao, Tipo) Values(11, 'Data', 'Data', 2)")
         End If
     End Sub
-
-    Private Shared Function Clicar(ByVal N As Navegador, ByVal Botao As String, Optional ByVal Campos As Dictionary(Of String, String) = Nothing) As String
-        Campos = If(Campos, New Dictionary(Of String, String))
-        Campos(Botao & ".x") = "1"
-        Campos(Botao & ".y") = "1"
-        Return N.Enviar("", Campos)
-    End Function
 
     ''' <summary>The markup of section n of the report, up to the next one.</summary>
     Private Shared Function Seccao(ByVal Pagina As String, ByVal n As Integer) As String
@@ -63,9 +44,9 @@ Public Class RptPontoEmpPaginaTests
         Empregados()
         Dim N As Navegador = Navegador.Entrar("pontopessoal.aspx")
         N.Enviar("txtFiltro", New Dictionary(Of String, String) From {{"txtFiltro", "8501"}}, Nothing, True)
-        Clicar(N, "Pesquisar", New Dictionary(Of String, String) From {{"txtFiltroData1", "05-11-2032"}, {"txtFiltroData2", "06-11-2032"}})
+        N.Clicar("Pesquisar", "txtFiltroData1", "05-11-2032", "txtFiltroData2", "06-11-2032")
         N.Enviar("cboTipoMapa", New Dictionary(Of String, String) From {{"cboTipoMapa", "3"}}, Nothing, True)
-        Clicar(N, "btnImprimir")
+        N.Clicar("btnImprimir")
 
         Assert.EndsWith("relatorios/rptPontoEmpPagina.aspx?Filtro=8501", N.Url)
         Assert.Equal(13, Regex.Matches(N.Pagina, "id=""pnlNumeroEmpregado\d+""").Count)
@@ -92,7 +73,7 @@ Public Class RptPontoEmpPaginaTests
         Inherits relatorios_rptPontoEmpPagina
 
         Public Sub New()
-            Configuracao.SetValue(Nothing, ConfiguracaoDoTeste)
+            Navegador.ConfiguracaoDoTeste()
             IndexNotas = 8
             IndexSaldoAcumuladoBH = 9
             IndexPenalizacaoBH = 7
@@ -195,7 +176,7 @@ Public Class RptPontoEmpPaginaTests
 
     <Fact>
     Public Sub UmEmpregadoNovoLeONomeEAsRepeticoesFicamEmBranco()
-        Exec("Delete From Pessoal Where NumeroEmpregado=8501", "Insert Into Pessoal(NumeroEmpregado, Nome) Values(8501, 'Relatorio Nome')")
+        Navegador.Exec("Delete From Pessoal Where NumeroEmpregado=8501", "Insert Into Pessoal(NumeroEmpregado, Nome) Values(8501, 'Relatorio Nome')")
         Dim P As New Pagina()
         P.blnOcultarRepeticoes = True
         Dim G As GridView = P.Grelha(New Object() {"8501", "", #11/5/2032#, "0", "0", "09:00"},
@@ -209,7 +190,7 @@ Public Class RptPontoEmpPaginaTests
     <Fact>
     Public Sub ALinhaSemEmpregadoMostraOSaldoDoBancoDeHoras()
         ' Balance of the period: +90 -30 minutes of daily balance, less 120 minutes of compensation absence (code 8501).
-        Exec("Delete From HorasEmpregado Where NumeroEmpregado=8501",
+        Navegador.Exec("Delete From HorasEmpregado Where NumeroEmpregado=8501",
              "Insert Into HorasEmpregado(NumeroEmpregado, Data, TipoHora, Minutos, Sinal, CodigoFalta) Values(8501, '2032-11-02', 4, 90, 1, Null), (8501, '2032-11-03', 4, 30, -1, Null), (8501, '2032-11-04', 1, 120, 1, 8501), (8501, '2032-11-04', 1, 60, 1, 8502), (8501, '2032-11-09', 4, 600, 1, Null)")
         Dim P As New Pagina()
         P.strCodigosFaltaCompensacao = "(8501)"

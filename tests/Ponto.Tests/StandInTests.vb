@@ -5,15 +5,9 @@ Imports SqlServerStandIn
 
 Public Class StandInTests
 
-    Private Shared Sub Exec(ByVal ParamArray Sqls() As String)
-        For Each Sql As String In Sqls
-            LigacaoFastOLEDB.FastExecNonQuery(Sql)
-        Next
-    End Sub
-
     <Fact>
     Public Sub TopUmDevolveOHorarioEmVigor()
-        Exec("Delete From HorarioEmpregado Where NumeroEmpregado=9101",
+        Navegador.Exec("Delete From HorarioEmpregado Where NumeroEmpregado=9101",
              "Insert Into HorarioEmpregado(NumeroEmpregado, DataVigor, Horario) Values(9101, '2024-01-01', 1)",
              "Insert Into HorarioEmpregado(NumeroEmpregado, DataVigor, Horario) Values(9101, '2024-05-01', 2)",
              "Insert Into HorarioEmpregado(NumeroEmpregado, DataVigor, Horario) Values(9101, '2024-09-01', 3)")
@@ -26,7 +20,7 @@ Public Class StandInTests
     <Fact>
     Public Sub PivotDoResumoMensalDaUmaLinhaPorDia()
         Dim Nbsp As String = ChrW(160)
-        Exec("Delete From Pessoal Where NumeroEmpregado=9102", "Delete From DiasProcEmpregado Where NumeroEmpregado=9102",
+        Navegador.Exec("Delete From Pessoal Where NumeroEmpregado=9102", "Delete From DiasProcEmpregado Where NumeroEmpregado=9102",
              "Delete From Ponto Where NumeroEmpregado=9102", "Delete From HorasEmpregado Where NumeroEmpregado=9102", "Delete From Faltas Where CodigoFalta=9102",
              "Insert Into Pessoal(NumeroEmpregado, Nome) Values(9102, 'Teste Pivot')",
              "Insert Into DiasProcEmpregado(NumeroEmpregado, Inicio, DiadeSemana) Values(9102, '2024-06-03', 2)",
@@ -86,7 +80,7 @@ Public Class StandInTests
 
     <Fact>
     Public Sub AlterTableAddEUpdateComSetQualificado()
-        Exec("Delete From Objectos Where IdObjecto=9101", "Insert Into Objectos(IdObjecto, TipoObjecto, Descricao) Values(9101, 1, 'Sala.9101')")
+        Navegador.Exec("Delete From Objectos Where IdObjecto=9101", "Insert Into Objectos(IdObjecto, TipoObjecto, Descricao) Values(9101, 1, 'Sala.9101')")
         ' 003 pontopessoal.cs: the columns are added once, then filled in
         Dim Existe As Boolean = LigacaoFastOLEDB.FastExecReader("Select Localizacao From Objectos").Columns.Count > 0
         Dim resultado As Long = LigacaoFastOLEDB.FastExecNonQuery("ALTER TABLE Objectos Add Localizacao nVarchar(20) Null, Activo SmallInt;")
@@ -94,12 +88,12 @@ Public Class StandInTests
         Assert.True(LigacaoFastOLEDB.FastExecNonQuery("Update Objectos Set Objectos.Localizacao=Objectos.Descricao, Objectos.Activo=-1, Objectos.Numero=Null Where PatIndex('%.%',Objectos.Descricao) > 0") >= 1)
         Assert.Equal("Sala.9101", LigacaoFastOLEDB.FastExecScalar("Select Top 1 Objectos.Localizacao From Objectos Where Objectos.TipoObjecto=1 And Objectos.IdObjecto=9101"))
         Assert.Equal(-1, CInt(LigacaoFastOLEDB.FastExecScalar("Select Objectos.Activo From Objectos Where Objectos.IdObjecto=9101")))
-        Exec("Delete From Objectos Where IdObjecto=9101")
+        Navegador.Exec("Delete From Objectos Where IdObjecto=9101")
     End Sub
 
     <Fact>
     Public Sub ErrosNaoLancamEFuncoesDboExistem()
-        Exec("Delete From Pessoal Where NumeroEmpregado In (9103, 9104)", "Delete From MeiosMateriaisEntradas Where Entrada In (9103, 9104)", "Delete From MeiosMateriaisEntradasLinhas Where Entrada In (9103, 9104)",
+        Navegador.Exec("Delete From Pessoal Where NumeroEmpregado In (9103, 9104)", "Delete From MeiosMateriaisEntradas Where Entrada In (9103, 9104)", "Delete From MeiosMateriaisEntradasLinhas Where Entrada In (9103, 9104)",
              "Delete From MeiosMateriais Where CodigoMaterial='T9103'",
              "Insert Into Pessoal(NumeroEmpregado, Nome) Values(9103, 'Ana')", "Insert Into Pessoal(NumeroEmpregado, Nome) Values(9104, 'Rui')",
              "Insert Into MeiosMateriais(CodigoMaterial, Descricao, CodigoTipo) Values('T9103', 'Fracção', 7)",
