@@ -25,6 +25,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina
         .GetMembers(BindingFlags.Instance | BindingFlags.Public | BindingFlags.NonPublic | BindingFlags.DeclaredOnly)
         .Where(m => m is FieldInfo || m is PropertyInfo).GroupBy(m => m.Name).ToDictionary(g => g.Key, g => g.First());
     private readonly Dictionary<string, Control> controlos = new Dictionary<string, Control>();
+    private LordaVex.Classes.login login = new LordaVex.Classes.login();
 
     /// <summary>
     /// Builds the 301 sections, hidden until Imprimir fills one, inside phSeccoes.
@@ -87,6 +88,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina
     /// </summary>
     protected void Page_Load(object sender, EventArgs e)
     {
+        login.getLogin("");
         PeriodoDoFiltro((int)Conversion.Val(Request.QueryString["Filtro"] + ""));
         if (dtDataInicio == DateTime.MinValue)
         {

@@ -51,6 +51,10 @@ Partial Class Refeicoes
         CarregaGrelhaOpcoesFiltros()
     End Sub
 
+    Protected Sub lnkTabelaAuxiliarGravar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lnkTabelaAuxiliarGravar.Click
+        TabelaAuxiliarGravar(False)
+    End Sub
+
     Protected Sub TabelaAuxiliarGravar(ByVal blnNovoRegisto As Boolean)
         Dim dtCampos As New DataTable
         Dim strSQL As String = ""

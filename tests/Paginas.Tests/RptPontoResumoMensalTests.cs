@@ -98,6 +98,14 @@ namespace Paginas.Tests
         }
 
         [Fact]
+        public void UmVisitanteSemSessaoVaiParaOLogin()
+        {
+            Navegador n = new Navegador();
+            n.Abrir(Relatorio + "?Filtro=1");
+            Assert.Contains("/Login.aspx?ReturnUrl=", n.Url);
+        }
+
+        [Fact]
         public void AsSeccoes262a265ImprimemComoAsOutras()
         {
             Empregados(95001, 95265, "Null", "2031-03-03");

@@ -280,6 +280,17 @@ Public Class RefeicoesTests
         Assert.Equal("1", Ler("Select Count(*) From Refeicoes Where Refeicao=7002"))
     End Sub
 
+    <Fact>
+    Public Sub GravarGuardaCodigoEDescricao()
+        Dados()
+        Dim N As Navegador = Navegador.Entrar(Pagina, 7001)
+        N.Clicar("btnTabelasAuxiliares")
+        Evento(N, "cboTabela", "Refeicoes")
+        N.Enviar("lnkTabelaAuxiliarGravar", New Dictionary(Of String, String) From {{"txtTabelaAuxiliarCodigo", "7003"}, {"txtTabelaAuxiliarDescricao", "Sopa"}}, Evento:=True)
+        Assert.Equal("Sopa", Ler("Select Descricao From Refeicoes Where Refeicao=7003"))
+        Assert.True(Linha(N, "grdDadosTabelasAuxiliares", "Sopa") >= 0)
+    End Sub
+
     ' ---- 6. saved-filter designer ----
 
     <Fact>
