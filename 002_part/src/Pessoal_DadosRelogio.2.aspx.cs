@@ -49,7 +49,7 @@ public partial class PessoalDadosRelogio : System.Web.UI.Page
                 //Filtros
                 txtFiltro.DataValueField = "Filtro";
                 txtFiltro.DataTextField = "Descricao";
-                txtFiltro.DataSource = LigacaoFastOLEDB.FastExecReader("SELECT Filtro, Descricao FROM OpcoesFiltros WHERE Web <> 0 And Opcao=" + intEsta_Opcao + " And (NumeroEmpregado Is Null Or NumeroEmpregado=" + login.NumeroEmpregado + ") Order By OpcoesFiltros.NumeroEmpregado DESC, FiltroDefault, OpcoesFiltros.Filtro");
+                txtFiltro.DataSource = LerDados("SELECT Filtro, Descricao FROM OpcoesFiltros WHERE Web <> 0 And Opcao=@Opcao And (NumeroEmpregado Is Null Or NumeroEmpregado=@Numero) Order By OpcoesFiltros.NumeroEmpregado DESC, FiltroDefault, OpcoesFiltros.Filtro", "@Opcao", intEsta_Opcao, "@Numero", login.NumeroEmpregado);
                 txtFiltro.DataBind();
                 if (txtFiltro.Items.Count > 0)
                 {
@@ -81,7 +81,7 @@ public partial class PessoalDadosRelogio : System.Web.UI.Page
 
     protected void Page_PreRender(object sender, EventArgs e)
     {
-        //Dados lidos do relógio
+        //Dados lidos do relógio, filtro escolhido
         if (lblAccao.Text == "CarregaGrelha")
         {
             lblAccao.Text = "";
@@ -148,7 +148,7 @@ public partial class PessoalDadosRelogio : System.Web.UI.Page
         grdOpcoesCampos.Visible = blnVisivel;
         if (blnVisivel == true)
         {
-            grdOpcoesCampos.DataSource = LigacaoFastOLEDB.FastExecReader("Select OpcoesCampos.Ocultar, OpcoesCampos.Descricao, OpcoesCampos.Campo From OpcoesCampos Where OpcoesCampos.Opcao=" + intEsta_Opcao + " Order By OpcoesCampos.Campo");
+            grdOpcoesCampos.DataSource = LerDados("Select OpcoesCampos.Ocultar, OpcoesCampos.Descricao, OpcoesCampos.Campo From OpcoesCampos Where OpcoesCampos.Opcao=@Opcao Order By OpcoesCampos.Campo", "@Opcao", intEsta_Opcao);
             grdOpcoesCampos.DataBind();
         }
     }
@@ -165,24 +165,26 @@ public partial class PessoalDadosRelogio : System.Web.UI.Page
             LerFiltro();
             strSqlSelect = "Select ConversaoNumCartaoNumEmp.NumeroCartaoPonto, ConversaoNumCartaoNumEmp.NumeroEmpregado, Pessoal.Nome, ConversaoNumCartaoNumEmp.TipoUtilizador, ConversaoNumCartaoNumEmp.Activo, ConversaoNumCartaoNumEmp.SincronizarDados, Pessoal.CentroCusto, ConversaoNumCartaoNumEmp.NumeroRelogio" +
                 " From ConversaoNumCartaoNumEmp Left Join Pessoal On Pessoal.NumeroEmpregado = ConversaoNumCartaoNumEmp.NumeroEmpregado Where 1=1";
-            if (lngNumeroEmpregado != 0) strSqlSelect += " And ConversaoNumCartaoNumEmp.NumeroEmpregado=" + lngNumeroEmpregado;
+            if (lngNumeroEmpregado != 0) strSqlSelect += " And ConversaoNumCartaoNumEmp.NumeroEmpregado=@Numero";
             if (lblSqlFiltro.Text != "") strSqlSelect += " And " + lblSqlFiltro.Text;
             strSqlSelect += " Order By ConversaoNumCartaoNumEmp.NumeroEmpregado, ConversaoNumCartaoNumEmp.NumeroCartaoPonto";
 
-            objDtAdapt.DataAdapter.SelectCommand.CommandText = strSqlSelect;
+            objDtAdapt.DefinirComando(strSqlSelect, "@Numero", lngNumeroEmpregado);
             objDtAdapt.DataAdapter.Fill(objDTSel);
-
-            //Colunas ocultas (OpcoesCampos.Ocultar)
-            tblOcultar = LigacaoFastOLEDB.FastExecReader("Select OpcoesCampos.Campo From OpcoesCampos Where OpcoesCampos.Opcao=" + intEsta_Opcao + " And OpcoesCampos.Ocultar<>0");
-            foreach (DataControlField coluna in grdDados.Columns)
-            {
-                if (coluna is BoundField)
-                {
-                    coluna.Visible = tblOcultar.Select("Campo='" + ((BoundField)coluna).DataField + "' Or Campo Like '%." + ((BoundField)coluna).DataField + "'").Length == 0;
-                }
-            }
             grdDados.DataSource = objDTSel;
             grdDados.DataBind();
+
+            //Colunas ocultas (OpcoesCampos.Ocultar): só as células, a linha guarda os valores que a eliminação lê
+            tblOcultar = LerDados("Select OpcoesCampos.Campo From OpcoesCampos Where OpcoesCampos.Opcao=@Opcao And OpcoesCampos.Ocultar<>0", "@Opcao", intEsta_Opcao);
+            for (int i = 0; i < grdDados.Columns.Count; i++)
+            {
+                BoundField coluna = grdDados.Columns[i] as BoundField;
+                if (coluna != null && grdDados.HeaderRow != null && tblOcultar.Select("Campo='" + coluna.DataField + "' Or Campo Like '%." + coluna.DataField + "'").Length > 0)
+                {
+                    grdDados.HeaderRow.Cells[i].Visible = false;
+                    foreach (GridViewRow linha in grdDados.Rows) linha.Cells[i].Visible = false;
+                }
+            }
             MsgSemRegistos(objDTSel);
         }
         catch (Exception ex)
@@ -202,12 +204,13 @@ public partial class PessoalDadosRelogio : System.Web.UI.Page
         try
         {
             LerFiltro();
-            strSqlSelect = "Select QryDigitais.IdObjecto, QryDigitais.NumeroEmpregado, QryDigitais.Nome, QryDigitais.Indice, QryDigitais.Data From QryDigitais Where 1=1";
-            if (lngNumeroEmpregado != 0) strSqlSelect += " And QryDigitais.NumeroEmpregado=" + lngNumeroEmpregado;
-            if (lblSqlFiltro.Text != "") strSqlSelect += " And " + lblSqlFiltro.Text.Replace(" Pessoal.NumeroEmpregado ", " NumeroEmpregado ");
+            strSqlSelect = "Select QryDigitais.IdObjecto, QryDigitais.NumeroEmpregado, QryDigitais.Nome, QryDigitais.Indice, QryDigitais.Data" +
+                " From QryDigitais Left Join Pessoal On Pessoal.NumeroEmpregado = QryDigitais.NumeroEmpregado Where 1=1";
+            if (lngNumeroEmpregado != 0) strSqlSelect += " And QryDigitais.NumeroEmpregado=@Numero";
+            if (lblSqlFiltro.Text != "") strSqlSelect += " And " + lblSqlFiltro.Text;
             strSqlSelect += " Order By QryDigitais.NumeroEmpregado, QryDigitais.Indice";
 
-            objDtAdapt.DataAdapter.SelectCommand.CommandText = strSqlSelect;
+            objDtAdapt.DefinirComando(strSqlSelect, "@Numero", lngNumeroEmpregado);
             objDtAdapt.DataAdapter.Fill(objDTSel);
             grdDadosDigitaisFaces.DataSource = objDTSel;
             grdDadosDigitaisFaces.DataBind();
@@ -232,6 +235,16 @@ public partial class PessoalDadosRelogio : System.Web.UI.Page
         }
     }
 
+    //Linhas do Sql, com os valores em parâmetros (nome, valor, ...)
+    private static DataTable LerDados(string strSql, params object[] parametros)
+    {
+        LigacaoOLEDB objDtAdapt = new LigacaoOLEDB();
+        DataTable objDTSel = new DataTable();
+        objDtAdapt.DefinirComando(strSql, parametros);
+        objDtAdapt.DataAdapter.Fill(objDTSel);
+        return objDTSel;
+    }
+
     private void MsgSemRegistos(DataTable objDTSel)
     {
         if (objDTSel.Rows.Count == 0 && lblMsg.Visible == false)
@@ -240,6 +253,17 @@ public partial class PessoalDadosRelogio : System.Web.UI.Page
             lblMsg.Text = "Não existem registos para o filtro indicado";
             lblMsg.Visible = true;
         }
+    }
+
+    protected void txtFiltro_SelectedIndexChanged(object sender, EventArgs e)
+    {
+        imputFiltro(Convert.ToInt32(txtFiltro.Text), intEsta_Opcao);
+        lblAccao.Text = "CarregaGrelha";
+    }
+
+    protected void lnkAlterardePara_Click(object sender, EventArgs e)
+    {
+        pnlEditAlterarDePara.Visible = true;
     }
 
     protected void btnDigitaisFacesRelogio_Click(object sender, ImageClickEventArgs e)

@@ -10,7 +10,7 @@
     <asp:Label ID="lblSqlFiltro" runat="server" Visible="false" />
     <asp:Label ID="lblAccao" runat="server" Visible="false" />
     <div>
-        Filtro: <asp:DropDownList ID="txtFiltro" runat="server" />
+        Filtro: <asp:DropDownList ID="txtFiltro" runat="server" AutoPostBack="true" OnSelectedIndexChanged="txtFiltro_SelectedIndexChanged" />
     </div>
     <div><asp:Label ID="LabelValor1" runat="server" Visible="false" /> <asp:TextBox ID="txtFiltroValor1" runat="server" Visible="false" /></div>
     <div><asp:Label ID="LabelValor2" runat="server" Visible="false" /> <asp:TextBox ID="txtFiltroValor2" runat="server" Visible="false" /></div>
@@ -52,7 +52,7 @@
     </asp:GridView>
 
     <asp:Panel ID="pnlOpcoesRodape" runat="server" Visible="false">
-        <asp:LinkButton ID="lnkAlterardePara" runat="server" Text="Alterar de / para" Visible="false" />
+        <asp:LinkButton ID="lnkAlterardePara" runat="server" Text="Alterar de / para" Visible="false" OnClick="lnkAlterardePara_Click" />
         <asp:ImageButton ID="lnkEliminarBloco" runat="server" AlternateText="Eliminar seleccionados" OnClick="lnkEliminarBloco_Click" />
         <asp:ImageButton ID="btnImportacaoDados" runat="server" AlternateText="Importar" Visible="false" />
         <asp:ImageButton ID="btnDigitaisFacesRelogio" runat="server" AlternateText="Digitais / faces" OnClick="btnDigitaisFacesRelogio_Click" />

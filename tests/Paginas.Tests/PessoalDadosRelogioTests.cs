@@ -71,6 +71,37 @@ namespace Paginas.Tests
         }
 
         [Fact]
+        public void EliminaUmCartaoComUmaColunaOculta()
+        {
+            Cartoes();
+            FiltroIntervalo();
+            Navegador.Exec("Update OpcoesCampos Set Ocultar=-1 Where Opcao=15 And Campo='Pessoal.Nome'");
+            Navegador n = Navegador.Entrar(Pagina);
+            n.Enviar("grdDados", null, "Delete$0");
+            string pagina = n.Enviar("grdDados", null, "Delete$0");
+            Navegador.Exec("Update OpcoesCampos Set Ocultar=0 Where Opcao=15");
+            Assert.Equal("0", Valor("Select Count(*) From ConversaoNumCartaoNumEmp Where NumeroCartaoPonto=79201"));
+            Assert.Matches("<td>79202</td><td>9202</td><td>[^<]*</td><td>0</td>", pagina);
+            Assert.DoesNotContain("<th scope=\"col\">Nome</th>", pagina);
+        }
+
+        [Fact]
+        public void EscolherUmFiltroPedeOValorERecarregaAGrelha()
+        {
+            Cartoes();
+            FiltroIntervalo();
+            Navegador.Exec("Insert Into OpcoesFiltros (Filtro, Descricao, Opcao, Web) Values (9205, 'Filtro 9205', 15, -1)",
+                "Insert Into OpcoesFiltrosLinhas (Filtro, Contador, Opcao, Campo, Condicao, Valor, Conjuncao) Values (9205, 1, 15, 'Pessoal.NumeroEmpregado', 1, '?', 1)",
+                "Insert Into OpcoesFiltrosLinhasValores (Filtro, Contador, NumeroEmpregado, Campo, ValorFiltro) Values (9205, 1, 1, 'Pessoal.NumeroEmpregado', '9215')");
+            Navegador n = Navegador.Entrar(Pagina);
+            Assert.DoesNotContain("txtFiltroValor1", n.Pagina);
+            string pagina = n.Enviar("txtFiltro", new Dictionary<string, string> { { "txtFiltro", "9205" } }, null, true);
+            Assert.Matches("<span id=\"LabelValor1\">Número =:</span> <input[^>]*value=\"9215\"[^>]*name=\"txtFiltroValor1\"", pagina);
+            Assert.Contains("<td>79215</td>", pagina);
+            Assert.DoesNotContain("79201", pagina);
+        }
+
+        [Fact]
         public void EliminarSemPermissaoERecusado()
         {
             Cartoes();
@@ -104,6 +135,18 @@ namespace Paginas.Tests
             n.Clicar("lnkEliminarBloco");
             Assert.DoesNotContain("929201", Link(n, "lnkConfirmarEliminacao"));
             Assert.Equal("929215", Valor("Select IdObjecto From ObjectosImagens Where NumeroEmpregado Between 9201 And 9215"));
+        }
+
+        [Fact]
+        public void ListaAsDigitaisDoFiltroPorNome()
+        {
+            Cartoes();
+            Filtro(9206, "Pessoal.Nome 7 9202");
+            Navegador.Exec("Delete From ObjectosImagens Where NumeroEmpregado Between 9201 And 9215",
+                "Insert Into ObjectosImagens (IdObjecto, NumeroEmpregado, Indice, Descricao) Values (929201, 9201, 0, 'Digital 0'), (929202, 9202, 0, 'Digital 0')");
+            string pagina = Navegador.Entrar(Pagina).Clicar("btnDigitaisFacesRelogio");
+            Assert.Matches("<td>929202</td><td>9202</td><td>Pessoa 9202</td>", pagina);
+            Assert.DoesNotContain("929201", pagina);
         }
 
         [Fact]
@@ -151,6 +194,16 @@ namespace Paginas.Tests
             Navegador n = Navegador.Entrar(Pagina);
             Assert.Contains("Não existem registos para o filtro seleccionado.", AlterarDePara(n, "Activo", "0", "-1"));
             Assert.Equal("0", Valor("Select Count(*) From ConversaoNumCartaoNumEmp Where Activo=-1"));
+        }
+
+        [Fact]
+        public void AlterarDeParaVoltaPeloLink()
+        {
+            Cartoes();
+            Filtro(9202, "Pessoal.NumeroEmpregado 1 999999");
+            Navegador n = Navegador.Entrar(Pagina);
+            Assert.DoesNotContain("TxtAlterarPara", AlterarDePara(n, "Activo", "0", "-1"));
+            Assert.Contains("name=\"TxtAlterarPara\"", Link(n, "lnkAlterardePara"));
         }
 
         static string LerRelogio(Navegador n, string relogio)
