@@ -92,7 +92,7 @@ Partial Class RelatorioAnual
                     Tipo = CInt(FastExecScalar("Select MeiosMateriais.CodigoTipo From MeiosMateriais Where MeiosMateriais.codigoMaterial='" & CodigoMaterial & "'") & "")
                     ' An employee is linked only for material types 6 or 7 and only when one is
                     ' chosen. Otherwise the header stores 0.
-                    If (Tipo = 6 Or Tipo = 7) And cboNumeroEmpregado.SelectedValue <> "" Then
+                    If (Tipo = 6 Or Tipo = 7) And cboNumeroEmpregado.Visible And cboNumeroEmpregado.SelectedValue <> "" Then
                         NumeroEmpregado = CLng(cboNumeroEmpregado.SelectedValue)
                     End If
                     ReDim Parte(10)
@@ -173,7 +173,7 @@ Partial Class RelatorioAnual
                     Quarto = ProximoNumero("Entrada", "MeiosMateriaisEntradas", 1, "", 0, 1)
                     CodigoMaterial = TextoSQL(cboCodigoMaterialDescricao.SelectedValue)
                     Tipo = CInt(FastExecScalar("Select MeiosMateriais.CodigoTipo From MeiosMateriais Where MeiosMateriais.codigoMaterial='" & CodigoMaterial & "'") & "")
-                    If (Tipo = 6 Or Tipo = 7) And cboNumeroEmpregado.SelectedValue <> "" Then
+                    If (Tipo = 6 Or Tipo = 7) And cboNumeroEmpregado.Visible And cboNumeroEmpregado.SelectedValue <> "" Then
                         NumeroEmpregado = CLng(cboNumeroEmpregado.SelectedValue)
                     End If
                     ReDim Parte(10)
@@ -276,7 +276,7 @@ Partial Class RelatorioAnual
             CodigoMaterial = TextoSQL(cboCodigoMaterialDescricao.SelectedValue)
             Tipo = CInt(FastExecScalar("Select MeiosMateriais.CodigoTipo From MeiosMateriais Where MeiosMateriais.codigoMaterial='" & CodigoMaterial & "'") & "")
             ' Here the employee applies to material types 6 through 8.
-            If (Tipo >= 6 And Tipo <= 8) And cboNumeroEmpregado.SelectedValue <> "" Then
+            If (Tipo >= 6 And Tipo <= 8) And cboNumeroEmpregado.Visible And cboNumeroEmpregado.SelectedValue <> "" Then
                 NumeroEmpregado = CLng(cboNumeroEmpregado.SelectedValue)
             End If
             ' "0" means a receipt. Any other lblTipo text is treated as an expense.

@@ -9,11 +9,12 @@
         <asp:Label ID="RotuloFiltro" runat="server" Text="Filtro:" />
         <asp:DropDownList ID="txtFiltro" runat="server" AutoPostBack="true" />
     </div>
+    <%-- Mono's DropDownList raises SelectedIndexChanged only, not the TextChanged the code handles. --%>
     <div>
         <asp:Label ID="LabelValor1" runat="server" Visible="false" />
         <asp:TextBox ID="txtFiltroValor1" runat="server" Visible="false" />
         <asp:TextBox ID="txtFiltroData1" runat="server" Visible="false" />
-        <asp:DropDownList ID="cboCampo1" runat="server" AutoPostBack="true" Visible="false" />
+        <asp:DropDownList ID="cboCampo1" runat="server" AutoPostBack="true" OnSelectedIndexChanged="cboCampo1_TextChanged" Visible="false" />
         <asp:ImageButton ID="btnPesquisarCampo1" runat="server" ImageUrl="~/Imagens/pesquisar.gif" AlternateText="Pesquisar" Visible="false" />
         <asp:ImageButton ID="btnOcultarPesquisarCampo1" runat="server" ImageUrl="~/Imagens/ocultar.gif" AlternateText="Ocultar lista" Visible="false" />
     </div>
@@ -21,7 +22,7 @@
         <asp:Label ID="LabelValor2" runat="server" Visible="false" />
         <asp:TextBox ID="txtFiltroValor2" runat="server" Visible="false" />
         <asp:TextBox ID="txtFiltroData2" runat="server" Visible="false" />
-        <asp:DropDownList ID="cboCampo2" runat="server" AutoPostBack="true" Visible="false" />
+        <asp:DropDownList ID="cboCampo2" runat="server" AutoPostBack="true" OnSelectedIndexChanged="cboCampo2_TextChanged" Visible="false" />
         <asp:ImageButton ID="btnPesquisarCampo2" runat="server" ImageUrl="~/Imagens/pesquisar.gif" AlternateText="Pesquisar" Visible="false" />
         <asp:ImageButton ID="btnOcultarPesquisarCampo2" runat="server" ImageUrl="~/Imagens/ocultar.gif" AlternateText="Ocultar lista" Visible="false" />
     </div>
@@ -29,7 +30,7 @@
         <asp:Label ID="LabelValor3" runat="server" Visible="false" />
         <asp:TextBox ID="txtFiltroValor3" runat="server" Visible="false" />
         <asp:TextBox ID="txtFiltroData3" runat="server" Visible="false" />
-        <asp:DropDownList ID="cboCampo3" runat="server" AutoPostBack="true" Visible="false" />
+        <asp:DropDownList ID="cboCampo3" runat="server" AutoPostBack="true" OnSelectedIndexChanged="cboCampo3_TextChanged" Visible="false" />
         <asp:ImageButton ID="btnPesquisarCampo3" runat="server" ImageUrl="~/Imagens/pesquisar.gif" AlternateText="Pesquisar" Visible="false" />
         <asp:ImageButton ID="btnOcultarPesquisarCampo3" runat="server" ImageUrl="~/Imagens/ocultar.gif" AlternateText="Ocultar lista" Visible="false" />
         <asp:ImageButton ID="Pesquisar3" runat="server" ImageUrl="~/Imagens/pesquisar.gif" AlternateText="Pesquisar" Visible="false" />
@@ -38,7 +39,7 @@
         <asp:Label ID="LabelValor4" runat="server" Visible="false" />
         <asp:TextBox ID="txtFiltroValor4" runat="server" Visible="false" />
         <asp:TextBox ID="txtFiltroData4" runat="server" Visible="false" />
-        <asp:DropDownList ID="cboCampo4" runat="server" AutoPostBack="true" Visible="false" />
+        <asp:DropDownList ID="cboCampo4" runat="server" AutoPostBack="true" OnSelectedIndexChanged="cboCampo4_TextChanged" Visible="false" />
         <asp:ImageButton ID="btnPesquisarCampo4" runat="server" ImageUrl="~/Imagens/pesquisar.gif" AlternateText="Pesquisar" Visible="false" />
         <asp:ImageButton ID="btnOcultarPesquisarCampo4" runat="server" ImageUrl="~/Imagens/ocultar.gif" AlternateText="Ocultar lista" Visible="false" />
         <asp:ImageButton ID="Pesquisar4" runat="server" ImageUrl="~/Imagens/pesquisar.gif" AlternateText="Pesquisar" Visible="false" />
@@ -47,7 +48,7 @@
         <asp:Label ID="LabelValor5" runat="server" Visible="false" />
         <asp:TextBox ID="txtFiltroValor5" runat="server" Visible="false" />
         <asp:TextBox ID="txtFiltroData5" runat="server" Visible="false" />
-        <asp:DropDownList ID="cboCampo5" runat="server" AutoPostBack="true" Visible="false" />
+        <asp:DropDownList ID="cboCampo5" runat="server" AutoPostBack="true" OnSelectedIndexChanged="cboCampo5_TextChanged" Visible="false" />
         <asp:ImageButton ID="btnPesquisarCampo5" runat="server" ImageUrl="~/Imagens/pesquisar.gif" AlternateText="Pesquisar" Visible="false" />
         <asp:ImageButton ID="btnOcultarPesquisarCampo5" runat="server" ImageUrl="~/Imagens/ocultar.gif" AlternateText="Ocultar lista" Visible="false" />
         <asp:ImageButton ID="Pesquisar5" runat="server" ImageUrl="~/Imagens/pesquisar.gif" AlternateText="Pesquisar" Visible="false" />
@@ -56,7 +57,7 @@
         <asp:Label ID="LabelValor6" runat="server" Visible="false" />
         <asp:TextBox ID="txtFiltroValor6" runat="server" Visible="false" />
         <asp:TextBox ID="txtFiltroData6" runat="server" Visible="false" />
-        <asp:DropDownList ID="cboCampo6" runat="server" AutoPostBack="true" Visible="false" />
+        <asp:DropDownList ID="cboCampo6" runat="server" AutoPostBack="true" OnSelectedIndexChanged="cboCampo6_TextChanged" Visible="false" />
         <asp:ImageButton ID="btnPesquisarCampo6" runat="server" ImageUrl="~/Imagens/pesquisar.gif" AlternateText="Pesquisar" Visible="false" />
         <asp:ImageButton ID="btnOcultarPesquisarCampo6" runat="server" ImageUrl="~/Imagens/ocultar.gif" AlternateText="Ocultar lista" Visible="false" />
         <asp:ImageButton ID="Pesquisar6" runat="server" ImageUrl="~/Imagens/pesquisar.gif" AlternateText="Pesquisar" Visible="false" />

@@ -1,5 +1,5 @@
 ' Tests of the condominium annual report (Condominios/RelatorioAnual.aspx, part 006) through the running site,
-' signed in as employee 1. Each test works on its own year (2071..2079) and the items RAQ, RAL, RAS, RAD.
+' signed in as employee 1. Each test works on its own year (2071..2084) and the items RAQ, RAL, RAS, RAD.
 Imports System.Collections.Generic
 Imports System.Net
 Imports System.Text.RegularExpressions
@@ -215,6 +215,24 @@ Public Class RelatorioAnualTests
     End Sub
 
     <Fact>
+    Public Sub Alterar_NaGrelhaDeEdicao_MantemOCondomino()
+        Ano(2084)
+        Navegador.Exec("Delete From Pessoal Where NumeroEmpregado=8684", "Insert Into Pessoal(NumeroEmpregado, Nome) Values(8684, 'Condomino 8684')")
+        Movimento(True, 11, "RAQ", "2084-03-01", 100, 8684)
+        Movimento(True, 11, "RAL", "2084-04-01", 30)
+        Dim N As Navegador = Abrir("2084")
+
+        ' Opened on a row without an owner, the owners' list stays hidden.
+        N.Clicar(NaLinha(N, "grdDadosRelatorio", "Limpeza", "btnEditarMovimento"))
+        N.Enviar(NaLinha(N, "grdDadosEdit", "Quotas - Condomino 8684", "lnkSeleccionar"), Nothing, "")
+        N.Clicar("btnAlterarRegisto", "txtReceita", "110,00")
+
+        Assert.Equal(110, Soma(True, 11, "RAQ", 2084))
+        Assert.Equal(8684, Ler("Select NumeroEmpregado From MeiosMateriaisEntradas Where Data='2084-03-01'"))
+        Assert.Equal("110,00 €", Celulas(N, "grdDadosRelatorio", "Quotas - Condomino 8684")(4))
+    End Sub
+
+    <Fact>
     Public Sub Eliminar_LinhaDoRelatorio_ComDoisCliques_ERecusadoEmMesFechado()
         Ano(2074)
         Movimento(True, 11, "RAQ", "2074-03-01", 100)
@@ -367,8 +385,9 @@ Public Class RelatorioAnualTests
     <Fact>
     Public Sub ListaDePesquisa_DoCampo_MostraEscolheEOculta()
         Ano(2077)
+        Ano(2083)
         Movimento(False, 11, "RAL", "2077-03-02", 45)
-        Dim N As Navegador = Abrir("2077")
+        Dim N As Navegador = Abrir("2083")
 
         N.Clicar("btnPesquisarCampo1")
         Assert.Contains("name=""cboCampo1""", N.Pagina)
@@ -376,6 +395,7 @@ Public Class RelatorioAnualTests
         Assert.Equal(-1, Ler("Select PesquisarCampo From OpcoesFiltrosLinhasValores Where Filtro=120 And Contador=1 And NumeroEmpregado=1"))
 
         N.Enviar("cboCampo1", New Dictionary(Of String, String) From {{"cboCampo1", "2077"}}, Evento:=True)
+        Assert.Contains("id=""lblAnoRelatorio"">2077</span>", N.Pagina)
         Assert.Equal("45,00 €", Celulas(N, "grdDadosRelatorio", "Limpeza")(3))
 
         N.Clicar("btnOcultarPesquisarCampo1")
