@@ -31,4 +31,4 @@ for i in $(seq 1 120); do
     [ "$code" != "000" ] && [ "$code" != "502" ] && break
     sleep 1
 done
-echo "http://127.0.0.1:$PONTO_PORT/"
+echo "http://127.0.0.1:$PONTO_PORT/Login.aspx"

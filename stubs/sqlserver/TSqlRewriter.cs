@@ -40,6 +40,8 @@ namespace SqlServerStandIn
             try
             {
                 t = Functions(t, ddl);
+                NullsOrder(t);
+                UnionOrder(t);
                 t = Top(t);
                 t = Pivot(t);
                 t = EmptyInUnion(t);
@@ -218,6 +220,52 @@ namespace SqlServerStandIn
                 else if (ddl && !qualified && Types.TryGetValue(t[i].Text, out type)) t[i] = new Token(TokenKind.Word, type);
             }
             return t;
+        }
+
+        static readonly string[] OrderByEnd = { "union", "except", "intersect", "limit", "offset", "for", "option", "rows", "range" };
+
+        /// <summary>Each ORDER BY key gets SQL Server's place for NULL: NULLS FIRST ascending, NULLS LAST descending.</summary>
+        static void NullsOrder(List<Token> t)
+        {
+            for (int i = 0; i < t.Count; i++)
+            {
+                int by = Next(t, i);
+                if (!t[i].Is("order") || by < 0 || !t[by].Is("by")) continue;
+                int depth = 0, last = -1;
+                bool named = false;
+                for (int k = by + 1; k <= t.Count; k++)
+                {
+                    bool end = k == t.Count || (depth == 0 && (t[k].IsSym(")") || t[k].IsSym(";") || OrderByEnd.Any(t[k].Is)));
+                    if (end || (depth == 0 && t[k].IsSym(",")))
+                    {
+                        if (last >= 0 && !named) { t.Insert(last + 1, new Token(TokenKind.Word, t[last].Is("desc") ? " NULLS LAST" : " NULLS FIRST")); k++; }
+                        if (end) break;
+                        last = -1; named = false;
+                        continue;
+                    }
+                    if (t[k].IsSym("(")) depth++; else if (t[k].IsSym(")")) depth--;
+                    if (t[k].Kind != TokenKind.Space) last = k;
+                    named |= depth == 0 && t[k].Is("nulls");
+                }
+            }
+        }
+
+        /// <summary>A UNION without ORDER BY comes out sorted on its columns as SQL Server's sort-based UNION gives it, NULL first.</summary>
+        static void UnionOrder(List<Token> t)
+        {
+            int first = Next(t, -1), depth = 0, end = -1;
+            bool union = false;
+            for (int i = 0; i < t.Count; i++)
+            {
+                if (t[i].IsSym("(")) depth++; else if (t[i].IsSym(")")) depth--;
+                else if (depth == 0 && (t[i].Is("order") || t[i].IsSym(";"))) return;
+                else if (depth == 0 && t[i].Is("union")) { union |= !t[Next(t, i)].Is("all"); if (end < 0) end = i; }
+                else if (depth == 0 && end < 0 && t[i].Is("from")) end = i;
+            }
+            if (!union || !t[first].Is("select")) return;
+            var items = Items(t, first + 1, end);
+            if (items.Any(x => x.Count == 0 || x[x.Count - 1].IsSym("*"))) return;
+            t.Add(new Token(TokenKind.Word, " ORDER BY " + string.Join(", ", items.Select((x, n) => (n + 1) + " NULLS FIRST"))));
         }
 
         /// <summary>SELECT TOP n ... becomes SELECT ... LIMIT n, in parentheses when it is a branch of a UNION.</summary>

@@ -1,5 +1,6 @@
 -- Stand-in schema for the program's SQL Server database, on PostgreSQL 15: the tables and views the SQL names, and the settings rows the pages need to open.
 -- Names are written as the code spells them (unquoted, so PostgreSQL folds them); -1/0 flags are smallint.
+-- Tables whose rows the code numbers itself (FuncoesWeb.ProximoNumero) have the primary key that numbering shows, so a repeat is refused as on SQL Server.
 -- Columns the code adds itself with Alter Table (Objectos.Localizacao/Activo, sisConfiguracaoRelogios.SincronizarHora/ModeloPush) are left out.
 
 -- Staff, cost centres, workshops
@@ -25,26 +26,26 @@ CREATE TABLE DiasProcEmpregado (NumeroEmpregado integer, Inicio timestamp, Diade
 CREATE TABLE HorarioEmpregado (NumeroEmpregado integer, DataVigor timestamp, Horario integer);
 CREATE TABLE Horarios (Horario integer, MaximoBHMensal timestamp);
 CREATE TABLE Faltas (CodigoFalta integer, Descricao varchar(100), Abreviatura varchar(10), TipoFalta integer);
-CREATE TABLE JustificacaoExtras (JustificacaoExtra integer, Descricao varchar(100), TipoHora integer, Activa smallint, Valor integer);
+CREATE TABLE JustificacaoExtras (JustificacaoExtra integer, Descricao varchar(100), TipoHora integer, Activa smallint, Valor integer, PRIMARY KEY (JustificacaoExtra));
 CREATE TABLE EspecialidadesEscaloes (Escalao integer, Descricao varchar(100), CodigoBancoHoras integer, LimiteHorasTransferirMesSeguinte double precision);
 CREATE TABLE FixaTiposHora (TipoHora integer, Descricao varchar(100), Meses integer);
 CREATE TABLE FixaRelatorios (Modulo varchar(50), Opcao integer, Numero integer, NumOrdem integer, Descricao varchar(100), DescricaoPortugues varchar(100), NomeRelatorio varchar(100), Activo smallint);
 CREATE VIEW qryHorasSemanaisEmpregado AS SELECT Pessoal.NumeroEmpregado, 40::double precision AS HorasSemanais FROM Pessoal;
 
 -- Devices (clocks, documents), their images, clock cards and clock-read events
-CREATE TABLE Objectos (IdObjecto integer, TipoObjecto integer, Numero integer, Descricao varchar(100));
+CREATE TABLE Objectos (IdObjecto integer, TipoObjecto integer, Numero integer, Descricao varchar(100), PRIMARY KEY (IdObjecto));
 CREATE TABLE ObjectosImagens (IdObjecto integer, NumeroEmpregado integer, Indice integer, Data timestamp, Descricao varchar(255), ObjectoStream bytea);
 CREATE VIEW QryDigitais AS SELECT ObjectosImagens.IdObjecto, ObjectosImagens.NumeroEmpregado, Pessoal.Nome, ObjectosImagens.Indice, ObjectosImagens.Data FROM ObjectosImagens INNER JOIN Pessoal ON Pessoal.NumeroEmpregado = ObjectosImagens.NumeroEmpregado;
 CREATE TABLE sisConfiguracaoRelogios (Relogio integer, TipoRelogio integer, EnderecoIP varchar(50), Descricao varchar(100), NumeroSerie varchar(50));
 CREATE TABLE ConversaoNumCartaoNumEmp (NumeroCartaoPonto bigint, NumeroEmpregado integer, TipoUtilizador integer, Activo smallint, SincronizarDados smallint, NumeroRelogio integer);
-CREATE TABLE sisEventos (Contador integer, NumeroEmpregado integer, Data timestamp, TipoEvento integer, Descricao varchar(255), Status integer);
+CREATE TABLE sisEventos (Contador integer, NumeroEmpregado integer, Data timestamp, TipoEvento integer, Descricao varchar(255), Status integer, PRIMARY KEY (Contador));
 CREATE TABLE sisEventosPessoal (Evento integer, NumeroEmpregado integer);
 
 -- Saved filters (per menu option, Opcao) and their lookup tables
 CREATE TABLE Opcoes (Opcao integer, Descricao varchar(100));
 CREATE TABLE OpcoesCampos (Opcao integer, Campo varchar(100), Descricao varchar(100), DescricaoPortugues varchar(100), Tipo integer, LookupSql text, Ocultar smallint DEFAULT 0);
-CREATE TABLE OpcoesFiltros (Filtro integer, Descricao varchar(100), Opcao integer, Web smallint, NumeroEmpregado integer, FiltroDefault smallint, Ordenacao varchar(100));
-CREATE TABLE OpcoesFiltrosLinhas (Filtro integer, Contador integer, Opcao integer, Parenteses1 varchar(20), Campo varchar(100), Condicao integer, Valor varchar(255), Parenteses2 varchar(20), Conjuncao integer);
+CREATE TABLE OpcoesFiltros (Filtro integer, Descricao varchar(100), Opcao integer, Web smallint, NumeroEmpregado integer, FiltroDefault smallint, Ordenacao varchar(100), PRIMARY KEY (Filtro));
+CREATE TABLE OpcoesFiltrosLinhas (Filtro integer, Contador integer, Opcao integer, Parenteses1 varchar(20), Campo varchar(100), Condicao integer, Valor varchar(255), Parenteses2 varchar(20), Conjuncao integer, PRIMARY KEY (Filtro, Opcao, Contador));
 CREATE TABLE OpcoesFiltrosLinhasValores (Filtro integer, Contador integer, NumeroEmpregado integer, Campo varchar(100), ValorFiltro varchar(255), PesquisarCampo smallint, LinhasPagina integer, PaginacaoPosicao integer, PaginacaoTipo integer, Grelha integer);
 CREATE TABLE OpcoesFiltrosDefault (Filtro integer, Opcao integer, NumeroEmpregado integer);
 CREATE TABLE FixaFiltrosOperadores (Codigo integer, Descricao varchar(50));
@@ -61,9 +62,9 @@ CREATE TABLE CodigosPostais (Codigo varchar(20), Descricao varchar(100));
 -- Condominium annual report: items, periods, income (Entradas) and expense (Saidas) movements
 CREATE TABLE MeiosMateriais (CodigoMaterial varchar(20), Descricao varchar(100), CodigoTipo integer, CodigoEstrutura varchar(20), ImprimirEtiquetas smallint);
 CREATE TABLE MesesAberturaFecho (Ano integer, Mes integer, Situacao integer, Abertura timestamp, DataInicio timestamp, DataFim timestamp);
-CREATE TABLE MeiosMateriaisEntradas (Entrada integer, Armazem varchar(20), TipoEntrada integer, Data timestamp, NumeroEmpregado integer, IdObjecto integer);
-CREATE TABLE MeiosMateriaisEntradasLinhas (Entrada integer, Armazem varchar(20), Contador integer, CodigoMaterial varchar(20), Data timestamp, Preco numeric(18,2), Quantidade double precision, UnidadeMovimentacao integer);
-CREATE TABLE MeiosMateriaisSaidas (Saida integer, Armazem varchar(20), TipoSaida integer, Data timestamp, NumeroEmpregado integer, IdObjecto integer);
+CREATE TABLE MeiosMateriaisEntradas (Entrada integer, Armazem varchar(20), TipoEntrada integer, Data timestamp, NumeroEmpregado integer, IdObjecto integer, PRIMARY KEY (Entrada, Armazem));
+CREATE TABLE MeiosMateriaisEntradasLinhas (Entrada integer, Armazem varchar(20), Contador integer, CodigoMaterial varchar(20), Data timestamp, Preco numeric(18,2), Quantidade double precision, UnidadeMovimentacao integer, PRIMARY KEY (Entrada, Armazem, Contador));
+CREATE TABLE MeiosMateriaisSaidas (Saida integer, Armazem varchar(20), TipoSaida integer, Data timestamp, NumeroEmpregado integer, IdObjecto integer, PRIMARY KEY (Saida, Armazem));
 CREATE TABLE MeiosMateriaisSaidasLinhas (Saida integer, Armazem varchar(20), UnidadeMovimentacao integer, CodigoMaterial varchar(20), Data timestamp, Preco numeric(18,2), Quantidade double precision);
 CREATE TABLE FixaMeiosMateriaisEntradasTipos (TipoEntrada integer, Descricao varchar(100));
 CREATE TABLE FixaMeiosMateriaisSaidasTipos (TipoSaida integer, Descricao varchar(100), Activo smallint);

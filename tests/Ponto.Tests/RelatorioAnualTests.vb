@@ -303,7 +303,9 @@ Public Class RelatorioAnualTests
         Ano(2075)
         Ano(2076)
         Movimento(True, 10, "RAL", "2075-04-01", 300)
+        Movimento(True, 10, "RAQ", "2075-04-01", 200)
         Movimento(False, 10, "RAL", "2075-04-02", 250)
+        Movimento(False, 10, "RAQ", "2075-04-02", 150)
         Movimento(True, 10, "RAS", "2075-05-01", 1200)
         Movimento(True, 10, "RAD", "2075-06-01", 5000)
         Dim N As Navegador = Abrir("2076")
@@ -311,8 +313,9 @@ Public Class RelatorioAnualTests
         N.Clicar("btnImportarPrevisao")
         N.Clicar("btnImportarPrevisao")
 
-        Assert.Equal({300.0, 250.0, 1200.0, 5000.0}, {Soma(True, 10, "RAL", 2076), Soma(False, 10, "RAL", 2076), Soma(True, 10, "RAS", 2076), Soma(True, 10, "RAD", 2076)})
-        Assert.Equal({"250,00 €", "300,00 €"}, Celulas(N, "grdDadosPrevisao", "Totais:").Skip(3).Take(2))
+        ' One movement number per step, its items' lines under one header (a second header of that number is refused).
+        Assert.Equal({300.0, 200.0, 250.0, 150.0, 1200.0, 5000.0}, {Soma(True, 10, "RAL", 2076), Soma(True, 10, "RAQ", 2076), Soma(False, 10, "RAL", 2076), Soma(False, 10, "RAQ", 2076), Soma(True, 10, "RAS", 2076), Soma(True, 10, "RAD", 2076)})
+        Assert.Equal({"400,00 €", "500,00 €"}, Celulas(N, "grdDadosPrevisao", "Totais:").Skip(3).Take(2))
         Assert.Equal("1200,00 €", Celulas(N, "grdDadosPagamentos", "Seguro")(2))
         Assert.Equal("5000,00 €", Celulas(N, "grdDadosContaPrazo", "Prazo")(2))
     End Sub

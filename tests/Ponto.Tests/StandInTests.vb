@@ -124,15 +124,22 @@ Public Class StandInTests
         Assert.Equal("NumeroEmpregado", Tabela.Columns(0).ColumnName)
     End Sub
 
+    <Fact>
+    Public Sub OrderByPoeNullPrimeiroAoSubirEUltimoAoDescer()
+        ' SQL Server's order: NULL first in an ascending key, last in a descending one
+        Dim Tabela As DataTable = LigacaoFastOLEDB.FastExecReader("Select a, b From (Values (1, Null), (Null, 5), (1, 2)) As V(a, b) Order By Coalesce(a, Null), b Desc")
+        Assert.Equal("-5;1-2;1-", String.Join(";", Tabela.Rows.Cast(Of DataRow)().Select(Function(r) r("a") & "-" & r("b"))))
+    End Sub
+
     <Theory>
-    <InlineData("SELECT TOP 1 Null AS Codigo FROM T UNION SELECT T.Codigo FROM T", "(SELECT Null AS Codigo FROM T LIMIT 1) UNION SELECT T.Codigo FROM T")>
-    <InlineData("Select * From (Select Top (2) a From t Order By a) As P", "Select * From (Select a From t Order By a LIMIT 2) As P")>
+    <InlineData("SELECT TOP 1 Null AS Codigo FROM T UNION SELECT T.Codigo FROM T", "(SELECT Null AS Codigo FROM T LIMIT 1) UNION SELECT T.Codigo FROM T ORDER BY 1 NULLS FIRST")>
+    <InlineData("Select * From (Select Top (2) a From t Order By a) As P", "Select * From (Select a From t Order By a NULLS FIRST LIMIT 2) As P")>
     <InlineData("Select [Centro Custo], N'Sé' From t", "Select ""centro custo"", 'Sé' From t")>
     <InlineData("Select Cast(x As Char), Cast(y As datetime), Cast(z As Char(2)) From t", "Select Cast(x As varchar(30)), Cast(y As timestamp), Cast(z As Char(2)) From t")>
     <InlineData("Select datePart(dw, d) From t", "Select datePart('dw', d) From t")>
     <InlineData("ALTER TABLE t Add a bit, b numeric(5,2), c datetime", "ALTER TABLE t Add a smallint, ADD b numeric(5,2), ADD c timestamp")>
     <InlineData("Update t Set t.a=t.b, t.c=(Select Max(u.c) From u) Where t.d=1", "Update t Set a=t.b, c=(Select Max(u.c) From u) Where t.d=1")>
-    <InlineData("SELECT '' As Contador, '' As Campo FROM F UNION SELECT OpcoesFiltrosLinhas.Contador, OpcoesFiltrosLinhas.Campo FROM OpcoesFiltrosLinhas", "SELECT 0 As Contador, '' As Campo FROM F UNION SELECT OpcoesFiltrosLinhas.Contador, OpcoesFiltrosLinhas.Campo FROM OpcoesFiltrosLinhas")>
+    <InlineData("SELECT '' As Contador, '' As Campo FROM F UNION SELECT OpcoesFiltrosLinhas.Contador, OpcoesFiltrosLinhas.Campo FROM OpcoesFiltrosLinhas", "SELECT 0 As Contador, '' As Campo FROM F UNION SELECT OpcoesFiltrosLinhas.Contador, OpcoesFiltrosLinhas.Campo FROM OpcoesFiltrosLinhas ORDER BY 1 NULLS FIRST, 2 NULLS FIRST")>
     <InlineData("CREATE FUNCTION [dbo].[F](@a Int) RETURNS Int AS BEGIN RETURN (Select Top 1 a From t) END", "CREATE FUNCTION [dbo].[F](@a Int) RETURNS Int AS BEGIN RETURN (Select Top 1 a From t) END")>
     Public Sub Reescrita(ByVal TSql As String, ByVal Esperado As String)
         Assert.Equal(Esperado, TSqlRewriter.Rewrite(TSql))
