@@ -1,6 +1,7 @@
 using System;
 using System.Data;
 using System.Drawing;
+using System.Web;
 using System.Web.UI;
 using System.Web.UI.WebControls;
 using Microsoft.VisualBasic;
@@ -49,9 +50,6 @@ public partial class pontopessoal
     // Colunas técnicas no fim da listagem (CentroCusto2 ... Tipo), ocultas na grelha
     public const int ColunasTecnicas = 7;
 
-    // Colunas de registos da grelha ([01] ...), a partir da coluna 8
-    private int intPontosGrelha;
-
     private LordaVex.Classes.login login = new LordaVex.Classes.login();
 
     protected void Page_Load(object sender, EventArgs e)
@@ -77,12 +75,12 @@ public partial class pontopessoal
     {
         try
         {
-            string strSql = "SELECT Filtro, Descricao FROM OpcoesFiltros WHERE Web <> 0 And Opcao=" + Conversions.ToString(intEsta_Opcao);
-            strSql = strSql + " And (NumeroEmpregado Is Null Or NumeroEmpregado=" + Conversions.ToString(login.NumeroEmpregado) + ")";
+            string strSql = "SELECT Filtro, Descricao FROM OpcoesFiltros WHERE Web <> 0 And Opcao=@Opcao";
+            strSql = strSql + " And (NumeroEmpregado Is Null Or NumeroEmpregado=@Numero)";
             strSql += " Order By OpcoesFiltros.NumeroEmpregado DESC, FiltroDefault, OpcoesFiltros.Filtro";
             txtFiltro.DataValueField = "Filtro";
             txtFiltro.DataTextField = "Descricao";
-            txtFiltro.DataSource = LigacaoFastOLEDB.FastExecReader(strSql);
+            txtFiltro.DataSource = Ler(strSql, "@Opcao", intEsta_Opcao, "@Numero", login.NumeroEmpregado);
             txtFiltro.DataBind();
             if (txtFiltro.Items.Count > 0)
             {
@@ -206,7 +204,6 @@ public partial class pontopessoal
 
             // Uma coluna por registo do dia ([01], [02] ...), com a hora HH:mm seguida do código Manual (0 relógio, -1 manual), como no resumo mensal.
             int maxPontosDia = LordaVex.Variaveis.LermaxPontosDia();
-            intPontosGrelha = maxPontosDia;
             string strHora = "right('0' + ltrim(str(DatePart(Hour, {0}))),2) + ':' + right('0' + ltrim(str(DatePart(Minute, {0}))),2)";
             string strPontos = "";
             for (int i = 1; i <= maxPontosDia; i++)
@@ -238,7 +235,10 @@ public partial class pontopessoal
 
             string strSqlSelect = "SELECT Ponto.NumeroEmpregado As [Núm], Pessoal.Nome";
             strSqlSelect += ", Pessoal.CentroCusto + Case When Not Pessoal.CentroCusto Is Null Then '-' + (Select Descricao From CentroCusto Where CentroCusto= Pessoal.CentroCusto ) End As [Centro Custo]";
-            strSqlSelect += ", Pessoal.Oficina, Null As Horario, Null As Localizacao, dbo.DiaSemana(DatePart(dw, Ponto.Data)) As Dia, Ponto.Data" + strPontos;
+            // Horario: o horário em vigor no dia (sem Order By, que os relatórios procuram para cortar a SQL).
+            // Localizacao: o IdObjecto do relógio do dia, de que a grelha e o relatório por empregado mostram a localização.
+            strSqlSelect += ", Pessoal.Oficina, (Select Min(HorarioEmpregado.Horario) From HorarioEmpregado Where HorarioEmpregado.NumeroEmpregado=Ponto.NumeroEmpregado And HorarioEmpregado.DataVigor="
+                + "(Select Max(H.DataVigor) From HorarioEmpregado As H Where H.NumeroEmpregado=Ponto.NumeroEmpregado And H.DataVigor<=Ponto.Data)) As Horario, Min(Ponto.IdObjecto) As Localizacao, dbo.DiaSemana(DatePart(dw, Ponto.Data)) As Dia, Ponto.Data" + strPontos;
             strSqlSelect += ", (Select Min(" + string.Format(strHora, "HorasEmpregado.Horas") + ") From HorasEmpregado Where HorasEmpregado.TipoHora=0 And HorasEmpregado.NumeroEmpregado=Ponto.NumeroEmpregado And HorasEmpregado.Data=Ponto.Data) As Total";
             strSqlSelect += ", Coalesce((Select Min(Case When HorasEmpregado.Sinal=-1 Then '-' Else '' End + " + string.Format(strHora, "HorasEmpregado.Horas") + ") From HorasEmpregado Where HorasEmpregado.TipoHora=4 And HorasEmpregado.NumeroEmpregado=Ponto.NumeroEmpregado And HorasEmpregado.Data=Ponto.Data), '') As Saldo";
             strSqlSelect += strExtrasFaltas;
@@ -281,6 +281,12 @@ public partial class pontopessoal
 
     protected void grdDados_RowDataBound(object sender, GridViewRowEventArgs e)
     {
+        FormatarLinha(sender, e);
+    }
+
+    // A linha da listagem como a grelha a mostra; o relatório geral (rptPonto.aspx) formata as suas com ela.
+    public static void FormatarLinha(object sender, GridViewRowEventArgs e)
+    {
         if (e.Row.RowType == DataControlRowType.Header || e.Row.RowType == DataControlRowType.DataRow)
         {
             for (int i = e.Row.Cells.Count - ColunasTecnicas; i < e.Row.Cells.Count; i++)
@@ -298,9 +304,14 @@ public partial class pontopessoal
         if (e.Row.RowType == DataControlRowType.DataRow)
         {
             e.Row.Cells[7].Text = Strings.Format(DataBinder.Eval(e.Row.DataItem, "Data"), "dd-MM-yyyy");
-            // Os registos mostram só a hora HH:mm, sem o código Manual.
             DataRowView linha = (DataRowView)e.Row.DataItem;
-            for (int i = 8; i < 8 + intPontosGrelha; i++)
+            if (!(linha["Localizacao"] is DBNull))
+            {
+                DataTable relogio = Ler("Select Objectos.Localizacao From Objectos Where Objectos.TipoObjecto=@Tipo And Objectos.IdObjecto=@Objecto", "@Tipo", OBJ_RELOGIOS, "@Objecto", linha["Localizacao"]);
+                e.Row.Cells[5].Text = relogio.Rows.Count > 0 ? HttpUtility.HtmlEncode(relogio.Rows[0][0] + "") : "";
+            }
+            // Os registos ([01] ... até Total) mostram só a hora HH:mm, sem o código Manual.
+            for (int i = 8; i < linha.DataView.Table.Columns.IndexOf("Total"); i++)
             {
                 if (!(linha[i] is DBNull)) e.Row.Cells[i].Text = Strings.Left(linha[i] + "", 5);
             }
@@ -446,15 +457,16 @@ public partial class pontopessoal
         {
             if (Conversion.Val(LordaVex.FuncoesWeb.LerCampoTabela("FixaImportacaoTabelas", "Opcao", "Opcao = " + opcao + " And CodigoTabela = " + tabelas[i, 0] + " And Tabela = '" + tabelas[i, 1] + "'", "0")) == 0d)
             {
-                LigacaoFastOLEDB.FastExecNonQuery("Insert into FixaImportacaoTabelas(Opcao, CodigoTabela, Tabela, Descricao) values( " + opcao + ", " + tabelas[i, 0] + ", '" + tabelas[i, 1] + "', '" + tabelas[i, 2] + "')");
+                LigacaoOLEDB.Executar("Insert into FixaImportacaoTabelas(Opcao, CodigoTabela, Tabela, Descricao) values(@Opcao, @Codigo, @Tabela, @Descricao)",
+                    "@Opcao", intEsta_Opcao, "@Codigo", Conversions.ToInteger(tabelas[i, 0]), "@Tabela", tabelas[i, 1], "@Descricao", tabelas[i, 2]);
             }
         }
         string lingua = LordaVex.Traducao.getLingua() + "";
         string sql = "SELECT Tabela + '-' + Ltrim(Str(CodigoTabela)) As Tabela, Case When Descricao" + lingua + " Is Null Then Descricao Else Descricao" + lingua + " End As Descricao";
-        sql += " FROM FixaImportacaoTabelas Where FixaImportacaoTabelas.Opcao=" + opcao + " And CodigoTabela In (13, 14, 15, 16) Order By CodigoTabela";
+        sql += " FROM FixaImportacaoTabelas Where FixaImportacaoTabelas.Opcao=@Opcao And CodigoTabela In (13, 14, 15, 16) Order By CodigoTabela";
         cboTabela.DataValueField = "Tabela";
         cboTabela.DataTextField = "Descricao";
-        cboTabela.DataSource = LigacaoFastOLEDB.FastExecReader(sql);
+        cboTabela.DataSource = Ler(sql, "@Opcao", intEsta_Opcao);
         cboTabela.DataBind();
     }
 

@@ -23,10 +23,14 @@
     <asp:Panel ID="pnlTabelasAuxiliares" runat="server" Visible="false">
         <asp:DropDownList ID="cboTabela" runat="server" AutoPostBack="true" OnSelectedIndexChanged="cboTabela_SelectedIndexChanged" />
         <asp:LinkButton ID="lnkTabelaAuxiliarSair" runat="server" Text="Sair" OnClick="lnkTabelaAuxiliarSair_Click" />
-        <asp:GridView ID="grdDadosTabelasAuxiliares" runat="server" AllowPaging="true" OnPageIndexChanging="grdDadosTabelasAuxiliares_PageIndexChanging" OnRowDataBound="grdDadosTabelasAuxiliares_RowDataBound">
+        <asp:GridView ID="grdDadosTabelasAuxiliares" runat="server" AllowPaging="true" AutoGenerateColumns="false" OnPageIndexChanging="grdDadosTabelasAuxiliares_PageIndexChanging" OnRowDataBound="grdDadosTabelasAuxiliares_RowDataBound">
             <Columns>
-                <asp:TemplateField><ItemTemplate><asp:CheckBox ID="chkNotasActiva" runat="server" Enabled="false" /></ItemTemplate></asp:TemplateField>
                 <asp:BoundField DataField="Descricao" HeaderText="Descrição" />
+                <asp:BoundField DataField="Cor" HeaderText="Cor" />
+                <asp:TemplateField HeaderText="Activa"><ItemTemplate><asp:CheckBox ID="chkNotasActiva" runat="server" Enabled="false" /></ItemTemplate></asp:TemplateField>
+                <asp:BoundField DataField="Meses" HeaderText="Meses" />
+                <asp:BoundField DataField="Codigo" />
+                <asp:BoundField DataField="Activa" />
             </Columns>
         </asp:GridView>
         <asp:GridView ID="grdDadosTabelasAuxiliaresObjectos" runat="server" AllowPaging="true" AutoGenerateColumns="false" OnPageIndexChanging="grdDadosTabelasAuxiliaresObjectos_PageIndexChanging" OnRowDataBound="grdDadosTabelasAuxiliaresObjectos_RowDataBound">

@@ -284,7 +284,7 @@ public partial class pontopessoal : System.Web.UI.Page, System.Web.SessionState.
             {
                 if (cboTabela.SelectedValue.Split('-')[0] == "JustificacaoExtras")
                 {
-                    bool activa = e.Row.Cells[checked(e.Row.Cells.Count - 2)].Text == "-1";
+                    bool activa = e.Row.Cells[checked(e.Row.Cells.Count - 1)].Text == "-1";
                     ((CheckBox)e.Row.Cells[1].FindControl("chkNotasActiva")).Checked = activa;
                 }
             }

@@ -1,7 +1,7 @@
 using System;
 using System.Web.UI.WebControls;
 
-// Relatório geral: o título e os registos da SQL que a página de origem entregou em LordaVex.Relatorios.
+// Relatório geral: o título e os registos da SQL que a página de origem entregou em LordaVex.Relatorios, com as células da listagem.
 public partial class relatorios_rptPonto : System.Web.UI.Page
 {
     protected Label lblTitulo;
@@ -13,6 +13,7 @@ public partial class relatorios_rptPonto : System.Web.UI.Page
         string sql = LordaVex.Relatorios.LerSQL();
         if (sql != "")
         {
+            grdDados.RowDataBound += pontopessoal.FormatarLinha;
             grdDados.DataSource = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(sql);
             grdDados.DataBind();
         }

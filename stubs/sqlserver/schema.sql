@@ -1,6 +1,6 @@
 -- Stand-in schema for the program's SQL Server database, on PostgreSQL 15: the tables and views the SQL names, and the settings rows the pages need to open.
 -- Names are written as the code spells them (unquoted, so PostgreSQL folds them); -1/0 flags are smallint.
--- Columns the code adds itself with Alter Table (Objectos.Localizacao/Activo, sisConfiguracaoRelogios.SincronizarHora/ModeloPush) are left out.
+-- Columns the code adds itself with Alter Table (sisConfiguracaoRelogios.SincronizarHora/ModeloPush) are left out; Objectos.Localizacao/Activo, which the punch listing reads, are in.
 
 -- Staff, cost centres, workshops
 CREATE TABLE Pessoal (NumeroEmpregado integer, Nome varchar(100), CentroCusto varchar(20), Oficina varchar(20), TipoEmpregado integer, TipoRefeicao integer, Refeicao integer);
@@ -32,7 +32,7 @@ CREATE TABLE FixaRelatorios (Modulo varchar(50), Opcao integer, Numero integer, 
 CREATE VIEW qryHorasSemanaisEmpregado AS SELECT Pessoal.NumeroEmpregado, 40::double precision AS HorasSemanais FROM Pessoal;
 
 -- Devices (clocks, documents), their images, clock cards and clock-read events
-CREATE TABLE Objectos (IdObjecto integer, TipoObjecto integer, Numero integer, Descricao varchar(100));
+CREATE TABLE Objectos (IdObjecto integer, TipoObjecto integer, Numero integer, Descricao varchar(100), Localizacao varchar(20), Activo smallint);
 CREATE TABLE ObjectosImagens (IdObjecto integer, NumeroEmpregado integer, Indice integer, Data timestamp, Descricao varchar(255), ObjectoStream bytea);
 CREATE VIEW QryDigitais AS SELECT ObjectosImagens.IdObjecto, ObjectosImagens.NumeroEmpregado, Pessoal.Nome, ObjectosImagens.Indice, ObjectosImagens.Data FROM ObjectosImagens INNER JOIN Pessoal ON Pessoal.NumeroEmpregado = ObjectosImagens.NumeroEmpregado;
 CREATE TABLE sisConfiguracaoRelogios (Relogio integer, TipoRelogio integer, EnderecoIP varchar(50), Descricao varchar(100), NumeroSerie varchar(50));

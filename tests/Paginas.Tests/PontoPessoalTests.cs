@@ -52,6 +52,12 @@ namespace Paginas.Tests
             return Regex.Match(entrada.Value, "value=\"([^\"]*)\"").Groups[1].Value;
         }
 
+        /// <summary>The markup of the grid id of the page.</summary>
+        static string Grelha(string pagina, string id)
+        {
+            return Regex.Match(pagina, "(?s)<table[^>]*id=\"" + id + "\".*?</table>").Value;
+        }
+
         static void Dia(Navegador n, int numero, string dia)
         {
             n.Enviar("cboNumeroEmpregadoDia", new Dictionary<string, string> { { "cboNumeroEmpregadoDia", numero.ToString() } }, null, true);
@@ -138,6 +144,36 @@ namespace Paginas.Tests
         }
 
         [Fact]
+        public void ORelatorioGeralMostraAsCelulasDaListagem()
+        {
+            Empregado(93041, "Geral Um");
+            Registo(93041, "2030-08-05", "08:00", 1);
+            Navegador.Exec("Insert Into Ponto (NumeroEmpregado, Data, DataHoraHorario, OrdemEntradaDia, Anulado, Manual) Values (93041, '2030-08-05', '2030-08-05 12:30', 2, 0, -1)");
+            Navegador.Exec("Delete From Faltas Where CodigoFalta=9304", "Insert Into Faltas (CodigoFalta, Descricao, Abreviatura, TipoFalta) Values (9304, 'Falta 9304', 'G93', 0)");
+            Navegador.Exec("Delete From HorasEmpregado Where NumeroEmpregado=93041", "Insert Into HorasEmpregado (NumeroEmpregado, Data, TipoHora, Minutos, CodigoFalta) Values (93041, '2030-08-05', 1, 60, 9304)");
+            Navegador n = Listar("05-08-2030", "05-08-2030");
+            string listagem = Grelha(n.Pagina, "grdDados");
+            Assert.Contains("<td>05-08-2030</td><td>08:00</td><td>12:30</td>", listagem);
+
+            n.Enviar("cboTipoMapa", new Dictionary<string, string> { { "cboTipoMapa", "1" } }, null, true);
+            n.Clicar("btnImprimir");
+            Assert.EndsWith("relatorios/rptPonto.aspx?Filtro=9301", n.Url);
+            Assert.Equal(listagem, Grelha(n.Pagina, "grdDados"));
+        }
+
+        [Fact]
+        public void UmDiaListadoMostraOHorarioEmVigorEALocalizacaoDoRelogio()
+        {
+            Empregado(93051, "Horario Um");
+            Navegador.Exec("Delete From HorarioEmpregado Where NumeroEmpregado=93051",
+                "Insert Into HorarioEmpregado (NumeroEmpregado, DataVigor, Horario) Values (93051, '2030-01-01', 50), (93051, '2030-09-01', 51), (93051, '2030-09-03', 52)");
+            Navegador.Exec("Delete From Objectos Where IdObjecto=9351", "Insert Into Objectos (IdObjecto, TipoObjecto, Numero, Descricao, Localizacao) Values (9351, 57, 5, 'Relogio 9351', 'Portaria 9351')");
+            Navegador.Exec("Insert Into Ponto (NumeroEmpregado, Data, DataHoraHorario, OrdemEntradaDia, Anulado, Manual, IdObjecto) Values (93051, '2030-09-02', '2030-09-02 08:00', 1, 0, 0, 9351)");
+            string pagina = Listar("02-09-2030", "02-09-2030").Pagina;
+            Assert.Contains("<td>93051</td><td>Horario Um</td><td>1-Geral</td><td>&nbsp;</td><td>51</td><td>Portaria 9351</td>", pagina);
+        }
+
+        [Fact]
         public void RecusaImprimirMaisDeTrezentosEmpregados()
         {
             Navegador.Exec("Delete From Ponto Where NumeroEmpregado Between 93101 And 93401");
@@ -171,18 +207,27 @@ namespace Paginas.Tests
 
             Navegador n = Navegador.Entrar(Pagina);
             string pagina = n.Clicar("btnTabelasAuxiliares");
-            Assert.Matches("checked=\"checked\"[^<]*</span></td><td>[ -]*931 - Activa 931", pagina);
-            Assert.DoesNotMatch("checked=\"checked\"[^<]*</span></td><td>[ -]*932 - Inactiva", pagina);
-            Assert.Contains("932 - Inactiva 932", pagina);
+            Assert.Matches("931 - Activa 931</td><td><span[^>]*><input[^>]*checked=\"checked\"", pagina);
+            Assert.Matches("932 - Inactiva 932</td><td><span[^>]*><input[^>]*disabled=\"disabled\" />", pagina);
 
             n.Enviar("cboTabela", new Dictionary<string, string> { { "cboTabela", "CoresGrelha-14" } }, null, true);
-            Assert.Contains("Ponto p/ Falha de Picagem", n.Pagina);
+            Assert.Contains("<td>Ponto p/ Falha de Picagem</td><td>16777215</td>", n.Pagina);
 
             pagina = n.Enviar("cboTabela", new Dictionary<string, string> { { "cboTabela", "Objectos-16" } }, null, true);
             Assert.Matches("(?s)<td>9341</td><td>&nbsp;</td>.*<td>Porta.Sul</td><td>Porta.Sul</td>", pagina);
             Assert.Contains("gio ZK</td>", pagina);
             Assert.Equal("-1", Valor("Select Activo From Objectos Where IdObjecto=9341"));
             Assert.True(LordaVex.FuncoesWeb.TemCampo("sisConfiguracaoRelogios", "SincronizarHora"));
+        }
+
+        [Fact]
+        public void OsTiposDeHoraMostramOsMeses()
+        {
+            Navegador.Exec("Update FixaTiposHora Set Meses=9 Where TipoHora=6");
+            Navegador n = Navegador.Entrar(Pagina);
+            n.Clicar("btnTabelasAuxiliares");
+            string grelha = Grelha(n.Enviar("cboTabela", new Dictionary<string, string> { { "cboTabela", "FixaTiposHora-15" } }, null, true), "grdDadosTabelasAuxiliares");
+            Assert.Matches("<th scope=\"col\">Meses</th>(?s).*</td><td>9</td>", grelha);
         }
     }
 }
