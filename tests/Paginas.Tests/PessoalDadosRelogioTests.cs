@@ -27,7 +27,7 @@ namespace Paginas.Tests
         /// <summary>A saved filter of option 15 made the default of employee 1; a line with Valor "?" asks for its value.</summary>
         static void Filtro(int filtro, params string[] linhas)
         {
-            Navegador.Exec("Delete From OpcoesFiltros Where Opcao=15");
+            Navegador.Exec("Delete From OpcoesFiltros Where Opcao=15 Or Filtro=" + filtro);
             Navegador.Exec("Delete From OpcoesFiltrosLinhas Where Opcao=15");
             Navegador.Exec("Delete From OpcoesFiltrosLinhasValores Where Filtro Between 9200 And 9299");
             Navegador.Exec("Delete From OpcoesFiltrosDefault Where Opcao=15");
