@@ -49,9 +49,12 @@ Partial Public Module FuncoesWeb
         ' The list is SQL text: only digits, signs, commas and brackets may pass.
         If Codigos = "" Or Codigos Like "*[!0-9,() -]*" Then Codigos = "(Null)"
         Dim strSql As String = "Select Sum(Case When TipoHora=4 And Sinal=-1 Then -Minutos When TipoHora=4 Then Minutos Else -Minutos End) From HorasEmpregado" & _
-            " Where NumeroEmpregado=" & CLng(Val(NumeroEmpregado & "")) & " And Data>='" & Format(DataInicio, "yyyy-MM-dd") & "' And Data<='" & Format(Data, "yyyy-MM-dd") & "'" & _
+            " Where NumeroEmpregado=@Empregado And Data>=@Inicio And Data<=@Fim" & _
             " And (TipoHora=4 Or (TipoHora=1 And CodigoFalta In " & Codigos & "))"
-        Return strSomaHoras(CLng(Val(LigacaoFastOLEDB.FastExecScalar(strSql) & "")))
+        Dim Ligacao As New LigacaoOLEDB(), Saldo As New DataTable()
+        Ligacao.DefinirComando(strSql, "@Empregado", CLng(Val(NumeroEmpregado & "")), "@Inicio", DataInicio.Date, "@Fim", Data.Date)
+        Try : Ligacao.DataAdapter.Fill(Saldo) : Catch : End Try
+        Return strSomaHoras(CLng(Val(If(Saldo.Rows.Count = 0, "", Saldo.Rows(0)(0) & ""))))
     End Function
 
     ''' <summary>

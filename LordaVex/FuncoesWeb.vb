@@ -210,8 +210,10 @@ Partial Public Module FuncoesWeb
     ''' is closed (Situacao 2); otherwise the Situacao found (1 = open), or 0 when no period covers them.
     ''' </summary>
     Public Function ValidaMesAberto(ByVal DataInicio As Date, ByVal DataFim As Date, ByRef Mensagem As String) As Integer
-        Dim Situacao As Integer = CInt(Val(LigacaoFastOLEDB.FastExecScalar("Select Max(Situacao) From MesesAberturaFecho Where DataInicio<='" &
-                                                    DataFim.ToString("yyyy-MM-dd") & "' And DataFim>='" & DataInicio.ToString("yyyy-MM-dd") & "'") & ""))
+        Dim Ligacao As New LigacaoOLEDB(), Periodos As New DataTable()
+        Ligacao.DefinirComando("Select Max(Situacao) From MesesAberturaFecho Where DataInicio<=@Fim And DataFim>=@Inicio", "@Fim", DataFim.Date, "@Inicio", DataInicio.Date)
+        Try : Ligacao.DataAdapter.Fill(Periodos) : Catch : End Try
+        Dim Situacao As Integer = If(Periodos.Rows.Count = 0, 0, CInt(Val(Periodos.Rows(0)(0) & "")))
         If Situacao = 2 Then Mensagem = "Aviso: O período de " & DataInicio.ToString("dd-MM-yyyy") & " está fechado."
         Return Situacao
     End Function
@@ -231,15 +233,18 @@ Partial Public Module FuncoesWeb
     ''' </summary>
     Public Function SaldoAcumuladoPreco(ByVal Armazem As String, ByVal SaldoEntrada As Long, ByVal SaldoSaida As Long, ByVal DataInicio As Date,
                                         ByVal Data As Object, ByVal Tipo As Integer, ByVal SomaAnterior As Double) As Double
-        Dim Inicio As String = "'" & DataInicio.ToString("yyyy-MM-dd") & "'"
-        Dim Dia As String = "'" & CDate(Data).ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture) & "'"
-        Dim Receitas As Object = LigacaoFastOLEDB.FastExecScalar("Select Sum(MeiosMateriaisEntradasLinhas.Preco) From MeiosMateriaisEntradasLinhas Inner Join MeiosMateriaisEntradas On MeiosMateriaisEntradasLinhas.Entrada = MeiosMateriaisEntradas.Entrada And MeiosMateriaisEntradasLinhas.Armazem = MeiosMateriaisEntradas.Armazem" &
-            " Where MeiosMateriaisEntradas.Armazem=" & Aspas(Armazem) & " And MeiosMateriaisEntradas.Data>=" & Inicio &
-            " And (MeiosMateriaisEntradas.Data<" & Dia & " Or (MeiosMateriaisEntradas.Data=" & Dia & " And MeiosMateriaisEntradas.Entrada<=" & SaldoEntrada & "))")
-        Dim Despesas As Object = LigacaoFastOLEDB.FastExecScalar("Select Sum(MeiosMateriaisSaidasLinhas.Preco) From MeiosMateriaisSaidasLinhas Inner Join MeiosMateriaisSaidas On MeiosMateriaisSaidasLinhas.Saida = MeiosMateriaisSaidas.Saida And MeiosMateriaisSaidasLinhas.Armazem = MeiosMateriaisSaidas.Armazem" &
-            " Where MeiosMateriaisSaidas.Armazem=" & Aspas(Armazem) & " And MeiosMateriaisSaidas.Data>=" & Inicio &
-            " And (MeiosMateriaisSaidas.Data<" & Dia & " Or (MeiosMateriaisSaidas.Data=" & Dia & " And MeiosMateriaisSaidas.Saida<=" & SaldoSaida & "))")
-        Return CDbl(If(Receitas, 0)) - CDbl(If(Despesas, 0))
+        Dim Soma = Function(Sql As String) As Double
+                       Dim Ligacao As New LigacaoOLEDB(), Somas As New DataTable()
+                       Ligacao.DefinirComando(Sql, "@Armazem", Armazem & "", "@Inicio", DataInicio.Date, "@Dia", CDate(Data), "@Entrada", SaldoEntrada, "@Saida", SaldoSaida)
+                       Try : Ligacao.DataAdapter.Fill(Somas) : Catch : End Try
+                       Return If(Somas.Rows.Count = 0 OrElse IsDBNull(Somas.Rows(0)(0)), 0, CDbl(Somas.Rows(0)(0)))
+                   End Function
+        Return Soma("Select Sum(MeiosMateriaisEntradasLinhas.Preco) From MeiosMateriaisEntradasLinhas Inner Join MeiosMateriaisEntradas On MeiosMateriaisEntradasLinhas.Entrada = MeiosMateriaisEntradas.Entrada And MeiosMateriaisEntradasLinhas.Armazem = MeiosMateriaisEntradas.Armazem" &
+            " Where MeiosMateriaisEntradas.Armazem=@Armazem And MeiosMateriaisEntradas.Data>=@Inicio" &
+            " And (MeiosMateriaisEntradas.Data<@Dia Or (MeiosMateriaisEntradas.Data=@Dia And MeiosMateriaisEntradas.Entrada<=@Entrada))") -
+            Soma("Select Sum(MeiosMateriaisSaidasLinhas.Preco) From MeiosMateriaisSaidasLinhas Inner Join MeiosMateriaisSaidas On MeiosMateriaisSaidasLinhas.Saida = MeiosMateriaisSaidas.Saida And MeiosMateriaisSaidasLinhas.Armazem = MeiosMateriaisSaidas.Armazem" &
+            " Where MeiosMateriaisSaidas.Armazem=@Armazem And MeiosMateriaisSaidas.Data>=@Inicio" &
+            " And (MeiosMateriaisSaidas.Data<@Dia Or (MeiosMateriaisSaidas.Data=@Dia And MeiosMateriaisSaidas.Saida<=@Saida))")
     End Function
 
 #End Region

@@ -148,581 +148,2020 @@ Partial Public Class relatorios_rptPontoEmpPagina
         rsDados.Clear()
     End Sub
 
-    Protected ReadOnly Cabecalho1 As Action = Sub() Cabecalho(1)
-    Protected ReadOnly CarregaGrelha1 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(1, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho2 As Action = Sub() Cabecalho(2)
-    Protected ReadOnly CarregaGrelha2 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(2, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho3 As Action = Sub() Cabecalho(3)
-    Protected ReadOnly CarregaGrelha3 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(3, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho4 As Action = Sub() Cabecalho(4)
-    Protected ReadOnly CarregaGrelha4 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(4, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho5 As Action = Sub() Cabecalho(5)
-    Protected ReadOnly CarregaGrelha5 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(5, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho6 As Action = Sub() Cabecalho(6)
-    Protected ReadOnly CarregaGrelha6 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(6, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho7 As Action = Sub() Cabecalho(7)
-    Protected ReadOnly CarregaGrelha7 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(7, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho8 As Action = Sub() Cabecalho(8)
-    Protected ReadOnly CarregaGrelha8 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(8, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho9 As Action = Sub() Cabecalho(9)
-    Protected ReadOnly CarregaGrelha9 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(9, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho10 As Action = Sub() Cabecalho(10)
-    Protected ReadOnly CarregaGrelha10 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(10, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho11 As Action = Sub() Cabecalho(11)
-    Protected ReadOnly CarregaGrelha11 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(11, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho12 As Action = Sub() Cabecalho(12)
-    Protected ReadOnly CarregaGrelha12 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(12, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho13 As Action = Sub() Cabecalho(13)
-    Protected ReadOnly CarregaGrelha13 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(13, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho14 As Action = Sub() Cabecalho(14)
-    Protected ReadOnly CarregaGrelha14 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(14, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho15 As Action = Sub() Cabecalho(15)
-    Protected ReadOnly CarregaGrelha15 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(15, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho16 As Action = Sub() Cabecalho(16)
-    Protected ReadOnly CarregaGrelha16 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(16, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho17 As Action = Sub() Cabecalho(17)
-    Protected ReadOnly CarregaGrelha17 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(17, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho18 As Action = Sub() Cabecalho(18)
-    Protected ReadOnly CarregaGrelha18 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(18, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho19 As Action = Sub() Cabecalho(19)
-    Protected ReadOnly CarregaGrelha19 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(19, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho20 As Action = Sub() Cabecalho(20)
-    Protected ReadOnly CarregaGrelha20 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(20, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho21 As Action = Sub() Cabecalho(21)
-    Protected ReadOnly CarregaGrelha21 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(21, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho22 As Action = Sub() Cabecalho(22)
-    Protected ReadOnly CarregaGrelha22 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(22, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho23 As Action = Sub() Cabecalho(23)
-    Protected ReadOnly CarregaGrelha23 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(23, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho24 As Action = Sub() Cabecalho(24)
-    Protected ReadOnly CarregaGrelha24 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(24, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho25 As Action = Sub() Cabecalho(25)
-    Protected ReadOnly CarregaGrelha25 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(25, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho26 As Action = Sub() Cabecalho(26)
-    Protected ReadOnly CarregaGrelha26 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(26, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho27 As Action = Sub() Cabecalho(27)
-    Protected ReadOnly CarregaGrelha27 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(27, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho28 As Action = Sub() Cabecalho(28)
-    Protected ReadOnly CarregaGrelha28 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(28, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho29 As Action = Sub() Cabecalho(29)
-    Protected ReadOnly CarregaGrelha29 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(29, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho30 As Action = Sub() Cabecalho(30)
-    Protected ReadOnly CarregaGrelha30 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(30, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho31 As Action = Sub() Cabecalho(31)
-    Protected ReadOnly CarregaGrelha31 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(31, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho32 As Action = Sub() Cabecalho(32)
-    Protected ReadOnly CarregaGrelha32 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(32, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho33 As Action = Sub() Cabecalho(33)
-    Protected ReadOnly CarregaGrelha33 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(33, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho34 As Action = Sub() Cabecalho(34)
-    Protected ReadOnly CarregaGrelha34 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(34, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho35 As Action = Sub() Cabecalho(35)
-    Protected ReadOnly CarregaGrelha35 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(35, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho36 As Action = Sub() Cabecalho(36)
-    Protected ReadOnly CarregaGrelha36 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(36, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho37 As Action = Sub() Cabecalho(37)
-    Protected ReadOnly CarregaGrelha37 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(37, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho38 As Action = Sub() Cabecalho(38)
-    Protected ReadOnly CarregaGrelha38 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(38, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho39 As Action = Sub() Cabecalho(39)
-    Protected ReadOnly CarregaGrelha39 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(39, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho40 As Action = Sub() Cabecalho(40)
-    Protected ReadOnly CarregaGrelha40 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(40, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho41 As Action = Sub() Cabecalho(41)
-    Protected ReadOnly CarregaGrelha41 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(41, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho42 As Action = Sub() Cabecalho(42)
-    Protected ReadOnly CarregaGrelha42 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(42, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho43 As Action = Sub() Cabecalho(43)
-    Protected ReadOnly CarregaGrelha43 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(43, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho44 As Action = Sub() Cabecalho(44)
-    Protected ReadOnly CarregaGrelha44 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(44, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho45 As Action = Sub() Cabecalho(45)
-    Protected ReadOnly CarregaGrelha45 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(45, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho46 As Action = Sub() Cabecalho(46)
-    Protected ReadOnly CarregaGrelha46 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(46, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho47 As Action = Sub() Cabecalho(47)
-    Protected ReadOnly CarregaGrelha47 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(47, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho48 As Action = Sub() Cabecalho(48)
-    Protected ReadOnly CarregaGrelha48 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(48, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho49 As Action = Sub() Cabecalho(49)
-    Protected ReadOnly CarregaGrelha49 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(49, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho50 As Action = Sub() Cabecalho(50)
-    Protected ReadOnly CarregaGrelha50 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(50, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho51 As Action = Sub() Cabecalho(51)
-    Protected ReadOnly CarregaGrelha51 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(51, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho52 As Action = Sub() Cabecalho(52)
-    Protected ReadOnly CarregaGrelha52 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(52, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho53 As Action = Sub() Cabecalho(53)
-    Protected ReadOnly CarregaGrelha53 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(53, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho54 As Action = Sub() Cabecalho(54)
-    Protected ReadOnly CarregaGrelha54 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(54, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho55 As Action = Sub() Cabecalho(55)
-    Protected ReadOnly CarregaGrelha55 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(55, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho56 As Action = Sub() Cabecalho(56)
-    Protected ReadOnly CarregaGrelha56 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(56, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho57 As Action = Sub() Cabecalho(57)
-    Protected ReadOnly CarregaGrelha57 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(57, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho58 As Action = Sub() Cabecalho(58)
-    Protected ReadOnly CarregaGrelha58 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(58, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho59 As Action = Sub() Cabecalho(59)
-    Protected ReadOnly CarregaGrelha59 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(59, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho60 As Action = Sub() Cabecalho(60)
-    Protected ReadOnly CarregaGrelha60 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(60, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho61 As Action = Sub() Cabecalho(61)
-    Protected ReadOnly CarregaGrelha61 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(61, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho62 As Action = Sub() Cabecalho(62)
-    Protected ReadOnly CarregaGrelha62 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(62, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho63 As Action = Sub() Cabecalho(63)
-    Protected ReadOnly CarregaGrelha63 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(63, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho64 As Action = Sub() Cabecalho(64)
-    Protected ReadOnly CarregaGrelha64 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(64, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho65 As Action = Sub() Cabecalho(65)
-    Protected ReadOnly CarregaGrelha65 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(65, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho66 As Action = Sub() Cabecalho(66)
-    Protected ReadOnly CarregaGrelha66 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(66, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho67 As Action = Sub() Cabecalho(67)
-    Protected ReadOnly CarregaGrelha67 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(67, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho68 As Action = Sub() Cabecalho(68)
-    Protected ReadOnly CarregaGrelha68 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(68, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho69 As Action = Sub() Cabecalho(69)
-    Protected ReadOnly CarregaGrelha69 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(69, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho70 As Action = Sub() Cabecalho(70)
-    Protected ReadOnly CarregaGrelha70 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(70, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho71 As Action = Sub() Cabecalho(71)
-    Protected ReadOnly CarregaGrelha71 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(71, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho72 As Action = Sub() Cabecalho(72)
-    Protected ReadOnly CarregaGrelha72 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(72, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho73 As Action = Sub() Cabecalho(73)
-    Protected ReadOnly CarregaGrelha73 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(73, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho74 As Action = Sub() Cabecalho(74)
-    Protected ReadOnly CarregaGrelha74 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(74, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho75 As Action = Sub() Cabecalho(75)
-    Protected ReadOnly CarregaGrelha75 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(75, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho76 As Action = Sub() Cabecalho(76)
-    Protected ReadOnly CarregaGrelha76 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(76, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho77 As Action = Sub() Cabecalho(77)
-    Protected ReadOnly CarregaGrelha77 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(77, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho78 As Action = Sub() Cabecalho(78)
-    Protected ReadOnly CarregaGrelha78 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(78, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho79 As Action = Sub() Cabecalho(79)
-    Protected ReadOnly CarregaGrelha79 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(79, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho80 As Action = Sub() Cabecalho(80)
-    Protected ReadOnly CarregaGrelha80 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(80, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho81 As Action = Sub() Cabecalho(81)
-    Protected ReadOnly CarregaGrelha81 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(81, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho82 As Action = Sub() Cabecalho(82)
-    Protected ReadOnly CarregaGrelha82 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(82, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho83 As Action = Sub() Cabecalho(83)
-    Protected ReadOnly CarregaGrelha83 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(83, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho84 As Action = Sub() Cabecalho(84)
-    Protected ReadOnly CarregaGrelha84 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(84, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho85 As Action = Sub() Cabecalho(85)
-    Protected ReadOnly CarregaGrelha85 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(85, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho86 As Action = Sub() Cabecalho(86)
-    Protected ReadOnly CarregaGrelha86 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(86, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho87 As Action = Sub() Cabecalho(87)
-    Protected ReadOnly CarregaGrelha87 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(87, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho88 As Action = Sub() Cabecalho(88)
-    Protected ReadOnly CarregaGrelha88 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(88, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho89 As Action = Sub() Cabecalho(89)
-    Protected ReadOnly CarregaGrelha89 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(89, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho90 As Action = Sub() Cabecalho(90)
-    Protected ReadOnly CarregaGrelha90 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(90, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho91 As Action = Sub() Cabecalho(91)
-    Protected ReadOnly CarregaGrelha91 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(91, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho92 As Action = Sub() Cabecalho(92)
-    Protected ReadOnly CarregaGrelha92 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(92, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho93 As Action = Sub() Cabecalho(93)
-    Protected ReadOnly CarregaGrelha93 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(93, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho94 As Action = Sub() Cabecalho(94)
-    Protected ReadOnly CarregaGrelha94 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(94, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho95 As Action = Sub() Cabecalho(95)
-    Protected ReadOnly CarregaGrelha95 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(95, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho96 As Action = Sub() Cabecalho(96)
-    Protected ReadOnly CarregaGrelha96 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(96, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho97 As Action = Sub() Cabecalho(97)
-    Protected ReadOnly CarregaGrelha97 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(97, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho98 As Action = Sub() Cabecalho(98)
-    Protected ReadOnly CarregaGrelha98 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(98, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho99 As Action = Sub() Cabecalho(99)
-    Protected ReadOnly CarregaGrelha99 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(99, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho100 As Action = Sub() Cabecalho(100)
-    Protected ReadOnly CarregaGrelha100 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(100, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho101 As Action = Sub() Cabecalho(101)
-    Protected ReadOnly CarregaGrelha101 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(101, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho102 As Action = Sub() Cabecalho(102)
-    Protected ReadOnly CarregaGrelha102 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(102, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho103 As Action = Sub() Cabecalho(103)
-    Protected ReadOnly CarregaGrelha103 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(103, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho104 As Action = Sub() Cabecalho(104)
-    Protected ReadOnly CarregaGrelha104 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(104, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho105 As Action = Sub() Cabecalho(105)
-    Protected ReadOnly CarregaGrelha105 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(105, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho106 As Action = Sub() Cabecalho(106)
-    Protected ReadOnly CarregaGrelha106 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(106, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho107 As Action = Sub() Cabecalho(107)
-    Protected ReadOnly CarregaGrelha107 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(107, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho108 As Action = Sub() Cabecalho(108)
-    Protected ReadOnly CarregaGrelha108 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(108, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho109 As Action = Sub() Cabecalho(109)
-    Protected ReadOnly CarregaGrelha109 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(109, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho110 As Action = Sub() Cabecalho(110)
-    Protected ReadOnly CarregaGrelha110 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(110, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho111 As Action = Sub() Cabecalho(111)
-    Protected ReadOnly CarregaGrelha111 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(111, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho112 As Action = Sub() Cabecalho(112)
-    Protected ReadOnly CarregaGrelha112 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(112, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho113 As Action = Sub() Cabecalho(113)
-    Protected ReadOnly CarregaGrelha113 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(113, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho114 As Action = Sub() Cabecalho(114)
-    Protected ReadOnly CarregaGrelha114 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(114, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho115 As Action = Sub() Cabecalho(115)
-    Protected ReadOnly CarregaGrelha115 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(115, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho116 As Action = Sub() Cabecalho(116)
-    Protected ReadOnly CarregaGrelha116 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(116, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho117 As Action = Sub() Cabecalho(117)
-    Protected ReadOnly CarregaGrelha117 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(117, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho118 As Action = Sub() Cabecalho(118)
-    Protected ReadOnly CarregaGrelha118 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(118, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho119 As Action = Sub() Cabecalho(119)
-    Protected ReadOnly CarregaGrelha119 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(119, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho120 As Action = Sub() Cabecalho(120)
-    Protected ReadOnly CarregaGrelha120 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(120, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho121 As Action = Sub() Cabecalho(121)
-    Protected ReadOnly CarregaGrelha121 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(121, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho122 As Action = Sub() Cabecalho(122)
-    Protected ReadOnly CarregaGrelha122 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(122, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho123 As Action = Sub() Cabecalho(123)
-    Protected ReadOnly CarregaGrelha123 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(123, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho124 As Action = Sub() Cabecalho(124)
-    Protected ReadOnly CarregaGrelha124 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(124, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho125 As Action = Sub() Cabecalho(125)
-    Protected ReadOnly CarregaGrelha125 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(125, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho126 As Action = Sub() Cabecalho(126)
-    Protected ReadOnly CarregaGrelha126 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(126, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho127 As Action = Sub() Cabecalho(127)
-    Protected ReadOnly CarregaGrelha127 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(127, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho128 As Action = Sub() Cabecalho(128)
-    Protected ReadOnly CarregaGrelha128 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(128, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho129 As Action = Sub() Cabecalho(129)
-    Protected ReadOnly CarregaGrelha129 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(129, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho130 As Action = Sub() Cabecalho(130)
-    Protected ReadOnly CarregaGrelha130 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(130, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho131 As Action = Sub() Cabecalho(131)
-    Protected ReadOnly CarregaGrelha131 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(131, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho132 As Action = Sub() Cabecalho(132)
-    Protected ReadOnly CarregaGrelha132 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(132, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho133 As Action = Sub() Cabecalho(133)
-    Protected ReadOnly CarregaGrelha133 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(133, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho134 As Action = Sub() Cabecalho(134)
-    Protected ReadOnly CarregaGrelha134 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(134, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho135 As Action = Sub() Cabecalho(135)
-    Protected ReadOnly CarregaGrelha135 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(135, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho136 As Action = Sub() Cabecalho(136)
-    Protected ReadOnly CarregaGrelha136 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(136, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho137 As Action = Sub() Cabecalho(137)
-    Protected ReadOnly CarregaGrelha137 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(137, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho138 As Action = Sub() Cabecalho(138)
-    Protected ReadOnly CarregaGrelha138 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(138, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho139 As Action = Sub() Cabecalho(139)
-    Protected ReadOnly CarregaGrelha139 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(139, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho140 As Action = Sub() Cabecalho(140)
-    Protected ReadOnly CarregaGrelha140 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(140, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho141 As Action = Sub() Cabecalho(141)
-    Protected ReadOnly CarregaGrelha141 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(141, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho142 As Action = Sub() Cabecalho(142)
-    Protected ReadOnly CarregaGrelha142 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(142, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho143 As Action = Sub() Cabecalho(143)
-    Protected ReadOnly CarregaGrelha143 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(143, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho144 As Action = Sub() Cabecalho(144)
-    Protected ReadOnly CarregaGrelha144 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(144, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho145 As Action = Sub() Cabecalho(145)
-    Protected ReadOnly CarregaGrelha145 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(145, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho146 As Action = Sub() Cabecalho(146)
-    Protected ReadOnly CarregaGrelha146 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(146, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho147 As Action = Sub() Cabecalho(147)
-    Protected ReadOnly CarregaGrelha147 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(147, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho148 As Action = Sub() Cabecalho(148)
-    Protected ReadOnly CarregaGrelha148 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(148, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho149 As Action = Sub() Cabecalho(149)
-    Protected ReadOnly CarregaGrelha149 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(149, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho150 As Action = Sub() Cabecalho(150)
-    Protected ReadOnly CarregaGrelha150 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(150, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho151 As Action = Sub() Cabecalho(151)
-    Protected ReadOnly CarregaGrelha151 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(151, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho152 As Action = Sub() Cabecalho(152)
-    Protected ReadOnly CarregaGrelha152 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(152, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho153 As Action = Sub() Cabecalho(153)
-    Protected ReadOnly CarregaGrelha153 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(153, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho154 As Action = Sub() Cabecalho(154)
-    Protected ReadOnly CarregaGrelha154 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(154, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho155 As Action = Sub() Cabecalho(155)
-    Protected ReadOnly CarregaGrelha155 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(155, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho156 As Action = Sub() Cabecalho(156)
-    Protected ReadOnly CarregaGrelha156 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(156, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho157 As Action = Sub() Cabecalho(157)
-    Protected ReadOnly CarregaGrelha157 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(157, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho158 As Action = Sub() Cabecalho(158)
-    Protected ReadOnly CarregaGrelha158 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(158, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho159 As Action = Sub() Cabecalho(159)
-    Protected ReadOnly CarregaGrelha159 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(159, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho160 As Action = Sub() Cabecalho(160)
-    Protected ReadOnly CarregaGrelha160 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(160, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho161 As Action = Sub() Cabecalho(161)
-    Protected ReadOnly CarregaGrelha161 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(161, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho162 As Action = Sub() Cabecalho(162)
-    Protected ReadOnly CarregaGrelha162 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(162, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho163 As Action = Sub() Cabecalho(163)
-    Protected ReadOnly CarregaGrelha163 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(163, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho164 As Action = Sub() Cabecalho(164)
-    Protected ReadOnly CarregaGrelha164 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(164, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho165 As Action = Sub() Cabecalho(165)
-    Protected ReadOnly CarregaGrelha165 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(165, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho166 As Action = Sub() Cabecalho(166)
-    Protected ReadOnly CarregaGrelha166 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(166, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho167 As Action = Sub() Cabecalho(167)
-    Protected ReadOnly CarregaGrelha167 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(167, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho168 As Action = Sub() Cabecalho(168)
-    Protected ReadOnly CarregaGrelha168 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(168, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho169 As Action = Sub() Cabecalho(169)
-    Protected ReadOnly CarregaGrelha169 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(169, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho170 As Action = Sub() Cabecalho(170)
-    Protected ReadOnly CarregaGrelha170 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(170, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho171 As Action = Sub() Cabecalho(171)
-    Protected ReadOnly CarregaGrelha171 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(171, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho172 As Action = Sub() Cabecalho(172)
-    Protected ReadOnly CarregaGrelha172 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(172, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho173 As Action = Sub() Cabecalho(173)
-    Protected ReadOnly CarregaGrelha173 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(173, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho174 As Action = Sub() Cabecalho(174)
-    Protected ReadOnly CarregaGrelha174 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(174, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho175 As Action = Sub() Cabecalho(175)
-    Protected ReadOnly CarregaGrelha175 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(175, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho176 As Action = Sub() Cabecalho(176)
-    Protected ReadOnly CarregaGrelha176 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(176, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho177 As Action = Sub() Cabecalho(177)
-    Protected ReadOnly CarregaGrelha177 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(177, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho178 As Action = Sub() Cabecalho(178)
-    Protected ReadOnly CarregaGrelha178 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(178, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho179 As Action = Sub() Cabecalho(179)
-    Protected ReadOnly CarregaGrelha179 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(179, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho180 As Action = Sub() Cabecalho(180)
-    Protected ReadOnly CarregaGrelha180 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(180, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho181 As Action = Sub() Cabecalho(181)
-    Protected ReadOnly CarregaGrelha181 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(181, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho182 As Action = Sub() Cabecalho(182)
-    Protected ReadOnly CarregaGrelha182 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(182, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho183 As Action = Sub() Cabecalho(183)
-    Protected ReadOnly CarregaGrelha183 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(183, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho184 As Action = Sub() Cabecalho(184)
-    Protected ReadOnly CarregaGrelha184 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(184, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho185 As Action = Sub() Cabecalho(185)
-    Protected ReadOnly CarregaGrelha185 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(185, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho186 As Action = Sub() Cabecalho(186)
-    Protected ReadOnly CarregaGrelha186 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(186, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho187 As Action = Sub() Cabecalho(187)
-    Protected ReadOnly CarregaGrelha187 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(187, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho188 As Action = Sub() Cabecalho(188)
-    Protected ReadOnly CarregaGrelha188 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(188, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho189 As Action = Sub() Cabecalho(189)
-    Protected ReadOnly CarregaGrelha189 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(189, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho190 As Action = Sub() Cabecalho(190)
-    Protected ReadOnly CarregaGrelha190 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(190, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho191 As Action = Sub() Cabecalho(191)
-    Protected ReadOnly CarregaGrelha191 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(191, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho192 As Action = Sub() Cabecalho(192)
-    Protected ReadOnly CarregaGrelha192 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(192, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho193 As Action = Sub() Cabecalho(193)
-    Protected ReadOnly CarregaGrelha193 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(193, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho194 As Action = Sub() Cabecalho(194)
-    Protected ReadOnly CarregaGrelha194 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(194, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho195 As Action = Sub() Cabecalho(195)
-    Protected ReadOnly CarregaGrelha195 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(195, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho196 As Action = Sub() Cabecalho(196)
-    Protected ReadOnly CarregaGrelha196 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(196, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho197 As Action = Sub() Cabecalho(197)
-    Protected ReadOnly CarregaGrelha197 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(197, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho198 As Action = Sub() Cabecalho(198)
-    Protected ReadOnly CarregaGrelha198 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(198, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho199 As Action = Sub() Cabecalho(199)
-    Protected ReadOnly CarregaGrelha199 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(199, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho200 As Action = Sub() Cabecalho(200)
-    Protected ReadOnly CarregaGrelha200 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(200, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho201 As Action = Sub() Cabecalho(201)
-    Protected ReadOnly CarregaGrelha201 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(201, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho202 As Action = Sub() Cabecalho(202)
-    Protected ReadOnly CarregaGrelha202 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(202, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho203 As Action = Sub() Cabecalho(203)
-    Protected ReadOnly CarregaGrelha203 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(203, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho204 As Action = Sub() Cabecalho(204)
-    Protected ReadOnly CarregaGrelha204 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(204, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho205 As Action = Sub() Cabecalho(205)
-    Protected ReadOnly CarregaGrelha205 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(205, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho206 As Action = Sub() Cabecalho(206)
-    Protected ReadOnly CarregaGrelha206 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(206, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho207 As Action = Sub() Cabecalho(207)
-    Protected ReadOnly CarregaGrelha207 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(207, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho208 As Action = Sub() Cabecalho(208)
-    Protected ReadOnly CarregaGrelha208 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(208, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho209 As Action = Sub() Cabecalho(209)
-    Protected ReadOnly CarregaGrelha209 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(209, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho210 As Action = Sub() Cabecalho(210)
-    Protected ReadOnly CarregaGrelha210 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(210, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho211 As Action = Sub() Cabecalho(211)
-    Protected ReadOnly CarregaGrelha211 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(211, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho212 As Action = Sub() Cabecalho(212)
-    Protected ReadOnly CarregaGrelha212 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(212, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho213 As Action = Sub() Cabecalho(213)
-    Protected ReadOnly CarregaGrelha213 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(213, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho214 As Action = Sub() Cabecalho(214)
-    Protected ReadOnly CarregaGrelha214 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(214, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho215 As Action = Sub() Cabecalho(215)
-    Protected ReadOnly CarregaGrelha215 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(215, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho216 As Action = Sub() Cabecalho(216)
-    Protected ReadOnly CarregaGrelha216 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(216, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho217 As Action = Sub() Cabecalho(217)
-    Protected ReadOnly CarregaGrelha217 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(217, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho218 As Action = Sub() Cabecalho(218)
-    Protected ReadOnly CarregaGrelha218 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(218, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho219 As Action = Sub() Cabecalho(219)
-    Protected ReadOnly CarregaGrelha219 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(219, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho220 As Action = Sub() Cabecalho(220)
-    Protected ReadOnly CarregaGrelha220 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(220, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho221 As Action = Sub() Cabecalho(221)
-    Protected ReadOnly CarregaGrelha221 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(221, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho222 As Action = Sub() Cabecalho(222)
-    Protected ReadOnly CarregaGrelha222 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(222, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho223 As Action = Sub() Cabecalho(223)
-    Protected ReadOnly CarregaGrelha223 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(223, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho224 As Action = Sub() Cabecalho(224)
-    Protected ReadOnly CarregaGrelha224 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(224, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho225 As Action = Sub() Cabecalho(225)
-    Protected ReadOnly CarregaGrelha225 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(225, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho226 As Action = Sub() Cabecalho(226)
-    Protected ReadOnly CarregaGrelha226 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(226, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho227 As Action = Sub() Cabecalho(227)
-    Protected ReadOnly CarregaGrelha227 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(227, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho228 As Action = Sub() Cabecalho(228)
-    Protected ReadOnly CarregaGrelha228 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(228, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho229 As Action = Sub() Cabecalho(229)
-    Protected ReadOnly CarregaGrelha229 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(229, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho230 As Action = Sub() Cabecalho(230)
-    Protected ReadOnly CarregaGrelha230 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(230, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho231 As Action = Sub() Cabecalho(231)
-    Protected ReadOnly CarregaGrelha231 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(231, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho232 As Action = Sub() Cabecalho(232)
-    Protected ReadOnly CarregaGrelha232 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(232, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho233 As Action = Sub() Cabecalho(233)
-    Protected ReadOnly CarregaGrelha233 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(233, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho234 As Action = Sub() Cabecalho(234)
-    Protected ReadOnly CarregaGrelha234 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(234, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho235 As Action = Sub() Cabecalho(235)
-    Protected ReadOnly CarregaGrelha235 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(235, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho236 As Action = Sub() Cabecalho(236)
-    Protected ReadOnly CarregaGrelha236 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(236, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho237 As Action = Sub() Cabecalho(237)
-    Protected ReadOnly CarregaGrelha237 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(237, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho238 As Action = Sub() Cabecalho(238)
-    Protected ReadOnly CarregaGrelha238 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(238, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho239 As Action = Sub() Cabecalho(239)
-    Protected ReadOnly CarregaGrelha239 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(239, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho240 As Action = Sub() Cabecalho(240)
-    Protected ReadOnly CarregaGrelha240 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(240, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho241 As Action = Sub() Cabecalho(241)
-    Protected ReadOnly CarregaGrelha241 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(241, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho242 As Action = Sub() Cabecalho(242)
-    Protected ReadOnly CarregaGrelha242 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(242, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho243 As Action = Sub() Cabecalho(243)
-    Protected ReadOnly CarregaGrelha243 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(243, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho244 As Action = Sub() Cabecalho(244)
-    Protected ReadOnly CarregaGrelha244 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(244, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho245 As Action = Sub() Cabecalho(245)
-    Protected ReadOnly CarregaGrelha245 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(245, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho246 As Action = Sub() Cabecalho(246)
-    Protected ReadOnly CarregaGrelha246 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(246, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho247 As Action = Sub() Cabecalho(247)
-    Protected ReadOnly CarregaGrelha247 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(247, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho248 As Action = Sub() Cabecalho(248)
-    Protected ReadOnly CarregaGrelha248 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(248, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho249 As Action = Sub() Cabecalho(249)
-    Protected ReadOnly CarregaGrelha249 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(249, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho250 As Action = Sub() Cabecalho(250)
-    Protected ReadOnly CarregaGrelha250 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(250, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho251 As Action = Sub() Cabecalho(251)
-    Protected ReadOnly CarregaGrelha251 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(251, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho252 As Action = Sub() Cabecalho(252)
-    Protected ReadOnly CarregaGrelha252 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(252, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho253 As Action = Sub() Cabecalho(253)
-    Protected ReadOnly CarregaGrelha253 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(253, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho254 As Action = Sub() Cabecalho(254)
-    Protected ReadOnly CarregaGrelha254 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(254, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho255 As Action = Sub() Cabecalho(255)
-    Protected ReadOnly CarregaGrelha255 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(255, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho256 As Action = Sub() Cabecalho(256)
-    Protected ReadOnly CarregaGrelha256 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(256, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho257 As Action = Sub() Cabecalho(257)
-    Protected ReadOnly CarregaGrelha257 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(257, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho258 As Action = Sub() Cabecalho(258)
-    Protected ReadOnly CarregaGrelha258 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(258, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho259 As Action = Sub() Cabecalho(259)
-    Protected ReadOnly CarregaGrelha259 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(259, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho260 As Action = Sub() Cabecalho(260)
-    Protected ReadOnly CarregaGrelha260 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(260, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho261 As Action = Sub() Cabecalho(261)
-    Protected ReadOnly CarregaGrelha261 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(261, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho262 As Action = Sub() Cabecalho(262)
-    Protected ReadOnly CarregaGrelha262 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(262, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho263 As Action = Sub() Cabecalho(263)
-    Protected ReadOnly CarregaGrelha263 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(263, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho264 As Action = Sub() Cabecalho(264)
-    Protected ReadOnly CarregaGrelha264 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(264, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho265 As Action = Sub() Cabecalho(265)
-    Protected ReadOnly CarregaGrelha265 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(265, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho266 As Action = Sub() Cabecalho(266)
-    Protected ReadOnly CarregaGrelha266 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(266, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho267 As Action = Sub() Cabecalho(267)
-    Protected ReadOnly CarregaGrelha267 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(267, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho268 As Action = Sub() Cabecalho(268)
-    Protected ReadOnly CarregaGrelha268 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(268, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho269 As Action = Sub() Cabecalho(269)
-    Protected ReadOnly CarregaGrelha269 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(269, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho270 As Action = Sub() Cabecalho(270)
-    Protected ReadOnly CarregaGrelha270 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(270, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho271 As Action = Sub() Cabecalho(271)
-    Protected ReadOnly CarregaGrelha271 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(271, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho272 As Action = Sub() Cabecalho(272)
-    Protected ReadOnly CarregaGrelha272 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(272, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho273 As Action = Sub() Cabecalho(273)
-    Protected ReadOnly CarregaGrelha273 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(273, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho274 As Action = Sub() Cabecalho(274)
-    Protected ReadOnly CarregaGrelha274 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(274, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho275 As Action = Sub() Cabecalho(275)
-    Protected ReadOnly CarregaGrelha275 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(275, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho276 As Action = Sub() Cabecalho(276)
-    Protected ReadOnly CarregaGrelha276 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(276, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho277 As Action = Sub() Cabecalho(277)
-    Protected ReadOnly CarregaGrelha277 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(277, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho278 As Action = Sub() Cabecalho(278)
-    Protected ReadOnly CarregaGrelha278 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(278, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho279 As Action = Sub() Cabecalho(279)
-    Protected ReadOnly CarregaGrelha279 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(279, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho280 As Action = Sub() Cabecalho(280)
-    Protected ReadOnly CarregaGrelha280 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(280, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho281 As Action = Sub() Cabecalho(281)
-    Protected ReadOnly CarregaGrelha281 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(281, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho282 As Action = Sub() Cabecalho(282)
-    Protected ReadOnly CarregaGrelha282 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(282, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho283 As Action = Sub() Cabecalho(283)
-    Protected ReadOnly CarregaGrelha283 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(283, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho284 As Action = Sub() Cabecalho(284)
-    Protected ReadOnly CarregaGrelha284 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(284, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho285 As Action = Sub() Cabecalho(285)
-    Protected ReadOnly CarregaGrelha285 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(285, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho286 As Action = Sub() Cabecalho(286)
-    Protected ReadOnly CarregaGrelha286 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(286, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho287 As Action = Sub() Cabecalho(287)
-    Protected ReadOnly CarregaGrelha287 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(287, lngNumeroEmpregado, strSql)
-    Protected ReadOnly Cabecalho288 As Action = Sub() Cabecalho(288)
-    Protected ReadOnly CarregaGrelha288 As Action(Of Long, String) = Sub(lngNumeroEmpregado, strSql) CarregaGrelha(288, lngNumeroEmpregado, strSql)
+    Protected Sub Cabecalho1()
+        Cabecalho(1)
+    End Sub
+    Protected Sub CarregaGrelha1(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(1, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho2()
+        Cabecalho(2)
+    End Sub
+    Protected Sub CarregaGrelha2(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(2, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho3()
+        Cabecalho(3)
+    End Sub
+    Protected Sub CarregaGrelha3(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(3, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho4()
+        Cabecalho(4)
+    End Sub
+    Protected Sub CarregaGrelha4(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(4, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho5()
+        Cabecalho(5)
+    End Sub
+    Protected Sub CarregaGrelha5(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(5, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho6()
+        Cabecalho(6)
+    End Sub
+    Protected Sub CarregaGrelha6(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(6, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho7()
+        Cabecalho(7)
+    End Sub
+    Protected Sub CarregaGrelha7(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(7, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho8()
+        Cabecalho(8)
+    End Sub
+    Protected Sub CarregaGrelha8(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(8, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho9()
+        Cabecalho(9)
+    End Sub
+    Protected Sub CarregaGrelha9(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(9, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho10()
+        Cabecalho(10)
+    End Sub
+    Protected Sub CarregaGrelha10(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(10, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho11()
+        Cabecalho(11)
+    End Sub
+    Protected Sub CarregaGrelha11(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(11, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho12()
+        Cabecalho(12)
+    End Sub
+    Protected Sub CarregaGrelha12(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(12, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho13()
+        Cabecalho(13)
+    End Sub
+    Protected Sub CarregaGrelha13(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(13, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho14()
+        Cabecalho(14)
+    End Sub
+    Protected Sub CarregaGrelha14(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(14, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho15()
+        Cabecalho(15)
+    End Sub
+    Protected Sub CarregaGrelha15(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(15, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho16()
+        Cabecalho(16)
+    End Sub
+    Protected Sub CarregaGrelha16(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(16, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho17()
+        Cabecalho(17)
+    End Sub
+    Protected Sub CarregaGrelha17(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(17, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho18()
+        Cabecalho(18)
+    End Sub
+    Protected Sub CarregaGrelha18(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(18, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho19()
+        Cabecalho(19)
+    End Sub
+    Protected Sub CarregaGrelha19(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(19, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho20()
+        Cabecalho(20)
+    End Sub
+    Protected Sub CarregaGrelha20(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(20, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho21()
+        Cabecalho(21)
+    End Sub
+    Protected Sub CarregaGrelha21(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(21, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho22()
+        Cabecalho(22)
+    End Sub
+    Protected Sub CarregaGrelha22(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(22, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho23()
+        Cabecalho(23)
+    End Sub
+    Protected Sub CarregaGrelha23(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(23, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho24()
+        Cabecalho(24)
+    End Sub
+    Protected Sub CarregaGrelha24(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(24, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho25()
+        Cabecalho(25)
+    End Sub
+    Protected Sub CarregaGrelha25(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(25, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho26()
+        Cabecalho(26)
+    End Sub
+    Protected Sub CarregaGrelha26(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(26, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho27()
+        Cabecalho(27)
+    End Sub
+    Protected Sub CarregaGrelha27(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(27, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho28()
+        Cabecalho(28)
+    End Sub
+    Protected Sub CarregaGrelha28(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(28, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho29()
+        Cabecalho(29)
+    End Sub
+    Protected Sub CarregaGrelha29(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(29, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho30()
+        Cabecalho(30)
+    End Sub
+    Protected Sub CarregaGrelha30(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(30, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho31()
+        Cabecalho(31)
+    End Sub
+    Protected Sub CarregaGrelha31(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(31, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho32()
+        Cabecalho(32)
+    End Sub
+    Protected Sub CarregaGrelha32(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(32, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho33()
+        Cabecalho(33)
+    End Sub
+    Protected Sub CarregaGrelha33(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(33, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho34()
+        Cabecalho(34)
+    End Sub
+    Protected Sub CarregaGrelha34(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(34, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho35()
+        Cabecalho(35)
+    End Sub
+    Protected Sub CarregaGrelha35(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(35, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho36()
+        Cabecalho(36)
+    End Sub
+    Protected Sub CarregaGrelha36(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(36, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho37()
+        Cabecalho(37)
+    End Sub
+    Protected Sub CarregaGrelha37(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(37, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho38()
+        Cabecalho(38)
+    End Sub
+    Protected Sub CarregaGrelha38(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(38, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho39()
+        Cabecalho(39)
+    End Sub
+    Protected Sub CarregaGrelha39(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(39, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho40()
+        Cabecalho(40)
+    End Sub
+    Protected Sub CarregaGrelha40(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(40, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho41()
+        Cabecalho(41)
+    End Sub
+    Protected Sub CarregaGrelha41(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(41, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho42()
+        Cabecalho(42)
+    End Sub
+    Protected Sub CarregaGrelha42(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(42, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho43()
+        Cabecalho(43)
+    End Sub
+    Protected Sub CarregaGrelha43(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(43, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho44()
+        Cabecalho(44)
+    End Sub
+    Protected Sub CarregaGrelha44(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(44, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho45()
+        Cabecalho(45)
+    End Sub
+    Protected Sub CarregaGrelha45(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(45, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho46()
+        Cabecalho(46)
+    End Sub
+    Protected Sub CarregaGrelha46(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(46, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho47()
+        Cabecalho(47)
+    End Sub
+    Protected Sub CarregaGrelha47(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(47, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho48()
+        Cabecalho(48)
+    End Sub
+    Protected Sub CarregaGrelha48(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(48, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho49()
+        Cabecalho(49)
+    End Sub
+    Protected Sub CarregaGrelha49(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(49, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho50()
+        Cabecalho(50)
+    End Sub
+    Protected Sub CarregaGrelha50(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(50, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho51()
+        Cabecalho(51)
+    End Sub
+    Protected Sub CarregaGrelha51(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(51, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho52()
+        Cabecalho(52)
+    End Sub
+    Protected Sub CarregaGrelha52(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(52, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho53()
+        Cabecalho(53)
+    End Sub
+    Protected Sub CarregaGrelha53(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(53, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho54()
+        Cabecalho(54)
+    End Sub
+    Protected Sub CarregaGrelha54(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(54, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho55()
+        Cabecalho(55)
+    End Sub
+    Protected Sub CarregaGrelha55(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(55, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho56()
+        Cabecalho(56)
+    End Sub
+    Protected Sub CarregaGrelha56(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(56, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho57()
+        Cabecalho(57)
+    End Sub
+    Protected Sub CarregaGrelha57(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(57, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho58()
+        Cabecalho(58)
+    End Sub
+    Protected Sub CarregaGrelha58(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(58, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho59()
+        Cabecalho(59)
+    End Sub
+    Protected Sub CarregaGrelha59(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(59, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho60()
+        Cabecalho(60)
+    End Sub
+    Protected Sub CarregaGrelha60(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(60, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho61()
+        Cabecalho(61)
+    End Sub
+    Protected Sub CarregaGrelha61(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(61, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho62()
+        Cabecalho(62)
+    End Sub
+    Protected Sub CarregaGrelha62(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(62, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho63()
+        Cabecalho(63)
+    End Sub
+    Protected Sub CarregaGrelha63(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(63, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho64()
+        Cabecalho(64)
+    End Sub
+    Protected Sub CarregaGrelha64(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(64, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho65()
+        Cabecalho(65)
+    End Sub
+    Protected Sub CarregaGrelha65(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(65, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho66()
+        Cabecalho(66)
+    End Sub
+    Protected Sub CarregaGrelha66(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(66, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho67()
+        Cabecalho(67)
+    End Sub
+    Protected Sub CarregaGrelha67(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(67, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho68()
+        Cabecalho(68)
+    End Sub
+    Protected Sub CarregaGrelha68(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(68, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho69()
+        Cabecalho(69)
+    End Sub
+    Protected Sub CarregaGrelha69(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(69, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho70()
+        Cabecalho(70)
+    End Sub
+    Protected Sub CarregaGrelha70(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(70, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho71()
+        Cabecalho(71)
+    End Sub
+    Protected Sub CarregaGrelha71(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(71, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho72()
+        Cabecalho(72)
+    End Sub
+    Protected Sub CarregaGrelha72(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(72, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho73()
+        Cabecalho(73)
+    End Sub
+    Protected Sub CarregaGrelha73(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(73, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho74()
+        Cabecalho(74)
+    End Sub
+    Protected Sub CarregaGrelha74(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(74, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho75()
+        Cabecalho(75)
+    End Sub
+    Protected Sub CarregaGrelha75(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(75, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho76()
+        Cabecalho(76)
+    End Sub
+    Protected Sub CarregaGrelha76(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(76, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho77()
+        Cabecalho(77)
+    End Sub
+    Protected Sub CarregaGrelha77(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(77, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho78()
+        Cabecalho(78)
+    End Sub
+    Protected Sub CarregaGrelha78(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(78, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho79()
+        Cabecalho(79)
+    End Sub
+    Protected Sub CarregaGrelha79(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(79, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho80()
+        Cabecalho(80)
+    End Sub
+    Protected Sub CarregaGrelha80(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(80, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho81()
+        Cabecalho(81)
+    End Sub
+    Protected Sub CarregaGrelha81(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(81, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho82()
+        Cabecalho(82)
+    End Sub
+    Protected Sub CarregaGrelha82(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(82, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho83()
+        Cabecalho(83)
+    End Sub
+    Protected Sub CarregaGrelha83(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(83, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho84()
+        Cabecalho(84)
+    End Sub
+    Protected Sub CarregaGrelha84(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(84, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho85()
+        Cabecalho(85)
+    End Sub
+    Protected Sub CarregaGrelha85(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(85, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho86()
+        Cabecalho(86)
+    End Sub
+    Protected Sub CarregaGrelha86(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(86, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho87()
+        Cabecalho(87)
+    End Sub
+    Protected Sub CarregaGrelha87(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(87, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho88()
+        Cabecalho(88)
+    End Sub
+    Protected Sub CarregaGrelha88(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(88, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho89()
+        Cabecalho(89)
+    End Sub
+    Protected Sub CarregaGrelha89(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(89, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho90()
+        Cabecalho(90)
+    End Sub
+    Protected Sub CarregaGrelha90(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(90, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho91()
+        Cabecalho(91)
+    End Sub
+    Protected Sub CarregaGrelha91(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(91, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho92()
+        Cabecalho(92)
+    End Sub
+    Protected Sub CarregaGrelha92(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(92, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho93()
+        Cabecalho(93)
+    End Sub
+    Protected Sub CarregaGrelha93(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(93, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho94()
+        Cabecalho(94)
+    End Sub
+    Protected Sub CarregaGrelha94(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(94, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho95()
+        Cabecalho(95)
+    End Sub
+    Protected Sub CarregaGrelha95(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(95, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho96()
+        Cabecalho(96)
+    End Sub
+    Protected Sub CarregaGrelha96(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(96, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho97()
+        Cabecalho(97)
+    End Sub
+    Protected Sub CarregaGrelha97(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(97, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho98()
+        Cabecalho(98)
+    End Sub
+    Protected Sub CarregaGrelha98(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(98, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho99()
+        Cabecalho(99)
+    End Sub
+    Protected Sub CarregaGrelha99(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(99, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho100()
+        Cabecalho(100)
+    End Sub
+    Protected Sub CarregaGrelha100(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(100, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho101()
+        Cabecalho(101)
+    End Sub
+    Protected Sub CarregaGrelha101(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(101, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho102()
+        Cabecalho(102)
+    End Sub
+    Protected Sub CarregaGrelha102(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(102, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho103()
+        Cabecalho(103)
+    End Sub
+    Protected Sub CarregaGrelha103(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(103, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho104()
+        Cabecalho(104)
+    End Sub
+    Protected Sub CarregaGrelha104(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(104, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho105()
+        Cabecalho(105)
+    End Sub
+    Protected Sub CarregaGrelha105(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(105, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho106()
+        Cabecalho(106)
+    End Sub
+    Protected Sub CarregaGrelha106(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(106, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho107()
+        Cabecalho(107)
+    End Sub
+    Protected Sub CarregaGrelha107(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(107, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho108()
+        Cabecalho(108)
+    End Sub
+    Protected Sub CarregaGrelha108(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(108, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho109()
+        Cabecalho(109)
+    End Sub
+    Protected Sub CarregaGrelha109(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(109, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho110()
+        Cabecalho(110)
+    End Sub
+    Protected Sub CarregaGrelha110(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(110, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho111()
+        Cabecalho(111)
+    End Sub
+    Protected Sub CarregaGrelha111(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(111, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho112()
+        Cabecalho(112)
+    End Sub
+    Protected Sub CarregaGrelha112(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(112, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho113()
+        Cabecalho(113)
+    End Sub
+    Protected Sub CarregaGrelha113(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(113, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho114()
+        Cabecalho(114)
+    End Sub
+    Protected Sub CarregaGrelha114(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(114, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho115()
+        Cabecalho(115)
+    End Sub
+    Protected Sub CarregaGrelha115(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(115, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho116()
+        Cabecalho(116)
+    End Sub
+    Protected Sub CarregaGrelha116(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(116, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho117()
+        Cabecalho(117)
+    End Sub
+    Protected Sub CarregaGrelha117(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(117, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho118()
+        Cabecalho(118)
+    End Sub
+    Protected Sub CarregaGrelha118(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(118, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho119()
+        Cabecalho(119)
+    End Sub
+    Protected Sub CarregaGrelha119(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(119, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho120()
+        Cabecalho(120)
+    End Sub
+    Protected Sub CarregaGrelha120(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(120, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho121()
+        Cabecalho(121)
+    End Sub
+    Protected Sub CarregaGrelha121(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(121, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho122()
+        Cabecalho(122)
+    End Sub
+    Protected Sub CarregaGrelha122(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(122, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho123()
+        Cabecalho(123)
+    End Sub
+    Protected Sub CarregaGrelha123(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(123, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho124()
+        Cabecalho(124)
+    End Sub
+    Protected Sub CarregaGrelha124(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(124, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho125()
+        Cabecalho(125)
+    End Sub
+    Protected Sub CarregaGrelha125(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(125, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho126()
+        Cabecalho(126)
+    End Sub
+    Protected Sub CarregaGrelha126(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(126, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho127()
+        Cabecalho(127)
+    End Sub
+    Protected Sub CarregaGrelha127(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(127, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho128()
+        Cabecalho(128)
+    End Sub
+    Protected Sub CarregaGrelha128(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(128, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho129()
+        Cabecalho(129)
+    End Sub
+    Protected Sub CarregaGrelha129(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(129, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho130()
+        Cabecalho(130)
+    End Sub
+    Protected Sub CarregaGrelha130(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(130, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho131()
+        Cabecalho(131)
+    End Sub
+    Protected Sub CarregaGrelha131(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(131, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho132()
+        Cabecalho(132)
+    End Sub
+    Protected Sub CarregaGrelha132(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(132, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho133()
+        Cabecalho(133)
+    End Sub
+    Protected Sub CarregaGrelha133(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(133, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho134()
+        Cabecalho(134)
+    End Sub
+    Protected Sub CarregaGrelha134(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(134, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho135()
+        Cabecalho(135)
+    End Sub
+    Protected Sub CarregaGrelha135(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(135, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho136()
+        Cabecalho(136)
+    End Sub
+    Protected Sub CarregaGrelha136(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(136, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho137()
+        Cabecalho(137)
+    End Sub
+    Protected Sub CarregaGrelha137(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(137, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho138()
+        Cabecalho(138)
+    End Sub
+    Protected Sub CarregaGrelha138(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(138, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho139()
+        Cabecalho(139)
+    End Sub
+    Protected Sub CarregaGrelha139(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(139, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho140()
+        Cabecalho(140)
+    End Sub
+    Protected Sub CarregaGrelha140(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(140, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho141()
+        Cabecalho(141)
+    End Sub
+    Protected Sub CarregaGrelha141(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(141, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho142()
+        Cabecalho(142)
+    End Sub
+    Protected Sub CarregaGrelha142(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(142, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho143()
+        Cabecalho(143)
+    End Sub
+    Protected Sub CarregaGrelha143(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(143, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho144()
+        Cabecalho(144)
+    End Sub
+    Protected Sub CarregaGrelha144(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(144, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho145()
+        Cabecalho(145)
+    End Sub
+    Protected Sub CarregaGrelha145(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(145, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho146()
+        Cabecalho(146)
+    End Sub
+    Protected Sub CarregaGrelha146(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(146, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho147()
+        Cabecalho(147)
+    End Sub
+    Protected Sub CarregaGrelha147(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(147, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho148()
+        Cabecalho(148)
+    End Sub
+    Protected Sub CarregaGrelha148(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(148, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho149()
+        Cabecalho(149)
+    End Sub
+    Protected Sub CarregaGrelha149(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(149, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho150()
+        Cabecalho(150)
+    End Sub
+    Protected Sub CarregaGrelha150(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(150, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho151()
+        Cabecalho(151)
+    End Sub
+    Protected Sub CarregaGrelha151(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(151, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho152()
+        Cabecalho(152)
+    End Sub
+    Protected Sub CarregaGrelha152(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(152, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho153()
+        Cabecalho(153)
+    End Sub
+    Protected Sub CarregaGrelha153(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(153, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho154()
+        Cabecalho(154)
+    End Sub
+    Protected Sub CarregaGrelha154(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(154, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho155()
+        Cabecalho(155)
+    End Sub
+    Protected Sub CarregaGrelha155(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(155, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho156()
+        Cabecalho(156)
+    End Sub
+    Protected Sub CarregaGrelha156(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(156, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho157()
+        Cabecalho(157)
+    End Sub
+    Protected Sub CarregaGrelha157(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(157, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho158()
+        Cabecalho(158)
+    End Sub
+    Protected Sub CarregaGrelha158(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(158, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho159()
+        Cabecalho(159)
+    End Sub
+    Protected Sub CarregaGrelha159(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(159, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho160()
+        Cabecalho(160)
+    End Sub
+    Protected Sub CarregaGrelha160(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(160, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho161()
+        Cabecalho(161)
+    End Sub
+    Protected Sub CarregaGrelha161(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(161, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho162()
+        Cabecalho(162)
+    End Sub
+    Protected Sub CarregaGrelha162(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(162, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho163()
+        Cabecalho(163)
+    End Sub
+    Protected Sub CarregaGrelha163(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(163, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho164()
+        Cabecalho(164)
+    End Sub
+    Protected Sub CarregaGrelha164(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(164, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho165()
+        Cabecalho(165)
+    End Sub
+    Protected Sub CarregaGrelha165(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(165, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho166()
+        Cabecalho(166)
+    End Sub
+    Protected Sub CarregaGrelha166(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(166, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho167()
+        Cabecalho(167)
+    End Sub
+    Protected Sub CarregaGrelha167(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(167, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho168()
+        Cabecalho(168)
+    End Sub
+    Protected Sub CarregaGrelha168(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(168, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho169()
+        Cabecalho(169)
+    End Sub
+    Protected Sub CarregaGrelha169(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(169, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho170()
+        Cabecalho(170)
+    End Sub
+    Protected Sub CarregaGrelha170(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(170, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho171()
+        Cabecalho(171)
+    End Sub
+    Protected Sub CarregaGrelha171(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(171, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho172()
+        Cabecalho(172)
+    End Sub
+    Protected Sub CarregaGrelha172(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(172, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho173()
+        Cabecalho(173)
+    End Sub
+    Protected Sub CarregaGrelha173(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(173, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho174()
+        Cabecalho(174)
+    End Sub
+    Protected Sub CarregaGrelha174(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(174, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho175()
+        Cabecalho(175)
+    End Sub
+    Protected Sub CarregaGrelha175(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(175, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho176()
+        Cabecalho(176)
+    End Sub
+    Protected Sub CarregaGrelha176(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(176, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho177()
+        Cabecalho(177)
+    End Sub
+    Protected Sub CarregaGrelha177(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(177, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho178()
+        Cabecalho(178)
+    End Sub
+    Protected Sub CarregaGrelha178(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(178, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho179()
+        Cabecalho(179)
+    End Sub
+    Protected Sub CarregaGrelha179(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(179, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho180()
+        Cabecalho(180)
+    End Sub
+    Protected Sub CarregaGrelha180(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(180, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho181()
+        Cabecalho(181)
+    End Sub
+    Protected Sub CarregaGrelha181(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(181, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho182()
+        Cabecalho(182)
+    End Sub
+    Protected Sub CarregaGrelha182(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(182, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho183()
+        Cabecalho(183)
+    End Sub
+    Protected Sub CarregaGrelha183(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(183, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho184()
+        Cabecalho(184)
+    End Sub
+    Protected Sub CarregaGrelha184(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(184, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho185()
+        Cabecalho(185)
+    End Sub
+    Protected Sub CarregaGrelha185(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(185, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho186()
+        Cabecalho(186)
+    End Sub
+    Protected Sub CarregaGrelha186(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(186, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho187()
+        Cabecalho(187)
+    End Sub
+    Protected Sub CarregaGrelha187(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(187, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho188()
+        Cabecalho(188)
+    End Sub
+    Protected Sub CarregaGrelha188(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(188, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho189()
+        Cabecalho(189)
+    End Sub
+    Protected Sub CarregaGrelha189(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(189, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho190()
+        Cabecalho(190)
+    End Sub
+    Protected Sub CarregaGrelha190(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(190, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho191()
+        Cabecalho(191)
+    End Sub
+    Protected Sub CarregaGrelha191(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(191, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho192()
+        Cabecalho(192)
+    End Sub
+    Protected Sub CarregaGrelha192(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(192, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho193()
+        Cabecalho(193)
+    End Sub
+    Protected Sub CarregaGrelha193(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(193, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho194()
+        Cabecalho(194)
+    End Sub
+    Protected Sub CarregaGrelha194(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(194, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho195()
+        Cabecalho(195)
+    End Sub
+    Protected Sub CarregaGrelha195(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(195, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho196()
+        Cabecalho(196)
+    End Sub
+    Protected Sub CarregaGrelha196(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(196, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho197()
+        Cabecalho(197)
+    End Sub
+    Protected Sub CarregaGrelha197(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(197, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho198()
+        Cabecalho(198)
+    End Sub
+    Protected Sub CarregaGrelha198(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(198, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho199()
+        Cabecalho(199)
+    End Sub
+    Protected Sub CarregaGrelha199(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(199, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho200()
+        Cabecalho(200)
+    End Sub
+    Protected Sub CarregaGrelha200(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(200, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho201()
+        Cabecalho(201)
+    End Sub
+    Protected Sub CarregaGrelha201(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(201, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho202()
+        Cabecalho(202)
+    End Sub
+    Protected Sub CarregaGrelha202(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(202, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho203()
+        Cabecalho(203)
+    End Sub
+    Protected Sub CarregaGrelha203(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(203, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho204()
+        Cabecalho(204)
+    End Sub
+    Protected Sub CarregaGrelha204(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(204, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho205()
+        Cabecalho(205)
+    End Sub
+    Protected Sub CarregaGrelha205(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(205, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho206()
+        Cabecalho(206)
+    End Sub
+    Protected Sub CarregaGrelha206(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(206, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho207()
+        Cabecalho(207)
+    End Sub
+    Protected Sub CarregaGrelha207(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(207, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho208()
+        Cabecalho(208)
+    End Sub
+    Protected Sub CarregaGrelha208(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(208, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho209()
+        Cabecalho(209)
+    End Sub
+    Protected Sub CarregaGrelha209(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(209, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho210()
+        Cabecalho(210)
+    End Sub
+    Protected Sub CarregaGrelha210(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(210, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho211()
+        Cabecalho(211)
+    End Sub
+    Protected Sub CarregaGrelha211(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(211, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho212()
+        Cabecalho(212)
+    End Sub
+    Protected Sub CarregaGrelha212(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(212, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho213()
+        Cabecalho(213)
+    End Sub
+    Protected Sub CarregaGrelha213(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(213, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho214()
+        Cabecalho(214)
+    End Sub
+    Protected Sub CarregaGrelha214(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(214, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho215()
+        Cabecalho(215)
+    End Sub
+    Protected Sub CarregaGrelha215(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(215, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho216()
+        Cabecalho(216)
+    End Sub
+    Protected Sub CarregaGrelha216(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(216, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho217()
+        Cabecalho(217)
+    End Sub
+    Protected Sub CarregaGrelha217(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(217, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho218()
+        Cabecalho(218)
+    End Sub
+    Protected Sub CarregaGrelha218(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(218, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho219()
+        Cabecalho(219)
+    End Sub
+    Protected Sub CarregaGrelha219(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(219, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho220()
+        Cabecalho(220)
+    End Sub
+    Protected Sub CarregaGrelha220(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(220, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho221()
+        Cabecalho(221)
+    End Sub
+    Protected Sub CarregaGrelha221(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(221, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho222()
+        Cabecalho(222)
+    End Sub
+    Protected Sub CarregaGrelha222(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(222, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho223()
+        Cabecalho(223)
+    End Sub
+    Protected Sub CarregaGrelha223(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(223, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho224()
+        Cabecalho(224)
+    End Sub
+    Protected Sub CarregaGrelha224(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(224, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho225()
+        Cabecalho(225)
+    End Sub
+    Protected Sub CarregaGrelha225(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(225, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho226()
+        Cabecalho(226)
+    End Sub
+    Protected Sub CarregaGrelha226(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(226, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho227()
+        Cabecalho(227)
+    End Sub
+    Protected Sub CarregaGrelha227(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(227, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho228()
+        Cabecalho(228)
+    End Sub
+    Protected Sub CarregaGrelha228(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(228, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho229()
+        Cabecalho(229)
+    End Sub
+    Protected Sub CarregaGrelha229(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(229, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho230()
+        Cabecalho(230)
+    End Sub
+    Protected Sub CarregaGrelha230(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(230, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho231()
+        Cabecalho(231)
+    End Sub
+    Protected Sub CarregaGrelha231(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(231, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho232()
+        Cabecalho(232)
+    End Sub
+    Protected Sub CarregaGrelha232(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(232, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho233()
+        Cabecalho(233)
+    End Sub
+    Protected Sub CarregaGrelha233(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(233, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho234()
+        Cabecalho(234)
+    End Sub
+    Protected Sub CarregaGrelha234(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(234, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho235()
+        Cabecalho(235)
+    End Sub
+    Protected Sub CarregaGrelha235(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(235, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho236()
+        Cabecalho(236)
+    End Sub
+    Protected Sub CarregaGrelha236(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(236, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho237()
+        Cabecalho(237)
+    End Sub
+    Protected Sub CarregaGrelha237(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(237, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho238()
+        Cabecalho(238)
+    End Sub
+    Protected Sub CarregaGrelha238(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(238, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho239()
+        Cabecalho(239)
+    End Sub
+    Protected Sub CarregaGrelha239(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(239, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho240()
+        Cabecalho(240)
+    End Sub
+    Protected Sub CarregaGrelha240(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(240, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho241()
+        Cabecalho(241)
+    End Sub
+    Protected Sub CarregaGrelha241(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(241, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho242()
+        Cabecalho(242)
+    End Sub
+    Protected Sub CarregaGrelha242(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(242, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho243()
+        Cabecalho(243)
+    End Sub
+    Protected Sub CarregaGrelha243(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(243, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho244()
+        Cabecalho(244)
+    End Sub
+    Protected Sub CarregaGrelha244(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(244, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho245()
+        Cabecalho(245)
+    End Sub
+    Protected Sub CarregaGrelha245(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(245, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho246()
+        Cabecalho(246)
+    End Sub
+    Protected Sub CarregaGrelha246(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(246, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho247()
+        Cabecalho(247)
+    End Sub
+    Protected Sub CarregaGrelha247(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(247, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho248()
+        Cabecalho(248)
+    End Sub
+    Protected Sub CarregaGrelha248(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(248, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho249()
+        Cabecalho(249)
+    End Sub
+    Protected Sub CarregaGrelha249(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(249, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho250()
+        Cabecalho(250)
+    End Sub
+    Protected Sub CarregaGrelha250(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(250, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho251()
+        Cabecalho(251)
+    End Sub
+    Protected Sub CarregaGrelha251(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(251, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho252()
+        Cabecalho(252)
+    End Sub
+    Protected Sub CarregaGrelha252(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(252, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho253()
+        Cabecalho(253)
+    End Sub
+    Protected Sub CarregaGrelha253(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(253, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho254()
+        Cabecalho(254)
+    End Sub
+    Protected Sub CarregaGrelha254(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(254, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho255()
+        Cabecalho(255)
+    End Sub
+    Protected Sub CarregaGrelha255(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(255, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho256()
+        Cabecalho(256)
+    End Sub
+    Protected Sub CarregaGrelha256(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(256, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho257()
+        Cabecalho(257)
+    End Sub
+    Protected Sub CarregaGrelha257(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(257, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho258()
+        Cabecalho(258)
+    End Sub
+    Protected Sub CarregaGrelha258(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(258, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho259()
+        Cabecalho(259)
+    End Sub
+    Protected Sub CarregaGrelha259(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(259, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho260()
+        Cabecalho(260)
+    End Sub
+    Protected Sub CarregaGrelha260(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(260, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho261()
+        Cabecalho(261)
+    End Sub
+    Protected Sub CarregaGrelha261(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(261, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho262()
+        Cabecalho(262)
+    End Sub
+    Protected Sub CarregaGrelha262(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(262, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho263()
+        Cabecalho(263)
+    End Sub
+    Protected Sub CarregaGrelha263(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(263, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho264()
+        Cabecalho(264)
+    End Sub
+    Protected Sub CarregaGrelha264(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(264, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho265()
+        Cabecalho(265)
+    End Sub
+    Protected Sub CarregaGrelha265(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(265, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho266()
+        Cabecalho(266)
+    End Sub
+    Protected Sub CarregaGrelha266(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(266, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho267()
+        Cabecalho(267)
+    End Sub
+    Protected Sub CarregaGrelha267(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(267, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho268()
+        Cabecalho(268)
+    End Sub
+    Protected Sub CarregaGrelha268(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(268, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho269()
+        Cabecalho(269)
+    End Sub
+    Protected Sub CarregaGrelha269(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(269, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho270()
+        Cabecalho(270)
+    End Sub
+    Protected Sub CarregaGrelha270(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(270, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho271()
+        Cabecalho(271)
+    End Sub
+    Protected Sub CarregaGrelha271(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(271, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho272()
+        Cabecalho(272)
+    End Sub
+    Protected Sub CarregaGrelha272(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(272, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho273()
+        Cabecalho(273)
+    End Sub
+    Protected Sub CarregaGrelha273(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(273, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho274()
+        Cabecalho(274)
+    End Sub
+    Protected Sub CarregaGrelha274(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(274, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho275()
+        Cabecalho(275)
+    End Sub
+    Protected Sub CarregaGrelha275(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(275, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho276()
+        Cabecalho(276)
+    End Sub
+    Protected Sub CarregaGrelha276(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(276, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho277()
+        Cabecalho(277)
+    End Sub
+    Protected Sub CarregaGrelha277(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(277, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho278()
+        Cabecalho(278)
+    End Sub
+    Protected Sub CarregaGrelha278(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(278, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho279()
+        Cabecalho(279)
+    End Sub
+    Protected Sub CarregaGrelha279(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(279, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho280()
+        Cabecalho(280)
+    End Sub
+    Protected Sub CarregaGrelha280(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(280, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho281()
+        Cabecalho(281)
+    End Sub
+    Protected Sub CarregaGrelha281(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(281, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho282()
+        Cabecalho(282)
+    End Sub
+    Protected Sub CarregaGrelha282(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(282, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho283()
+        Cabecalho(283)
+    End Sub
+    Protected Sub CarregaGrelha283(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(283, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho284()
+        Cabecalho(284)
+    End Sub
+    Protected Sub CarregaGrelha284(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(284, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho285()
+        Cabecalho(285)
+    End Sub
+    Protected Sub CarregaGrelha285(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(285, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho286()
+        Cabecalho(286)
+    End Sub
+    Protected Sub CarregaGrelha286(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(286, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho287()
+        Cabecalho(287)
+    End Sub
+    Protected Sub CarregaGrelha287(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(287, lngNumeroEmpregado, strSql)
+    End Sub
+
+    Protected Sub Cabecalho288()
+        Cabecalho(288)
+    End Sub
+    Protected Sub CarregaGrelha288(ByVal lngNumeroEmpregado As Long, ByVal strSql As String)
+        CarregaGrelha(288, lngNumeroEmpregado, strSql)
+    End Sub
 
 End Class

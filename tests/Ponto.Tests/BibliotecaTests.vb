@@ -66,14 +66,14 @@ Public Class BibliotecaTests
         Dim Valores(6, 2) As String
         Valores(1, 0) = "9201" : Valores(2, 1) = "01-02-2024"
         FuncoesWeb.CriaFiltro2(9201, Valores, "", "")
-        Valores(1, 0) = "9202"
+        Valores(1, 0) = "O'Neil"
         FuncoesWeb.CriaFiltro2(9201, Valores, "", "")
         Dim Linhas As DataTable = LigacaoFastOLEDB.FastExecReader(FuncoesWeb.CriaSqlFiltro(9201))
         Assert.Equal(2, Linhas.Rows.Count)
         Assert.Equal("?", Linhas.Rows(0)("Valor"))
         Assert.Equal("Número", Linhas.Rows(0)("Descricao"))
         Assert.Equal("=", Linhas.Rows(0)("DescricaoOperador"))
-        Assert.Equal("9202", Linhas.Rows(0)("ValorFiltro"))
+        Assert.Equal("O'Neil", Linhas.Rows(0)("ValorFiltro"))
         Assert.Equal(2, CInt(Linhas.Rows(1)("Tipo")))
         Assert.Equal("01-02-2024", Linhas.Rows(1)("ValorFiltro"))
         ' Another employee sees no values of this one.
