@@ -51,10 +51,7 @@ Partial Public Module FuncoesWeb
         Dim strSql As String = "Select Sum(Case When TipoHora=4 And Sinal=-1 Then -Minutos When TipoHora=4 Then Minutos Else -Minutos End) From HorasEmpregado" & _
             " Where NumeroEmpregado=@Empregado And Data>=@Inicio And Data<=@Fim" & _
             " And (TipoHora=4 Or (TipoHora=1 And CodigoFalta In " & Codigos & "))"
-        Dim Ligacao As New LigacaoOLEDB(), Saldo As New DataTable()
-        Ligacao.DefinirComando(strSql, "@Empregado", CLng(Val(NumeroEmpregado & "")), "@Inicio", DataInicio.Date, "@Fim", Data.Date)
-        Try : Ligacao.DataAdapter.Fill(Saldo) : Catch : End Try
-        Return strSomaHoras(CLng(Val(If(Saldo.Rows.Count = 0, "", Saldo.Rows(0)(0) & ""))))
+        Return strSomaHoras(CLng(Val(LigacaoFastOLEDB.FastExecScalar(strSql, "@Empregado", CLng(Val(NumeroEmpregado & "")), "@Inicio", DataInicio.Date, "@Fim", Data.Date) & "")))
     End Function
 
     ''' <summary>

@@ -55,10 +55,8 @@ Partial Public Module FuncoesWeb
     ''' when it has no name. Nothing is sent when there is no such file.
     ''' </summary>
     Public Sub LerFicheiroObjectosImagens(ByVal TipoObjecto As Integer, ByVal IdObjecto As Long, ByVal Data As Date)
-        Dim Ligacao As New LigacaoOLEDB(), Ficheiros As New DataTable()
-        Ligacao.DefinirComando("Select Top 1 Descricao, ObjectoStream From ObjectosImagens Where IdObjecto=@Objecto And Data>=@Dia And Data<@Seguinte Order By Data Desc",
-                               "@Objecto", IdObjecto, "@Dia", Data.Date, "@Seguinte", Data.Date.AddDays(1))
-        Try : Ligacao.DataAdapter.Fill(Ficheiros) : Catch : End Try
+        Dim Ficheiros As DataTable = LigacaoFastOLEDB.FastExecReader("Select Top 1 Descricao, ObjectoStream From ObjectosImagens Where IdObjecto=@Objecto And Data>=@Dia And Data<@Seguinte Order By Data Desc",
+                                                                     "@Objecto", IdObjecto, "@Dia", Data.Date, "@Seguinte", Data.Date.AddDays(1))
         If Ficheiros.Rows.Count = 0 OrElse IsDBNull(Ficheiros.Rows(0)("ObjectoStream")) Then Exit Sub
         Dim Nome As String = Ficheiros.Rows(0)("Descricao") & ""
         If Nome = "" Then Nome = Choose(TipoObjecto - 3, "Ata", "Convocatoria", "Relatorio") & "_" & Data.ToString("yyyy-MM-dd") & ".pdf"

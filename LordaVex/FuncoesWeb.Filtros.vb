@@ -44,14 +44,12 @@ Partial Public Module FuncoesWeb
     End Function
 
     Private Function MontaFiltro(ByVal Filtro As Integer, ByVal Valor As Func(Of Integer, Boolean, String)) As String
-        Dim Ligacao As New LigacaoOLEDB(), Linhas As New DataTable()
-        Ligacao.DefinirComando("Select OpcoesFiltrosLinhas.Contador, OpcoesFiltrosLinhas.Parenteses1, OpcoesFiltrosLinhas.Campo, OpcoesFiltrosLinhas.Valor," &
+        Dim Linhas As DataTable = LigacaoFastOLEDB.FastExecReader("Select OpcoesFiltrosLinhas.Contador, OpcoesFiltrosLinhas.Parenteses1, OpcoesFiltrosLinhas.Campo, OpcoesFiltrosLinhas.Valor," &
             " OpcoesFiltrosLinhas.Parenteses2, OpcoesCampos.Tipo, FixaFiltrosOperadores.Descricao As Operador, FixaFiltrosCondicoes.Descricao As Conjuncao" &
             " From ((OpcoesFiltrosLinhas Left Join OpcoesCampos On OpcoesCampos.Opcao=OpcoesFiltrosLinhas.Opcao And OpcoesCampos.Campo=OpcoesFiltrosLinhas.Campo)" &
             " Left Join FixaFiltrosOperadores On FixaFiltrosOperadores.Codigo=OpcoesFiltrosLinhas.Condicao)" &
             " Left Join FixaFiltrosCondicoes On FixaFiltrosCondicoes.Codigo=OpcoesFiltrosLinhas.Conjuncao" &
             " Where OpcoesFiltrosLinhas.Filtro=@Filtro Order By OpcoesFiltrosLinhas.Contador", "@Filtro", Filtro)
-        Try : Ligacao.DataAdapter.Fill(Linhas) : Catch : End Try
         Dim Sql As String = ""
         For k As Integer = 1 To Linhas.Rows.Count
             Dim Linha As DataRow = Linhas.Rows(k - 1)
@@ -87,23 +85,18 @@ Partial Public Module FuncoesWeb
         Dim Empregado As Long = NumeroEmpregadoSessao()
         If Empregado = 0 Then Exit Sub
         Dim Valores As Object() = {"@Filtro", Filtro, "@Contador", Contador, "@Empregado", Empregado, "@Campo", Campo, "@Valor", Texto}
-        Try
-            If LigacaoOLEDB.Executar("Update OpcoesFiltrosLinhasValores Set ValorFiltro=@Valor, Campo=@Campo Where Filtro=@Filtro And Contador=@Contador And NumeroEmpregado=@Empregado", Valores) = 0 Then
-                LigacaoOLEDB.Executar("Insert Into OpcoesFiltrosLinhasValores (Filtro, Contador, NumeroEmpregado, Campo, ValorFiltro) Values (@Filtro, @Contador, @Empregado, @Campo, @Valor)", Valores)
-            End If
-        Catch
-        End Try
+        If LigacaoFastOLEDB.FastExecNonQuery("Update OpcoesFiltrosLinhasValores Set ValorFiltro=@Valor, Campo=@Campo Where Filtro=@Filtro And Contador=@Contador And NumeroEmpregado=@Empregado", Valores) = 0 Then
+            LigacaoFastOLEDB.FastExecNonQuery("Insert Into OpcoesFiltrosLinhasValores (Filtro, Contador, NumeroEmpregado, Campo, ValorFiltro) Values (@Filtro, @Contador, @Empregado, @Campo, @Valor)", Valores)
+        End If
     End Sub
 
     ''' <summary>The signed-in employee's default filter of option Opcao (OpcoesFiltrosDefault), else Filtro.</summary>
     Public Function FiltroFefault(ByVal Filtro As Integer, ByVal Opcao As Integer) As Integer
         Dim Empregado As Long = NumeroEmpregadoSessao()
-        Dim Ligacao As New LigacaoOLEDB(), Filtros As New DataTable()
-        Ligacao.DefinirComando("Select Max(OpcoesFiltrosDefault.Filtro) From OpcoesFiltrosDefault Inner Join OpcoesFiltros On OpcoesFiltros.Filtro=OpcoesFiltrosDefault.Filtro" &
+        Dim Valor As Object = LigacaoFastOLEDB.FastExecScalar("Select Max(OpcoesFiltrosDefault.Filtro) From OpcoesFiltrosDefault Inner Join OpcoesFiltros On OpcoesFiltros.Filtro=OpcoesFiltrosDefault.Filtro" &
             " Where OpcoesFiltrosDefault.Opcao=@Opcao And OpcoesFiltrosDefault.NumeroEmpregado=@Empregado" &
             " And OpcoesFiltros.Web<>0 And (OpcoesFiltros.NumeroEmpregado Is Null Or OpcoesFiltros.NumeroEmpregado=@Empregado)", "@Opcao", Opcao, "@Empregado", Empregado)
-        Try : Ligacao.DataAdapter.Fill(Filtros) : Catch : End Try
-        Return If(Filtros.Rows.Count = 0 OrElse IsDBNull(Filtros.Rows(0)(0)), Filtro, CInt(Filtros.Rows(0)(0)))
+        Return If(Valor Is Nothing, Filtro, CInt(Valor))
     End Function
 
     ''' <summary>
@@ -115,9 +108,7 @@ Partial Public Module FuncoesWeb
                                           ByVal Valor5 As String, ByVal Data5 As String, ByVal Valor6 As String, ByVal Data6 As String, ByRef Info As String) As String
         Dim Caixas As String() = {Valor1, Data1, Valor2, Data2, Valor3, Data3, Valor4, Data4, Valor5, Data5, Valor6, Data6}
         Dim Ano As String = ""
-        Dim Ligacao As New LigacaoOLEDB(), Linhas As New DataTable()
-        Ligacao.DefinirComando("Select Campo, Valor From OpcoesFiltrosLinhas Where Filtro=@Filtro Order By Contador", "@Filtro", Filtro)
-        Try : Ligacao.DataAdapter.Fill(Linhas) : Catch : End Try
+        Dim Linhas As DataTable = LigacaoFastOLEDB.FastExecReader("Select Campo, Valor From OpcoesFiltrosLinhas Where Filtro=@Filtro Order By Contador", "@Filtro", Filtro)
         For k As Integer = 1 To Math.Min(6, Linhas.Rows.Count)
             If Ano = "" AndAlso (Linhas.Rows(k - 1)("Campo") & "").EndsWith("Ano") AndAlso Linhas.Rows(k - 1)("Valor") & "" = "?" Then
                 Ano = Trim(If(Caixas(2 * k - 2) & "" <> "", Caixas(2 * k - 2), Caixas(2 * k - 1)) & "")
@@ -157,9 +148,7 @@ Partial Public Module FuncoesWeb
     ''' </summary>
     Public Sub actualizarOrdemFiltrosOpcoesCampos(ByVal Opcao As Integer, ByVal Filtro As Integer, ByVal ContadorLinha As Integer, ByVal ContadorDestino As Integer)
         Dim Onde As String = " Where Opcao=@Opcao And Filtro=@Filtro"
-        Dim Ligacao As New LigacaoOLEDB(), Linhas As New DataTable()
-        Ligacao.DefinirComando("Select Contador, Campo From OpcoesFiltrosLinhas" & Onde & " And Contador>0 Order By Contador", "@Opcao", Opcao, "@Filtro", Filtro)
-        Try : Ligacao.DataAdapter.Fill(Linhas) : Catch : End Try
+        Dim Linhas As DataTable = LigacaoFastOLEDB.FastExecReader("Select Contador, Campo From OpcoesFiltrosLinhas" & Onde & " And Contador>0 Order By Contador", "@Opcao", Opcao, "@Filtro", Filtro)
         Dim Ordem As New List(Of DataRow)(Linhas.Select())
         Dim Movida As DataRow = Ordem.Find(Function(Linha) CInt(Linha("Contador")) = ContadorLinha)
         If ContadorLinha <> 0 AndAlso ContadorDestino <> 0 AndAlso Movida IsNot Nothing Then
@@ -169,11 +158,11 @@ Partial Public Module FuncoesWeb
         ' Negative counters first, so that no two lines share a counter half way.
         For i As Integer = 0 To Ordem.Count - 1
             Dim Linha As Object() = {"@Opcao", Opcao, "@Filtro", Filtro, "@Novo", -(i + 1), "@Contador", CInt(Ordem(i)("Contador")), "@Campo", Ordem(i)("Campo") & ""}
-            Try : LigacaoOLEDB.Executar("Update OpcoesFiltrosLinhas Set Contador=@Novo" & Onde & " And Contador=@Contador And Campo=@Campo", Linha) : Catch : End Try
-            Try : LigacaoOLEDB.Executar("Update OpcoesFiltrosLinhasValores Set Contador=@Novo Where Filtro=@Filtro And Contador=@Contador And Campo=@Campo", Linha) : Catch : End Try
+            LigacaoFastOLEDB.FastExecNonQuery("Update OpcoesFiltrosLinhas Set Contador=@Novo" & Onde & " And Contador=@Contador And Campo=@Campo", Linha)
+            LigacaoFastOLEDB.FastExecNonQuery("Update OpcoesFiltrosLinhasValores Set Contador=@Novo Where Filtro=@Filtro And Contador=@Contador And Campo=@Campo", Linha)
         Next
-        Try : LigacaoOLEDB.Executar("Update OpcoesFiltrosLinhas Set Contador=-Contador" & Onde & " And Contador<0", "@Opcao", Opcao, "@Filtro", Filtro) : Catch : End Try
-        Try : LigacaoOLEDB.Executar("Update OpcoesFiltrosLinhasValores Set Contador=-Contador Where Filtro=@Filtro And Contador<0", "@Filtro", Filtro) : Catch : End Try
+        LigacaoFastOLEDB.FastExecNonQuery("Update OpcoesFiltrosLinhas Set Contador=-Contador" & Onde & " And Contador<0", "@Opcao", Opcao, "@Filtro", Filtro)
+        LigacaoFastOLEDB.FastExecNonQuery("Update OpcoesFiltrosLinhasValores Set Contador=-Contador Where Filtro=@Filtro And Contador<0", "@Filtro", Filtro)
     End Sub
 
     ''' <summary>The full name (Pessoal.Nome) of employee Codigo; Texto when there is none.</summary>

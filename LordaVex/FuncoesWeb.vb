@@ -210,10 +210,8 @@ Partial Public Module FuncoesWeb
     ''' is closed (Situacao 2); otherwise the Situacao found (1 = open), or 0 when no period covers them.
     ''' </summary>
     Public Function ValidaMesAberto(ByVal DataInicio As Date, ByVal DataFim As Date, ByRef Mensagem As String) As Integer
-        Dim Ligacao As New LigacaoOLEDB(), Periodos As New DataTable()
-        Ligacao.DefinirComando("Select Max(Situacao) From MesesAberturaFecho Where DataInicio<=@Fim And DataFim>=@Inicio", "@Fim", DataFim.Date, "@Inicio", DataInicio.Date)
-        Try : Ligacao.DataAdapter.Fill(Periodos) : Catch : End Try
-        Dim Situacao As Integer = If(Periodos.Rows.Count = 0, 0, CInt(Val(Periodos.Rows(0)(0) & "")))
+        Dim Situacao As Integer = CInt(Val(LigacaoFastOLEDB.FastExecScalar("Select Max(Situacao) From MesesAberturaFecho Where DataInicio<=@Fim And DataFim>=@Inicio",
+                                                                          "@Fim", DataFim.Date, "@Inicio", DataInicio.Date) & ""))
         If Situacao = 2 Then Mensagem = "Aviso: O período de " & DataInicio.ToString("dd-MM-yyyy") & " está fechado."
         Return Situacao
     End Function
@@ -233,12 +231,7 @@ Partial Public Module FuncoesWeb
     ''' </summary>
     Public Function SaldoAcumuladoPreco(ByVal Armazem As String, ByVal SaldoEntrada As Long, ByVal SaldoSaida As Long, ByVal DataInicio As Date,
                                         ByVal Data As Object, ByVal Tipo As Integer, ByVal SomaAnterior As Double) As Double
-        Dim Soma = Function(Sql As String) As Double
-                       Dim Ligacao As New LigacaoOLEDB(), Somas As New DataTable()
-                       Ligacao.DefinirComando(Sql, "@Armazem", Armazem & "", "@Inicio", DataInicio.Date, "@Dia", CDate(Data), "@Entrada", SaldoEntrada, "@Saida", SaldoSaida)
-                       Try : Ligacao.DataAdapter.Fill(Somas) : Catch : End Try
-                       Return If(Somas.Rows.Count = 0 OrElse IsDBNull(Somas.Rows(0)(0)), 0, CDbl(Somas.Rows(0)(0)))
-                   End Function
+        Dim Soma = Function(Sql As String) CDbl(If(LigacaoFastOLEDB.FastExecScalar(Sql, "@Armazem", Armazem & "", "@Inicio", DataInicio.Date, "@Dia", CDate(Data), "@Entrada", SaldoEntrada, "@Saida", SaldoSaida), 0))
         Return Soma("Select Sum(MeiosMateriaisEntradasLinhas.Preco) From MeiosMateriaisEntradasLinhas Inner Join MeiosMateriaisEntradas On MeiosMateriaisEntradasLinhas.Entrada = MeiosMateriaisEntradas.Entrada And MeiosMateriaisEntradasLinhas.Armazem = MeiosMateriaisEntradas.Armazem" &
             " Where MeiosMateriaisEntradas.Armazem=@Armazem And MeiosMateriaisEntradas.Data>=@Inicio" &
             " And (MeiosMateriaisEntradas.Data<@Dia Or (MeiosMateriaisEntradas.Data=@Dia And MeiosMateriaisEntradas.Entrada<=@Entrada))") -

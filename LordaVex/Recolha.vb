@@ -24,12 +24,8 @@ Public Module Recolha
     End Sub
 
     Private Sub LerRelogioZK(ByVal IdRelogio As Integer, ByVal Digitais As Boolean, ByRef Info As String)
-        Dim Eventos As New LigacaoOLEDB(), Relogios As New LigacaoOLEDB(), Maximo As New DataTable(), Relogio As New DataTable()
-        Eventos.DefinirComando("Select Max(sisEventos.Contador) From sisEventos Where sisEventos.TipoEvento=20 And sisEventos.NumeroEmpregado=@Empregado", "@Empregado", NumeroEmpregadoSessao())
-        Relogios.DefinirComando("Select sisConfiguracaoRelogios.Relogio, sisConfiguracaoRelogios.EnderecoIP From sisConfiguracaoRelogios Where sisConfiguracaoRelogios.TipoRelogio=@Relogio", "@Relogio", IdRelogio)
-        Try : Eventos.DataAdapter.Fill(Maximo) : Catch : End Try
-        Try : Relogios.DataAdapter.Fill(Relogio) : Catch : End Try
-        Dim Evento As Long = If(Maximo.Rows.Count = 0, 0, CLng(Val(Maximo.Rows(0)(0) & "")))
+        Dim Evento As Long = CLng(Val(LigacaoFastOLEDB.FastExecScalar("Select Max(sisEventos.Contador) From sisEventos Where sisEventos.TipoEvento=20 And sisEventos.NumeroEmpregado=@Empregado", "@Empregado", NumeroEmpregadoSessao()) & ""))
+        Dim Relogio As DataTable = LigacaoFastOLEDB.FastExecReader("Select sisConfiguracaoRelogios.Relogio, sisConfiguracaoRelogios.EnderecoIP From sisConfiguracaoRelogios Where sisConfiguracaoRelogios.TipoRelogio=@Relogio", "@Relogio", IdRelogio)
         Dim Status As Integer = 2
 
         ' Event numbers come back (ProximoNumero is Max + 1): users recorded under an earlier event of this number go first.

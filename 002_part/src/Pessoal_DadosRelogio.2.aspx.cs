@@ -49,7 +49,7 @@ public partial class PessoalDadosRelogio : System.Web.UI.Page
                 //Filtros
                 txtFiltro.DataValueField = "Filtro";
                 txtFiltro.DataTextField = "Descricao";
-                txtFiltro.DataSource = LerDados("SELECT Filtro, Descricao FROM OpcoesFiltros WHERE Web <> 0 And Opcao=@Opcao And (NumeroEmpregado Is Null Or NumeroEmpregado=@Numero) Order By OpcoesFiltros.NumeroEmpregado DESC, FiltroDefault, OpcoesFiltros.Filtro", "@Opcao", intEsta_Opcao, "@Numero", login.NumeroEmpregado);
+                txtFiltro.DataSource = LigacaoFastOLEDB.FastExecReader("SELECT Filtro, Descricao FROM OpcoesFiltros WHERE Web <> 0 And Opcao=@Opcao And (NumeroEmpregado Is Null Or NumeroEmpregado=@Numero) Order By OpcoesFiltros.NumeroEmpregado DESC, FiltroDefault, OpcoesFiltros.Filtro", "@Opcao", intEsta_Opcao, "@Numero", login.NumeroEmpregado);
                 txtFiltro.DataBind();
                 if (txtFiltro.Items.Count > 0)
                 {
@@ -148,7 +148,7 @@ public partial class PessoalDadosRelogio : System.Web.UI.Page
         grdOpcoesCampos.Visible = blnVisivel;
         if (blnVisivel == true)
         {
-            grdOpcoesCampos.DataSource = LerDados("Select OpcoesCampos.Ocultar, OpcoesCampos.Descricao, OpcoesCampos.Campo From OpcoesCampos Where OpcoesCampos.Opcao=@Opcao Order By OpcoesCampos.Campo", "@Opcao", intEsta_Opcao);
+            grdOpcoesCampos.DataSource = LigacaoFastOLEDB.FastExecReader("Select OpcoesCampos.Ocultar, OpcoesCampos.Descricao, OpcoesCampos.Campo From OpcoesCampos Where OpcoesCampos.Opcao=@Opcao Order By OpcoesCampos.Campo", "@Opcao", intEsta_Opcao);
             grdOpcoesCampos.DataBind();
         }
     }
@@ -175,7 +175,7 @@ public partial class PessoalDadosRelogio : System.Web.UI.Page
             grdDados.DataBind();
 
             //Colunas ocultas (OpcoesCampos.Ocultar): só as células, a linha guarda os valores que a eliminação lê
-            tblOcultar = LerDados("Select OpcoesCampos.Campo From OpcoesCampos Where OpcoesCampos.Opcao=@Opcao And OpcoesCampos.Ocultar<>0", "@Opcao", intEsta_Opcao);
+            tblOcultar = LigacaoFastOLEDB.FastExecReader("Select OpcoesCampos.Campo From OpcoesCampos Where OpcoesCampos.Opcao=@Opcao And OpcoesCampos.Ocultar<>0", "@Opcao", intEsta_Opcao);
             for (int i = 0; i < grdDados.Columns.Count; i++)
             {
                 BoundField coluna = grdDados.Columns[i] as BoundField;
@@ -233,16 +233,6 @@ public partial class PessoalDadosRelogio : System.Web.UI.Page
         {
             lblSqlFiltro.Text = LordaVex.FuncoesWeb.lerfiltroSeleccionadoPessoal(Convert.ToInt32(txtFiltro.Text), txtFiltroValor1.Text, txtFiltroValor2.Text, txtFiltroValor3.Text, txtFiltroValor4.Text, txtFiltroValor5.Text, txtFiltroValor6.Text, ref strValoresInfo);
         }
-    }
-
-    //Linhas do Sql, com os valores em parâmetros (nome, valor, ...)
-    private static DataTable LerDados(string strSql, params object[] parametros)
-    {
-        LigacaoOLEDB objDtAdapt = new LigacaoOLEDB();
-        DataTable objDTSel = new DataTable();
-        objDtAdapt.DefinirComando(strSql, parametros);
-        objDtAdapt.DataAdapter.Fill(objDTSel);
-        return objDTSel;
     }
 
     private void MsgSemRegistos(DataTable objDTSel)

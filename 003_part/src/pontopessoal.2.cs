@@ -80,7 +80,7 @@ public partial class pontopessoal
             strSql += " Order By OpcoesFiltros.NumeroEmpregado DESC, FiltroDefault, OpcoesFiltros.Filtro";
             txtFiltro.DataValueField = "Filtro";
             txtFiltro.DataTextField = "Descricao";
-            txtFiltro.DataSource = Ler(strSql, "@Opcao", intEsta_Opcao, "@Numero", login.NumeroEmpregado);
+            txtFiltro.DataSource = LigacaoFastOLEDB.FastExecReader(strSql, "@Opcao", intEsta_Opcao, "@Numero", login.NumeroEmpregado);
             txtFiltro.DataBind();
             if (txtFiltro.Items.Count > 0)
             {
@@ -306,10 +306,7 @@ public partial class pontopessoal
             e.Row.Cells[7].Text = Strings.Format(DataBinder.Eval(e.Row.DataItem, "Data"), "dd-MM-yyyy");
             DataRowView linha = (DataRowView)e.Row.DataItem;
             if (!(linha["Localizacao"] is DBNull))
-            {
-                DataTable relogio = Ler("Select Objectos.Localizacao From Objectos Where Objectos.TipoObjecto=@Tipo And Objectos.IdObjecto=@Objecto", "@Tipo", OBJ_RELOGIOS, "@Objecto", linha["Localizacao"]);
-                e.Row.Cells[5].Text = relogio.Rows.Count > 0 ? HttpUtility.HtmlEncode(relogio.Rows[0][0] + "") : "";
-            }
+                e.Row.Cells[5].Text = HttpUtility.HtmlEncode(LigacaoFastOLEDB.FastExecScalar("Select Objectos.Localizacao From Objectos Where Objectos.TipoObjecto=@Tipo And Objectos.IdObjecto=@Objecto", "@Tipo", OBJ_RELOGIOS, "@Objecto", linha["Localizacao"]) + "");
             // Os registos ([01] ... até Total) mostram só a hora HH:mm, sem o código Manual.
             for (int i = 8; i < linha.DataView.Table.Columns.IndexOf("Total"); i++)
             {
@@ -466,7 +463,7 @@ public partial class pontopessoal
         sql += " FROM FixaImportacaoTabelas Where FixaImportacaoTabelas.Opcao=@Opcao And CodigoTabela In (13, 14, 15, 16) Order By CodigoTabela";
         cboTabela.DataValueField = "Tabela";
         cboTabela.DataTextField = "Descricao";
-        cboTabela.DataSource = Ler(sql, "@Opcao", intEsta_Opcao);
+        cboTabela.DataSource = LigacaoFastOLEDB.FastExecReader(sql, "@Opcao", intEsta_Opcao);
         cboTabela.DataBind();
     }
 

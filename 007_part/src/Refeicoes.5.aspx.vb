@@ -295,10 +295,7 @@ Partial Class Refeicoes
     Protected Sub btnGravarOpoes_Click(ByVal sender As Object, ByVal e As System.Web.UI.ImageClickEventArgs) Handles btnGravarOpoes.Click
         If Val(txtLinhasPagina.Text) > 0 Then
             Dim Opcoes As Object() = {"@Linhas", Val(txtLinhasPagina.Text), "@Filtro", Val(txtFiltro.Text), "@Empregado", Context.Current.Session("NumeroEmpregado")}
-            Try
-                If LordaVex.DAL.OLEDB.LigacaoOLEDB.Executar("Update OpcoesFiltrosLinhasValores Set OpcoesFiltrosLinhasValores.LinhasPagina = @Linhas Where OpcoesFiltrosLinhasValores.Filtro = @Filtro And OpcoesFiltrosLinhasValores.NumeroEmpregado=@Empregado", Opcoes) = 0 Then LordaVex.DAL.OLEDB.LigacaoOLEDB.Executar("Insert Into OpcoesFiltrosLinhasValores(Filtro, NumeroEmpregado, LinhasPagina) Values(@Filtro, @Empregado, @Linhas)", Opcoes)
-            Catch
-            End Try
+            If FastExecNonQuery("Update OpcoesFiltrosLinhasValores Set OpcoesFiltrosLinhasValores.LinhasPagina = @Linhas Where OpcoesFiltrosLinhasValores.Filtro = @Filtro And OpcoesFiltrosLinhasValores.NumeroEmpregado=@Empregado", Opcoes) = 0 Then FastExecNonQuery("Insert Into OpcoesFiltrosLinhasValores(Filtro, NumeroEmpregado, LinhasPagina) Values(@Filtro, @Empregado, @Linhas)", Opcoes)
             grdDados.PageSize = Val(txtLinhasPagina.Text)
 
             FastExecNonQuery("Update OpcoesFiltrosLinhasValores Set OpcoesFiltrosLinhasValores.PaginacaoPosicao = " & Val(cboPaginacaoPosicao.SelectedValue) & " Where OpcoesFiltrosLinhasValores.Filtro = " & Val(txtFiltro.Text) & " And OpcoesFiltrosLinhasValores.NumeroEmpregado=" & Context.Current.Session("NumeroEmpregado"))

@@ -30,10 +30,8 @@ Namespace Classes
         ''' the fields as they are.
         ''' </summary>
         Public Function VerificaPermissao(ByVal Opcao As Integer, ByVal Accao As String) As Boolean
-            Dim Ligacao As New LigacaoOLEDB(), Direitos As New DataTable()
-            Ligacao.DefinirComando("Select Executar, Alterar, Inserir, Apagar, Pessoal, NotPessoal From PermissoesUtilizadores Where NumeroEmpregado=@Empregado And Opcao=@Opcao",
-                                   "@Empregado", If(Login Is Nothing, 0, Login.NumeroEmpregado), "@Opcao", Opcao)
-            Try : Ligacao.DataAdapter.Fill(Direitos) : Catch : End Try
+            Dim Direitos As DataTable = LigacaoFastOLEDB.FastExecReader("Select Executar, Alterar, Inserir, Apagar, Pessoal, NotPessoal From PermissoesUtilizadores Where NumeroEmpregado=@Empregado And Opcao=@Opcao",
+                                                                        "@Empregado", If(Login Is Nothing, 0, Login.NumeroEmpregado), "@Opcao", Opcao)
             Dim Direito = Function(Nome As String) Direitos.Rows.Count > 0 AndAlso Val(Direitos.Rows(0)(Nome) & "") <> 0
             Select Case Accao
                 Case ""

@@ -18,11 +18,22 @@ Namespace DAL.OLEDB
             Return Ligacao
         End Function
 
-        Public Function CriarComando(ByVal Ligacao As DbConnection, ByVal Sql As String) As DbCommand
+        ''' <summary>A command of Sql on Ligacao with its parameters, given as name, value pairs ("@Numero", 1, …).</summary>
+        Public Function CriarComando(ByVal Ligacao As DbConnection, ByVal Sql As String, ByVal ParamArray Parametros() As Object) As DbCommand
             Dim Comando As DbCommand = Ligacao.CreateCommand()
-            Comando.CommandText = Sql
+            DefinirParametros(Comando, Sql, Parametros)
             Return Comando
         End Function
+
+        Public Sub DefinirParametros(ByVal Comando As DbCommand, ByVal Sql As String, ByVal Parametros() As Object)
+            Comando.CommandText = Sql
+            For i As Integer = 0 To Parametros.Length - 2 Step 2
+                Dim Parametro As DbParameter = Comando.CreateParameter()
+                Parametro.ParameterName = CStr(Parametros(i))
+                Parametro.Value = Parametros(i + 1)
+                Comando.Parameters.Add(Parametro)
+            Next
+        End Sub
 
         Public Sub RegistaErro(ByVal Sql As String, ByVal Erro As Exception)
             Trace.WriteLine("LordaVex.DAL: " & Erro.Message & " [" & Sql & "]")
@@ -33,12 +44,12 @@ Namespace DAL.OLEDB
     ''' <summary>One statement on its own connection, opened and closed by each call.</summary>
     Public Class LigacaoFastOLEDB
 
-        ''' <summary>Rows affected (-1 for DDL); 0 when the statement fails.</summary>
-        Public Shared Function FastExecNonQuery(ByVal Sql As String) As Long
+        ''' <summary>Rows affected (-1 for DDL); 0 when the statement fails. Parametros: name, value pairs, as in CriarComando.</summary>
+        Public Shared Function FastExecNonQuery(ByVal Sql As String, ByVal ParamArray Parametros() As Object) As Long
             Try
                 Using Ligacao As DbConnection = CriarLigacao()
                     Ligacao.Open()
-                    Return CriarComando(Ligacao, Sql).ExecuteNonQuery()
+                    Return CriarComando(Ligacao, Sql, Parametros).ExecuteNonQuery()
                 End Using
             Catch Erro As Exception
                 RegistaErro(Sql, Erro)
@@ -47,11 +58,11 @@ Namespace DAL.OLEDB
         End Function
 
         ''' <summary>The first column of the first row; Nothing for no row, NULL or an error.</summary>
-        Public Shared Function FastExecScalar(ByVal Sql As String) As Object
+        Public Shared Function FastExecScalar(ByVal Sql As String, ByVal ParamArray Parametros() As Object) As Object
             Try
                 Using Ligacao As DbConnection = CriarLigacao()
                     Ligacao.Open()
-                    Dim Valor As Object = CriarComando(Ligacao, Sql).ExecuteScalar()
+                    Dim Valor As Object = CriarComando(Ligacao, Sql, Parametros).ExecuteScalar()
                     If Valor Is DBNull.Value Then Return Nothing
                     Return Valor
                 End Using
@@ -62,11 +73,11 @@ Namespace DAL.OLEDB
         End Function
 
         ''' <summary>The rows of the query; an empty table on an error.</summary>
-        Public Shared Function FastExecReader(ByVal Sql As String) As DataTable
+        Public Shared Function FastExecReader(ByVal Sql As String, ByVal ParamArray Parametros() As Object) As DataTable
             Dim Tabela As New DataTable()
             Try
                 Dim Ligacao As New LigacaoOLEDB()
-                Ligacao.DataAdapter.SelectCommand.CommandText = Sql
+                Ligacao.DefinirComando(Sql, Parametros)
                 Ligacao.DataAdapter.Fill(Tabela)
             Catch Erro As Exception
                 RegistaErro(Sql, Erro)
@@ -89,14 +100,7 @@ Namespace DAL.OLEDB
 
         ''' <summary>Sets the select command to Sql with its parameters given as name, value pairs ("@Numero", 1, …).</summary>
         Public Sub DefinirComando(ByVal Sql As String, ByVal ParamArray Parametros() As Object)
-            Dim Comando As DbCommand = DataAdapter.SelectCommand
-            Comando.CommandText = Sql
-            For i As Integer = 0 To Parametros.Length - 2 Step 2
-                Dim Parametro As DbParameter = Comando.CreateParameter()
-                Parametro.ParameterName = CStr(Parametros(i))
-                Parametro.Value = Parametros(i + 1)
-                Comando.Parameters.Add(Parametro)
-            Next
+            DefinirParametros(DataAdapter.SelectCommand, Sql, Parametros)
         End Sub
 
         ''' <summary>Runs Sql with its parameters (name, value pairs) and returns the rows affected; an error is thrown.</summary>
