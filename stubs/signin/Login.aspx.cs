@@ -2,7 +2,6 @@
 // present in Pessoal, keeps it in the session the pages read, records the sign-in in logUtilizadores
 // (the pages read the user's language there) and returns to the page asked for.
 using System;
-using System.Data;
 using System.Web.UI.WebControls;
 using LordaVex.DAL.OLEDB;
 
@@ -27,10 +26,6 @@ public class Login : System.Web.UI.Page
 
     static bool Existe(long numero)
     {
-        LigacaoOLEDB ligacao = new LigacaoOLEDB();
-        ligacao.DefinirComando("Select NumeroEmpregado From Pessoal Where NumeroEmpregado=@Numero", "@Numero", numero);
-        DataTable empregado = new DataTable();
-        ligacao.DataAdapter.Fill(empregado);
-        return empregado.Rows.Count > 0;
+        return LigacaoFastOLEDB.FastExecScalar("Select NumeroEmpregado From Pessoal Where NumeroEmpregado=@Numero", "@Numero", numero) != null;
     }
 }
