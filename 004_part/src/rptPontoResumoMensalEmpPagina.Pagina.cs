@@ -210,12 +210,12 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina
             dbl = 40;
         dblHorasPrevistas = LordaVex.FuncoesWeb.HorasPrevistas(dtDataInicio, dtDataFim, dbl);
         Controlo<Label>("lblHorasPrevistas", seccao).Text = LordaVex.FuncoesWeb.strHorasMinutos((long)Math.Round(dblHorasPrevistas * 60));
-        strTmp = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Sum(HorasEmpregado.Minutos) From HorasEmpregado Where HorasEmpregado.TipoHora=0 And HorasEmpregado.NumeroEmpregado=" + lngNumeroEmpregado + " And HorasEmpregado.Data>='" + Strings.Format(dtDataInicio, "yyyy-MM-dd") + "' And HorasEmpregado.Data<='" + Strings.Format(dtDataFim, "yyyy-MM-dd") + "'") + "";
+        strTmp = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Sum(HorasEmpregado.Minutos) From HorasEmpregado Where HorasEmpregado.TipoHora=0 And " + Periodo(lngNumeroEmpregado)) + "";
         if (strTmp != "")
         {
             Controlo<Label>("lblHorasTrabalhadas", seccao).Text = Strings.Right("\u00A0" + Strings.LTrim(Conversion.Str(Conversion.Int(Operators.DivideObject(Conversion.Int((object)strTmp), 60)))), 3) + ":" + Strings.Right("0" + Strings.LTrim(Conversion.Str(Conversions.ToInteger(strTmp) % 60)), 2);
         }
-        strTmp = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Sum(HorasEmpregado.Minutos * HorasEmpregado.Sinal) From HorasEmpregado Where HorasEmpregado.TipoHora=4 And HorasEmpregado.NumeroEmpregado=" + lngNumeroEmpregado + " And HorasEmpregado.Data>='" + Strings.Format(dtDataInicio, "yyyy-MM-dd") + "' And HorasEmpregado.Data<='" + Strings.Format(dtDataFim, "yyyy-MM-dd") + "'") + "";
+        strTmp = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Sum(HorasEmpregado.Minutos * HorasEmpregado.Sinal) From HorasEmpregado Where HorasEmpregado.TipoHora=4 And " + Periodo(lngNumeroEmpregado)) + "";
         intSinal = Conversion.Val(strTmp) < 0 ? -1 : 1;
         lblHorasSaldo.Text = LordaVex.FuncoesWeb.strHorasMinutos((long)Math.Round(Conversion.Val(strTmp)));
         lblHorasSaldo.ForeColor = intSinal == -1 ? LordaVex.FuncoesWeb.ConverterCorName(lngCorImpressaoFaltas) : LordaVex.FuncoesWeb.ConverterCorName(lngCorImpressaoExtras);
