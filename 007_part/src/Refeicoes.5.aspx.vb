@@ -294,8 +294,7 @@ Partial Class Refeicoes
 
     Protected Sub btnGravarOpoes_Click(ByVal sender As Object, ByVal e As System.Web.UI.ImageClickEventArgs) Handles btnGravarOpoes.Click
         If Val(txtLinhasPagina.Text) > 0 Then
-            Dim Opcoes As Object() = {"@Linhas", Val(txtLinhasPagina.Text), "@Filtro", Val(txtFiltro.Text), "@Empregado", Context.Current.Session("NumeroEmpregado")}
-            If FastExecNonQuery("Update OpcoesFiltrosLinhasValores Set OpcoesFiltrosLinhasValores.LinhasPagina = " & Val(txtLinhasPagina.Text) & " Where OpcoesFiltrosLinhasValores.Filtro = " & Val(txtFiltro.Text) & " And OpcoesFiltrosLinhasValores.NumeroEmpregado=" & Context.Current.Session("NumeroEmpregado")) = 0 Then FastExecNonQuery("Insert Into OpcoesFiltrosLinhasValores(Filtro, NumeroEmpregado, LinhasPagina) Values(@Filtro, @Empregado, @Linhas)", Opcoes)
+            If FastExecNonQuery("Update OpcoesFiltrosLinhasValores Set OpcoesFiltrosLinhasValores.LinhasPagina = " & Val(txtLinhasPagina.Text) & " Where OpcoesFiltrosLinhasValores.Filtro = " & Val(txtFiltro.Text) & " And OpcoesFiltrosLinhasValores.NumeroEmpregado=" & Context.Current.Session("NumeroEmpregado")) = 0 Then FastExecNonQuery("Insert Into OpcoesFiltrosLinhasValores(Filtro, NumeroEmpregado, LinhasPagina) Values(@Filtro, @Empregado, @Linhas)", "@Linhas", Val(txtLinhasPagina.Text), "@Filtro", Val(txtFiltro.Text), "@Empregado", Context.Current.Session("NumeroEmpregado"))
             grdDados.PageSize = Val(txtLinhasPagina.Text)
 
             FastExecNonQuery("Update OpcoesFiltrosLinhasValores Set OpcoesFiltrosLinhasValores.PaginacaoPosicao = " & Val(cboPaginacaoPosicao.SelectedValue) & " Where OpcoesFiltrosLinhasValores.Filtro = " & Val(txtFiltro.Text) & " And OpcoesFiltrosLinhasValores.NumeroEmpregado=" & Context.Current.Session("NumeroEmpregado"))
