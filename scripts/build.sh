@@ -7,14 +7,14 @@ dotnet build Ponto.sln -nologo -v q -clp:ErrorsOnly
 # Each page's markup and the URL path it is served at.
 PAGES="
 stubs/signin/Login.aspx Login.aspx
-007_part/src/Refeicoes.aspx Refeicoes.aspx
-006_part/src/RelatorioAnual.aspx Condominios/RelatorioAnual.aspx
-006_part/src/rptRelatorioAnual.aspx Condominios/relatorios/rptRelatorioAnual.aspx
-003_part/src/pontopessoal.aspx pontopessoal.aspx
-003_part/src/rptPonto.aspx relatorios/rptPonto.aspx
-005_part/src/rptPontoEmpPagina.aspx relatorios/rptPontoEmpPagina.aspx
-004_part/src/rptPontoResumoMensalEmpPagina.aspx relatorios/rptPontoResumoMensalEmpPagina.aspx
-002_part/src/Pessoal_DadosRelogio.aspx Pessoal_DadosRelogio.aspx
+Refeicoes/Refeicoes.aspx Refeicoes.aspx
+RelatorioAnual/RelatorioAnual.aspx Condominios/RelatorioAnual.aspx
+RelatorioAnual/rptRelatorioAnual.aspx Condominios/relatorios/rptRelatorioAnual.aspx
+PontoPessoal/pontopessoal.aspx pontopessoal.aspx
+PontoPessoal/rptPonto.aspx relatorios/rptPonto.aspx
+rptPontoEmpPagina/rptPontoEmpPagina.aspx relatorios/rptPontoEmpPagina.aspx
+rptPontoResumoMensalEmpPagina/rptPontoResumoMensalEmpPagina.aspx relatorios/rptPontoResumoMensalEmpPagina.aspx
+PessoalDadosRelogio/Pessoal_DadosRelogio.aspx Pessoal_DadosRelogio.aspx
 "
 mkdir -p "$SITE/bin" "$SITE/Imagens"
 sed "s/127.0.0.1,5433/127.0.0.1,$PONTO_PGPORT/" host/web.config > "$SITE/web.config"
