@@ -17,8 +17,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.Panel pnlNumeroEmpregado264 {
         get {
-            System.Web.UI.WebControls.Panel b = _pnlNumeroEmpregado264;
-            return b;
+            return _pnlNumeroEmpregado264;
         }
         // The Synchronized attribute makes the setter take a lock on the page instance while it
         // runs. Two threads assigning controls to the same page therefore cannot interleave their
@@ -36,8 +35,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.Image ImgCabecalho265 {
         get {
-            System.Web.UI.WebControls.Image b = _ImgCabecalho265;
-            return b;
+            return _ImgCabecalho265;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -51,8 +49,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.Label lblNomeEmpresa265 {
         get {
-            System.Web.UI.WebControls.Label b = _lblNomeEmpresa265;
-            return b;
+            return _lblNomeEmpresa265;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -62,8 +59,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblCronos265 {
         get {
-            System.Web.UI.WebControls.Label b = _lblCronos265;
-            return b;
+            return _lblCronos265;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -73,8 +69,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblTitulo265 {
         get {
-            System.Web.UI.WebControls.Label b = _lblTitulo265;
-            return b;
+            return _lblTitulo265;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -84,8 +79,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloEmpregado265 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloEmpregado265;
-            return b;
+            return _RotuloEmpregado265;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -99,8 +93,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.Label lblNumeroEmpregado265 {
         get {
-            System.Web.UI.WebControls.Label b = _lblNumeroEmpregado265;
-            return b;
+            return _lblNumeroEmpregado265;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -110,8 +103,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloSeparador265 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloSeparador265;
-            return b;
+            return _RotuloSeparador265;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -121,8 +113,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblNome265 {
         get {
-            System.Web.UI.WebControls.Label b = _lblNome265;
-            return b;
+            return _lblNome265;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -132,8 +123,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloCentroCusto265 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloCentroCusto265;
-            return b;
+            return _RotuloCentroCusto265;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -143,8 +133,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblCentroCusto265 {
         get {
-            System.Web.UI.WebControls.Label b = _lblCentroCusto265;
-            return b;
+            return _lblCentroCusto265;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -154,8 +143,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloOficina265 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloOficina265;
-            return b;
+            return _RotuloOficina265;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -165,8 +153,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblOficina265 {
         get {
-            System.Web.UI.WebControls.Label b = _lblOficina265;
-            return b;
+            return _lblOficina265;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -176,8 +163,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloAdmissao265 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloAdmissao265;
-            return b;
+            return _RotuloAdmissao265;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -191,8 +177,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.Label lblAdmissao265 {
         get {
-            System.Web.UI.WebControls.Label b = _lblAdmissao265;
-            return b;
+            return _lblAdmissao265;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -207,8 +192,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.GridView grdDados265 {
         get {
-            System.Web.UI.WebControls.GridView b = _grdDados265;
-            return b;
+            return _grdDados265;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -236,8 +220,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.Label RotuloHorasPrevistas265 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloHorasPrevistas265;
-            return b;
+            return _RotuloHorasPrevistas265;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -247,8 +230,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblHorasPrevistas265 {
         get {
-            System.Web.UI.WebControls.Label b = _lblHorasPrevistas265;
-            return b;
+            return _lblHorasPrevistas265;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -258,8 +240,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloHorasTrabalhadas265 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloHorasTrabalhadas265;
-            return b;
+            return _RotuloHorasTrabalhadas265;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -269,8 +250,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblHorasTrabalhadas265 {
         get {
-            System.Web.UI.WebControls.Label b = _lblHorasTrabalhadas265;
-            return b;
+            return _lblHorasTrabalhadas265;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -280,8 +260,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloHorasSaldo265 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloHorasSaldo265;
-            return b;
+            return _RotuloHorasSaldo265;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -291,8 +270,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblHorasSaldo265 {
         get {
-            System.Web.UI.WebControls.Label b = _lblHorasSaldo265;
-            return b;
+            return _lblHorasSaldo265;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -305,8 +283,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.GridView grdDadosFaltas265 {
         get {
-            System.Web.UI.WebControls.GridView b = _grdDadosFaltas265;
-            return b;
+            return _grdDadosFaltas265;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -320,8 +297,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.GridView grdDadosExtras265 {
         get {
-            System.Web.UI.WebControls.GridView b = _grdDadosExtras265;
-            return b;
+            return _grdDadosExtras265;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -334,8 +310,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.Label RotuloTexto265 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloTexto265;
-            return b;
+            return _RotuloTexto265;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -345,8 +320,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloAssinatura265 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloAssinatura265;
-            return b;
+            return _RotuloAssinatura265;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -361,8 +335,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.Panel pnlRodapeTotais265 {
         get {
-            System.Web.UI.WebControls.Panel b = _pnlRodapeTotais265;
-            return b;
+            return _pnlRodapeTotais265;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -372,8 +345,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Panel pnlNumeroEmpregado265 {
         get {
-            System.Web.UI.WebControls.Panel b = _pnlNumeroEmpregado265;
-            return b;
+            return _pnlNumeroEmpregado265;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -388,8 +360,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.Image ImgCabecalho266 {
         get {
-            System.Web.UI.WebControls.Image b = _ImgCabecalho266;
-            return b;
+            return _ImgCabecalho266;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -399,8 +370,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblNomeEmpresa266 {
         get {
-            System.Web.UI.WebControls.Label b = _lblNomeEmpresa266;
-            return b;
+            return _lblNomeEmpresa266;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -410,8 +380,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblCronos266 {
         get {
-            System.Web.UI.WebControls.Label b = _lblCronos266;
-            return b;
+            return _lblCronos266;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -421,8 +390,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblTitulo266 {
         get {
-            System.Web.UI.WebControls.Label b = _lblTitulo266;
-            return b;
+            return _lblTitulo266;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -432,8 +400,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloEmpregado266 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloEmpregado266;
-            return b;
+            return _RotuloEmpregado266;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -443,8 +410,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblNumeroEmpregado266 {
         get {
-            System.Web.UI.WebControls.Label b = _lblNumeroEmpregado266;
-            return b;
+            return _lblNumeroEmpregado266;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -454,8 +420,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloSeparador266 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloSeparador266;
-            return b;
+            return _RotuloSeparador266;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -465,8 +430,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblNome266 {
         get {
-            System.Web.UI.WebControls.Label b = _lblNome266;
-            return b;
+            return _lblNome266;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -476,8 +440,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloCentroCusto266 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloCentroCusto266;
-            return b;
+            return _RotuloCentroCusto266;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -487,8 +450,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblCentroCusto266 {
         get {
-            System.Web.UI.WebControls.Label b = _lblCentroCusto266;
-            return b;
+            return _lblCentroCusto266;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -498,8 +460,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloOficina266 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloOficina266;
-            return b;
+            return _RotuloOficina266;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -509,8 +470,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblOficina266 {
         get {
-            System.Web.UI.WebControls.Label b = _lblOficina266;
-            return b;
+            return _lblOficina266;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -520,8 +480,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloAdmissao266 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloAdmissao266;
-            return b;
+            return _RotuloAdmissao266;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -531,8 +490,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblAdmissao266 {
         get {
-            System.Web.UI.WebControls.Label b = _lblAdmissao266;
-            return b;
+            return _lblAdmissao266;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -547,8 +505,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.GridView grdDados266 {
         get {
-            System.Web.UI.WebControls.GridView b = _grdDados266;
-            return b;
+            return _grdDados266;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -567,8 +524,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloHorasPrevistas266 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloHorasPrevistas266;
-            return b;
+            return _RotuloHorasPrevistas266;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -578,8 +534,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblHorasPrevistas266 {
         get {
-            System.Web.UI.WebControls.Label b = _lblHorasPrevistas266;
-            return b;
+            return _lblHorasPrevistas266;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -589,8 +544,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloHorasTrabalhadas266 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloHorasTrabalhadas266;
-            return b;
+            return _RotuloHorasTrabalhadas266;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -600,8 +554,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblHorasTrabalhadas266 {
         get {
-            System.Web.UI.WebControls.Label b = _lblHorasTrabalhadas266;
-            return b;
+            return _lblHorasTrabalhadas266;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -611,8 +564,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloHorasSaldo266 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloHorasSaldo266;
-            return b;
+            return _RotuloHorasSaldo266;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -622,8 +574,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblHorasSaldo266 {
         get {
-            System.Web.UI.WebControls.Label b = _lblHorasSaldo266;
-            return b;
+            return _lblHorasSaldo266;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -636,8 +587,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.GridView grdDadosFaltas266 {
         get {
-            System.Web.UI.WebControls.GridView b = _grdDadosFaltas266;
-            return b;
+            return _grdDadosFaltas266;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -650,8 +600,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.GridView grdDadosExtras266 {
         get {
-            System.Web.UI.WebControls.GridView b = _grdDadosExtras266;
-            return b;
+            return _grdDadosExtras266;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -661,8 +610,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloTexto266 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloTexto266;
-            return b;
+            return _RotuloTexto266;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -672,8 +620,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloAssinatura266 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloAssinatura266;
-            return b;
+            return _RotuloAssinatura266;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -683,8 +630,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Panel pnlRodapeTotais266 {
         get {
-            System.Web.UI.WebControls.Panel b = _pnlRodapeTotais266;
-            return b;
+            return _pnlRodapeTotais266;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -698,8 +644,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.Panel pnlNumeroEmpregado266 {
         get {
-            System.Web.UI.WebControls.Panel b = _pnlNumeroEmpregado266;
-            return b;
+            return _pnlNumeroEmpregado266;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -713,8 +658,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.Image ImgCabecalho267 {
         get {
-            System.Web.UI.WebControls.Image b = _ImgCabecalho267;
-            return b;
+            return _ImgCabecalho267;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -724,8 +668,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblNomeEmpresa267 {
         get {
-            System.Web.UI.WebControls.Label b = _lblNomeEmpresa267;
-            return b;
+            return _lblNomeEmpresa267;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -735,8 +678,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblCronos267 {
         get {
-            System.Web.UI.WebControls.Label b = _lblCronos267;
-            return b;
+            return _lblCronos267;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -746,8 +688,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblTitulo267 {
         get {
-            System.Web.UI.WebControls.Label b = _lblTitulo267;
-            return b;
+            return _lblTitulo267;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -757,8 +698,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloEmpregado267 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloEmpregado267;
-            return b;
+            return _RotuloEmpregado267;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -768,8 +708,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblNumeroEmpregado267 {
         get {
-            System.Web.UI.WebControls.Label b = _lblNumeroEmpregado267;
-            return b;
+            return _lblNumeroEmpregado267;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -779,8 +718,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloSeparador267 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloSeparador267;
-            return b;
+            return _RotuloSeparador267;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -790,8 +728,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblNome267 {
         get {
-            System.Web.UI.WebControls.Label b = _lblNome267;
-            return b;
+            return _lblNome267;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -801,8 +738,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloCentroCusto267 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloCentroCusto267;
-            return b;
+            return _RotuloCentroCusto267;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -812,8 +748,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblCentroCusto267 {
         get {
-            System.Web.UI.WebControls.Label b = _lblCentroCusto267;
-            return b;
+            return _lblCentroCusto267;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -823,8 +758,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloOficina267 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloOficina267;
-            return b;
+            return _RotuloOficina267;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -834,8 +768,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblOficina267 {
         get {
-            System.Web.UI.WebControls.Label b = _lblOficina267;
-            return b;
+            return _lblOficina267;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -845,8 +778,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloAdmissao267 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloAdmissao267;
-            return b;
+            return _RotuloAdmissao267;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -856,8 +788,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblAdmissao267 {
         get {
-            System.Web.UI.WebControls.Label b = _lblAdmissao267;
-            return b;
+            return _lblAdmissao267;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -871,8 +802,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.GridView grdDados267 {
         get {
-            System.Web.UI.WebControls.GridView b = _grdDados267;
-            return b;
+            return _grdDados267;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -891,8 +821,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloHorasPrevistas267 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloHorasPrevistas267;
-            return b;
+            return _RotuloHorasPrevistas267;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -902,8 +831,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblHorasPrevistas267 {
         get {
-            System.Web.UI.WebControls.Label b = _lblHorasPrevistas267;
-            return b;
+            return _lblHorasPrevistas267;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -913,8 +841,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloHorasTrabalhadas267 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloHorasTrabalhadas267;
-            return b;
+            return _RotuloHorasTrabalhadas267;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -924,8 +851,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblHorasTrabalhadas267 {
         get {
-            System.Web.UI.WebControls.Label b = _lblHorasTrabalhadas267;
-            return b;
+            return _lblHorasTrabalhadas267;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -935,8 +861,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloHorasSaldo267 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloHorasSaldo267;
-            return b;
+            return _RotuloHorasSaldo267;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -946,8 +871,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblHorasSaldo267 {
         get {
-            System.Web.UI.WebControls.Label b = _lblHorasSaldo267;
-            return b;
+            return _lblHorasSaldo267;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -960,8 +884,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.GridView grdDadosFaltas267 {
         get {
-            System.Web.UI.WebControls.GridView b = _grdDadosFaltas267;
-            return b;
+            return _grdDadosFaltas267;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -974,8 +897,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.GridView grdDadosExtras267 {
         get {
-            System.Web.UI.WebControls.GridView b = _grdDadosExtras267;
-            return b;
+            return _grdDadosExtras267;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -985,8 +907,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloTexto267 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloTexto267;
-            return b;
+            return _RotuloTexto267;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -996,8 +917,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloAssinatura267 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloAssinatura267;
-            return b;
+            return _RotuloAssinatura267;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -1010,8 +930,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.Panel pnlRodapeTotais267 {
         get {
-            System.Web.UI.WebControls.Panel b = _pnlRodapeTotais267;
-            return b;
+            return _pnlRodapeTotais267;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {

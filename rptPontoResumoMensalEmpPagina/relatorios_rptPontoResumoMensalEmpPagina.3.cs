@@ -10,8 +10,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
         get {
             // The field is read once into a local, so the returned reference is that single read
             // even if a setter runs at the same moment.
-            System.Web.UI.WebControls.Panel b = _pnlNumeroEmpregado273;
-            return b;
+            return _pnlNumeroEmpregado273;
         }
         // Synchronized on an instance accessor locks on this page object, so two setters on the
         // same page cannot interleave. The getters take no lock, so a read is not ordered against
@@ -32,8 +31,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.Image ImgCabecalho274 {
         get {
-            System.Web.UI.WebControls.Image b = _ImgCabecalho274;
-            return b;
+            return _ImgCabecalho274;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -43,8 +41,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label lblNomeEmpresa274 {
         get {
-            System.Web.UI.WebControls.Label b = _lblNomeEmpresa274;
-            return b;
+            return _lblNomeEmpresa274;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -54,8 +51,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label lblCronos274 {
         get {
-            System.Web.UI.WebControls.Label b = _lblCronos274;
-            return b;
+            return _lblCronos274;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -65,8 +61,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label lblTitulo274 {
         get {
-            System.Web.UI.WebControls.Label b = _lblTitulo274;
-            return b;
+            return _lblTitulo274;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -76,8 +71,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label RotuloEmpregado274 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloEmpregado274;
-            return b;
+            return _RotuloEmpregado274;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -87,8 +81,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label lblNumeroEmpregado274 {
         get {
-            System.Web.UI.WebControls.Label b = _lblNumeroEmpregado274;
-            return b;
+            return _lblNumeroEmpregado274;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -98,8 +91,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label RotuloSeparador274 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloSeparador274;
-            return b;
+            return _RotuloSeparador274;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -109,8 +101,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label lblNome274 {
         get {
-            System.Web.UI.WebControls.Label b = _lblNome274;
-            return b;
+            return _lblNome274;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -120,8 +111,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label RotuloCentroCusto274 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloCentroCusto274;
-            return b;
+            return _RotuloCentroCusto274;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -131,8 +121,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label lblCentroCusto274 {
         get {
-            System.Web.UI.WebControls.Label b = _lblCentroCusto274;
-            return b;
+            return _lblCentroCusto274;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -142,8 +131,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label RotuloOficina274 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloOficina274;
-            return b;
+            return _RotuloOficina274;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -153,8 +141,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label lblOficina274 {
         get {
-            System.Web.UI.WebControls.Label b = _lblOficina274;
-            return b;
+            return _lblOficina274;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -164,8 +151,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label RotuloAdmissao274 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloAdmissao274;
-            return b;
+            return _RotuloAdmissao274;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -175,8 +161,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label lblAdmissao274 {
         get {
-            System.Web.UI.WebControls.Label b = _lblAdmissao274;
-            return b;
+            return _lblAdmissao274;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -191,8 +176,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.GridView grdDados274 {
         get {
-            System.Web.UI.WebControls.GridView b = _grdDados274;
-            return b;
+            return _grdDados274;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -216,8 +200,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label RotuloHorasPrevistas274 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloHorasPrevistas274;
-            return b;
+            return _RotuloHorasPrevistas274;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -227,8 +210,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label lblHorasPrevistas274 {
         get {
-            System.Web.UI.WebControls.Label b = _lblHorasPrevistas274;
-            return b;
+            return _lblHorasPrevistas274;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -238,8 +220,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label RotuloHorasTrabalhadas274 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloHorasTrabalhadas274;
-            return b;
+            return _RotuloHorasTrabalhadas274;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -249,8 +230,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label lblHorasTrabalhadas274 {
         get {
-            System.Web.UI.WebControls.Label b = _lblHorasTrabalhadas274;
-            return b;
+            return _lblHorasTrabalhadas274;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -260,8 +240,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label RotuloHorasSaldo274 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloHorasSaldo274;
-            return b;
+            return _RotuloHorasSaldo274;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -271,8 +250,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label lblHorasSaldo274 {
         get {
-            System.Web.UI.WebControls.Label b = _lblHorasSaldo274;
-            return b;
+            return _lblHorasSaldo274;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -285,8 +263,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.GridView grdDadosFaltas274 {
         get {
-            System.Web.UI.WebControls.GridView b = _grdDadosFaltas274;
-            return b;
+            return _grdDadosFaltas274;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -299,8 +276,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.GridView grdDadosExtras274 {
         get {
-            System.Web.UI.WebControls.GridView b = _grdDadosExtras274;
-            return b;
+            return _grdDadosExtras274;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -310,8 +286,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label RotuloTexto274 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloTexto274;
-            return b;
+            return _RotuloTexto274;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -321,8 +296,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label RotuloAssinatura274 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloAssinatura274;
-            return b;
+            return _RotuloAssinatura274;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -335,8 +309,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.Panel pnlRodapeTotais274 {
         get {
-            System.Web.UI.WebControls.Panel b = _pnlRodapeTotais274;
-            return b;
+            return _pnlRodapeTotais274;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -346,8 +319,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Panel pnlNumeroEmpregado274 {
         get {
-            System.Web.UI.WebControls.Panel b = _pnlNumeroEmpregado274;
-            return b;
+            return _pnlNumeroEmpregado274;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -361,8 +333,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.Image ImgCabecalho275 {
         get {
-            System.Web.UI.WebControls.Image b = _ImgCabecalho275;
-            return b;
+            return _ImgCabecalho275;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -372,8 +343,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label lblNomeEmpresa275 {
         get {
-            System.Web.UI.WebControls.Label b = _lblNomeEmpresa275;
-            return b;
+            return _lblNomeEmpresa275;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -383,8 +353,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label lblCronos275 {
         get {
-            System.Web.UI.WebControls.Label b = _lblCronos275;
-            return b;
+            return _lblCronos275;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -394,8 +363,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label lblTitulo275 {
         get {
-            System.Web.UI.WebControls.Label b = _lblTitulo275;
-            return b;
+            return _lblTitulo275;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -405,8 +373,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label RotuloEmpregado275 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloEmpregado275;
-            return b;
+            return _RotuloEmpregado275;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -416,8 +383,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label lblNumeroEmpregado275 {
         get {
-            System.Web.UI.WebControls.Label b = _lblNumeroEmpregado275;
-            return b;
+            return _lblNumeroEmpregado275;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -427,8 +393,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label RotuloSeparador275 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloSeparador275;
-            return b;
+            return _RotuloSeparador275;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -438,8 +403,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label lblNome275 {
         get {
-            System.Web.UI.WebControls.Label b = _lblNome275;
-            return b;
+            return _lblNome275;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -449,8 +413,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label RotuloCentroCusto275 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloCentroCusto275;
-            return b;
+            return _RotuloCentroCusto275;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -460,8 +423,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label lblCentroCusto275 {
         get {
-            System.Web.UI.WebControls.Label b = _lblCentroCusto275;
-            return b;
+            return _lblCentroCusto275;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -471,8 +433,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label RotuloOficina275 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloOficina275;
-            return b;
+            return _RotuloOficina275;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -482,8 +443,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label lblOficina275 {
         get {
-            System.Web.UI.WebControls.Label b = _lblOficina275;
-            return b;
+            return _lblOficina275;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -493,8 +453,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label RotuloAdmissao275 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloAdmissao275;
-            return b;
+            return _RotuloAdmissao275;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -504,8 +463,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label lblAdmissao275 {
         get {
-            System.Web.UI.WebControls.Label b = _lblAdmissao275;
-            return b;
+            return _lblAdmissao275;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -520,8 +478,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.GridView grdDados275 {
         get {
-            System.Web.UI.WebControls.GridView b = _grdDados275;
-            return b;
+            return _grdDados275;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -540,8 +497,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label RotuloHorasPrevistas275 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloHorasPrevistas275;
-            return b;
+            return _RotuloHorasPrevistas275;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -551,8 +507,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label lblHorasPrevistas275 {
         get {
-            System.Web.UI.WebControls.Label b = _lblHorasPrevistas275;
-            return b;
+            return _lblHorasPrevistas275;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -562,8 +517,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label RotuloHorasTrabalhadas275 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloHorasTrabalhadas275;
-            return b;
+            return _RotuloHorasTrabalhadas275;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -573,8 +527,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label lblHorasTrabalhadas275 {
         get {
-            System.Web.UI.WebControls.Label b = _lblHorasTrabalhadas275;
-            return b;
+            return _lblHorasTrabalhadas275;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -584,8 +537,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label RotuloHorasSaldo275 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloHorasSaldo275;
-            return b;
+            return _RotuloHorasSaldo275;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -595,8 +547,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label lblHorasSaldo275 {
         get {
-            System.Web.UI.WebControls.Label b = _lblHorasSaldo275;
-            return b;
+            return _lblHorasSaldo275;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -610,8 +561,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.GridView grdDadosFaltas275 {
         get {
-            System.Web.UI.WebControls.GridView b = _grdDadosFaltas275;
-            return b;
+            return _grdDadosFaltas275;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -621,8 +571,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.GridView grdDadosExtras275 {
         get {
-            System.Web.UI.WebControls.GridView b = _grdDadosExtras275;
-            return b;
+            return _grdDadosExtras275;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -632,8 +581,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label RotuloTexto275 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloTexto275;
-            return b;
+            return _RotuloTexto275;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -643,8 +591,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label RotuloAssinatura275 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloAssinatura275;
-            return b;
+            return _RotuloAssinatura275;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -654,8 +601,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Panel pnlRodapeTotais275 {
         get {
-            System.Web.UI.WebControls.Panel b = _pnlRodapeTotais275;
-            return b;
+            return _pnlRodapeTotais275;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -665,8 +611,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Panel pnlNumeroEmpregado275 {
         get {
-            System.Web.UI.WebControls.Panel b = _pnlNumeroEmpregado275;
-            return b;
+            return _pnlNumeroEmpregado275;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -679,8 +624,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.Image ImgCabecalho276 {
         get {
-            System.Web.UI.WebControls.Image b = _ImgCabecalho276;
-            return b;
+            return _ImgCabecalho276;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -690,8 +634,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label lblNomeEmpresa276 {
         get {
-            System.Web.UI.WebControls.Label b = _lblNomeEmpresa276;
-            return b;
+            return _lblNomeEmpresa276;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -701,8 +644,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label lblCronos276 {
         get {
-            System.Web.UI.WebControls.Label b = _lblCronos276;
-            return b;
+            return _lblCronos276;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -712,8 +654,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label lblTitulo276 {
         get {
-            System.Web.UI.WebControls.Label b = _lblTitulo276;
-            return b;
+            return _lblTitulo276;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -723,8 +664,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label RotuloEmpregado276 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloEmpregado276;
-            return b;
+            return _RotuloEmpregado276;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -734,8 +674,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label lblNumeroEmpregado276 {
         get {
-            System.Web.UI.WebControls.Label b = _lblNumeroEmpregado276;
-            return b;
+            return _lblNumeroEmpregado276;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -745,8 +684,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label RotuloSeparador276 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloSeparador276;
-            return b;
+            return _RotuloSeparador276;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -756,8 +694,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label lblNome276 {
         get {
-            System.Web.UI.WebControls.Label b = _lblNome276;
-            return b;
+            return _lblNome276;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -767,8 +704,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label RotuloCentroCusto276 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloCentroCusto276;
-            return b;
+            return _RotuloCentroCusto276;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -778,8 +714,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label lblCentroCusto276 {
         get {
-            System.Web.UI.WebControls.Label b = _lblCentroCusto276;
-            return b;
+            return _lblCentroCusto276;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -789,8 +724,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label RotuloOficina276 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloOficina276;
-            return b;
+            return _RotuloOficina276;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -800,8 +734,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label lblOficina276 {
         get {
-            System.Web.UI.WebControls.Label b = _lblOficina276;
-            return b;
+            return _lblOficina276;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -811,8 +744,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label RotuloAdmissao276 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloAdmissao276;
-            return b;
+            return _RotuloAdmissao276;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -822,8 +754,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label lblAdmissao276 {
         get {
-            System.Web.UI.WebControls.Label b = _lblAdmissao276;
-            return b;
+            return _lblAdmissao276;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -838,8 +769,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.GridView grdDados276 {
         get {
-            System.Web.UI.WebControls.GridView b = _grdDados276;
-            return b;
+            return _grdDados276;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -857,8 +787,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label RotuloHorasPrevistas276 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloHorasPrevistas276;
-            return b;
+            return _RotuloHorasPrevistas276;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -868,8 +797,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label lblHorasPrevistas276 {
         get {
-            System.Web.UI.WebControls.Label b = _lblHorasPrevistas276;
-            return b;
+            return _lblHorasPrevistas276;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -879,8 +807,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label RotuloHorasTrabalhadas276 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloHorasTrabalhadas276;
-            return b;
+            return _RotuloHorasTrabalhadas276;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -890,8 +817,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label lblHorasTrabalhadas276 {
         get {
-            System.Web.UI.WebControls.Label b = _lblHorasTrabalhadas276;
-            return b;
+            return _lblHorasTrabalhadas276;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -901,8 +827,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label RotuloHorasSaldo276 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloHorasSaldo276;
-            return b;
+            return _RotuloHorasSaldo276;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -912,8 +837,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label lblHorasSaldo276 {
         get {
-            System.Web.UI.WebControls.Label b = _lblHorasSaldo276;
-            return b;
+            return _lblHorasSaldo276;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -927,8 +851,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.GridView grdDadosFaltas276 {
         get {
-            System.Web.UI.WebControls.GridView b = _grdDadosFaltas276;
-            return b;
+            return _grdDadosFaltas276;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -938,8 +861,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.GridView grdDadosExtras276 {
         get {
-            System.Web.UI.WebControls.GridView b = _grdDadosExtras276;
-            return b;
+            return _grdDadosExtras276;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -949,8 +871,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label RotuloTexto276 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloTexto276;
-            return b;
+            return _RotuloTexto276;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -960,8 +881,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Label RotuloAssinatura276 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloAssinatura276;
-            return b;
+            return _RotuloAssinatura276;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {
@@ -971,8 +891,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     
     protected virtual System.Web.UI.WebControls.Panel pnlRodapeTotais276 {
         get {
-            System.Web.UI.WebControls.Panel b = _pnlRodapeTotais276;
-            return b;
+            return _pnlRodapeTotais276;
         }
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Synchronized)]
         set {

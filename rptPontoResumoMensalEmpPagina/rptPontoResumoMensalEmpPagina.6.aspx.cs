@@ -21,8 +21,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
             // The getter copies the field into a local and returns it, which is equivalent to
             // returning the field. The getter takes no lock, so a read never waits on a setter
             // running on the same page instance.
-            System.Web.UI.WebControls.Panel b = _pnlNumeroEmpregado285;
-            return b;
+            return _pnlNumeroEmpregado285;
         }
         // Synchronized takes a lock on this page instance for the whole setter. Setters of
         // different properties on the same page therefore never run at the same time.
@@ -39,8 +38,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.Image ImgCabecalho286 {
         get {
-            System.Web.UI.WebControls.Image b = _ImgCabecalho286;
-            return b;
+            return _ImgCabecalho286;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -50,8 +48,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblNomeEmpresa286 {
         get {
-            System.Web.UI.WebControls.Label b = _lblNomeEmpresa286;
-            return b;
+            return _lblNomeEmpresa286;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -61,8 +58,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblCronos286 {
         get {
-            System.Web.UI.WebControls.Label b = _lblCronos286;
-            return b;
+            return _lblCronos286;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -72,8 +68,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblTitulo286 {
         get {
-            System.Web.UI.WebControls.Label b = _lblTitulo286;
-            return b;
+            return _lblTitulo286;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -83,8 +78,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloEmpregado286 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloEmpregado286;
-            return b;
+            return _RotuloEmpregado286;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -94,8 +88,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblNumeroEmpregado286 {
         get {
-            System.Web.UI.WebControls.Label b = _lblNumeroEmpregado286;
-            return b;
+            return _lblNumeroEmpregado286;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -105,8 +98,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloSeparador286 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloSeparador286;
-            return b;
+            return _RotuloSeparador286;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -116,8 +108,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblNome286 {
         get {
-            System.Web.UI.WebControls.Label b = _lblNome286;
-            return b;
+            return _lblNome286;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -127,8 +118,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloCentroCusto286 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloCentroCusto286;
-            return b;
+            return _RotuloCentroCusto286;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -138,8 +128,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblCentroCusto286 {
         get {
-            System.Web.UI.WebControls.Label b = _lblCentroCusto286;
-            return b;
+            return _lblCentroCusto286;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -149,8 +138,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloOficina286 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloOficina286;
-            return b;
+            return _RotuloOficina286;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -160,8 +148,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblOficina286 {
         get {
-            System.Web.UI.WebControls.Label b = _lblOficina286;
-            return b;
+            return _lblOficina286;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -171,8 +158,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloAdmissao286 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloAdmissao286;
-            return b;
+            return _RotuloAdmissao286;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -182,8 +168,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblAdmissao286 {
         get {
-            System.Web.UI.WebControls.Label b = _lblAdmissao286;
-            return b;
+            return _lblAdmissao286;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -198,8 +183,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.GridView grdDados286 {
         get {
-            System.Web.UI.WebControls.GridView b = _grdDados286;
-            return b;
+            return _grdDados286;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -222,8 +206,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloHorasPrevistas286 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloHorasPrevistas286;
-            return b;
+            return _RotuloHorasPrevistas286;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -237,8 +220,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.Label lblHorasPrevistas286 {
         get {
-            System.Web.UI.WebControls.Label b = _lblHorasPrevistas286;
-            return b;
+            return _lblHorasPrevistas286;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -248,8 +230,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloHorasTrabalhadas286 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloHorasTrabalhadas286;
-            return b;
+            return _RotuloHorasTrabalhadas286;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -259,8 +240,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblHorasTrabalhadas286 {
         get {
-            System.Web.UI.WebControls.Label b = _lblHorasTrabalhadas286;
-            return b;
+            return _lblHorasTrabalhadas286;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -270,8 +250,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloHorasSaldo286 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloHorasSaldo286;
-            return b;
+            return _RotuloHorasSaldo286;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -281,8 +260,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblHorasSaldo286 {
         get {
-            System.Web.UI.WebControls.Label b = _lblHorasSaldo286;
-            return b;
+            return _lblHorasSaldo286;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -296,8 +274,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.GridView grdDadosFaltas286 {
         get {
-            System.Web.UI.WebControls.GridView b = _grdDadosFaltas286;
-            return b;
+            return _grdDadosFaltas286;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -311,8 +288,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.GridView grdDadosExtras286 {
         get {
-            System.Web.UI.WebControls.GridView b = _grdDadosExtras286;
-            return b;
+            return _grdDadosExtras286;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -322,8 +298,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloTexto286 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloTexto286;
-            return b;
+            return _RotuloTexto286;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -333,8 +308,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloAssinatura286 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloAssinatura286;
-            return b;
+            return _RotuloAssinatura286;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -348,8 +322,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.Panel pnlRodapeTotais286 {
         get {
-            System.Web.UI.WebControls.Panel b = _pnlRodapeTotais286;
-            return b;
+            return _pnlRodapeTotais286;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -363,8 +336,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.Panel pnlNumeroEmpregado286 {
         get {
-            System.Web.UI.WebControls.Panel b = _pnlNumeroEmpregado286;
-            return b;
+            return _pnlNumeroEmpregado286;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -374,8 +346,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Image ImgCabecalho287 {
         get {
-            System.Web.UI.WebControls.Image b = _ImgCabecalho287;
-            return b;
+            return _ImgCabecalho287;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -385,8 +356,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblNomeEmpresa287 {
         get {
-            System.Web.UI.WebControls.Label b = _lblNomeEmpresa287;
-            return b;
+            return _lblNomeEmpresa287;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -396,8 +366,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblCronos287 {
         get {
-            System.Web.UI.WebControls.Label b = _lblCronos287;
-            return b;
+            return _lblCronos287;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -407,8 +376,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblTitulo287 {
         get {
-            System.Web.UI.WebControls.Label b = _lblTitulo287;
-            return b;
+            return _lblTitulo287;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -418,8 +386,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloEmpregado287 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloEmpregado287;
-            return b;
+            return _RotuloEmpregado287;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -429,8 +396,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblNumeroEmpregado287 {
         get {
-            System.Web.UI.WebControls.Label b = _lblNumeroEmpregado287;
-            return b;
+            return _lblNumeroEmpregado287;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -440,8 +406,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloSeparador287 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloSeparador287;
-            return b;
+            return _RotuloSeparador287;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -451,8 +416,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblNome287 {
         get {
-            System.Web.UI.WebControls.Label b = _lblNome287;
-            return b;
+            return _lblNome287;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -462,8 +426,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloCentroCusto287 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloCentroCusto287;
-            return b;
+            return _RotuloCentroCusto287;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -473,8 +436,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblCentroCusto287 {
         get {
-            System.Web.UI.WebControls.Label b = _lblCentroCusto287;
-            return b;
+            return _lblCentroCusto287;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -484,8 +446,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloOficina287 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloOficina287;
-            return b;
+            return _RotuloOficina287;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -495,8 +456,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblOficina287 {
         get {
-            System.Web.UI.WebControls.Label b = _lblOficina287;
-            return b;
+            return _lblOficina287;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -506,8 +466,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloAdmissao287 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloAdmissao287;
-            return b;
+            return _RotuloAdmissao287;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -517,8 +476,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblAdmissao287 {
         get {
-            System.Web.UI.WebControls.Label b = _lblAdmissao287;
-            return b;
+            return _lblAdmissao287;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -533,8 +491,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.GridView grdDados287 {
         get {
-            System.Web.UI.WebControls.GridView b = _grdDados287;
-            return b;
+            return _grdDados287;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -554,8 +511,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloHorasPrevistas287 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloHorasPrevistas287;
-            return b;
+            return _RotuloHorasPrevistas287;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -565,8 +521,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblHorasPrevistas287 {
         get {
-            System.Web.UI.WebControls.Label b = _lblHorasPrevistas287;
-            return b;
+            return _lblHorasPrevistas287;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -576,8 +531,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloHorasTrabalhadas287 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloHorasTrabalhadas287;
-            return b;
+            return _RotuloHorasTrabalhadas287;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -587,8 +541,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblHorasTrabalhadas287 {
         get {
-            System.Web.UI.WebControls.Label b = _lblHorasTrabalhadas287;
-            return b;
+            return _lblHorasTrabalhadas287;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -598,8 +551,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloHorasSaldo287 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloHorasSaldo287;
-            return b;
+            return _RotuloHorasSaldo287;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -609,8 +561,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblHorasSaldo287 {
         get {
-            System.Web.UI.WebControls.Label b = _lblHorasSaldo287;
-            return b;
+            return _lblHorasSaldo287;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -620,8 +571,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.GridView grdDadosFaltas287 {
         get {
-            System.Web.UI.WebControls.GridView b = _grdDadosFaltas287;
-            return b;
+            return _grdDadosFaltas287;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -631,8 +581,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.GridView grdDadosExtras287 {
         get {
-            System.Web.UI.WebControls.GridView b = _grdDadosExtras287;
-            return b;
+            return _grdDadosExtras287;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -642,8 +591,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloTexto287 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloTexto287;
-            return b;
+            return _RotuloTexto287;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -653,8 +601,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloAssinatura287 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloAssinatura287;
-            return b;
+            return _RotuloAssinatura287;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -664,8 +611,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Panel pnlRodapeTotais287 {
         get {
-            System.Web.UI.WebControls.Panel b = _pnlRodapeTotais287;
-            return b;
+            return _pnlRodapeTotais287;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -675,8 +621,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Panel pnlNumeroEmpregado287 {
         get {
-            System.Web.UI.WebControls.Panel b = _pnlNumeroEmpregado287;
-            return b;
+            return _pnlNumeroEmpregado287;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -686,8 +631,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Image ImgCabecalho288 {
         get {
-            System.Web.UI.WebControls.Image b = _ImgCabecalho288;
-            return b;
+            return _ImgCabecalho288;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -697,8 +641,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblNomeEmpresa288 {
         get {
-            System.Web.UI.WebControls.Label b = _lblNomeEmpresa288;
-            return b;
+            return _lblNomeEmpresa288;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -708,8 +651,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblCronos288 {
         get {
-            System.Web.UI.WebControls.Label b = _lblCronos288;
-            return b;
+            return _lblCronos288;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -719,8 +661,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblTitulo288 {
         get {
-            System.Web.UI.WebControls.Label b = _lblTitulo288;
-            return b;
+            return _lblTitulo288;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -730,8 +671,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloEmpregado288 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloEmpregado288;
-            return b;
+            return _RotuloEmpregado288;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -741,8 +681,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblNumeroEmpregado288 {
         get {
-            System.Web.UI.WebControls.Label b = _lblNumeroEmpregado288;
-            return b;
+            return _lblNumeroEmpregado288;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -752,8 +691,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloSeparador288 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloSeparador288;
-            return b;
+            return _RotuloSeparador288;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -763,8 +701,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblNome288 {
         get {
-            System.Web.UI.WebControls.Label b = _lblNome288;
-            return b;
+            return _lblNome288;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -774,8 +711,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloCentroCusto288 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloCentroCusto288;
-            return b;
+            return _RotuloCentroCusto288;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -785,8 +721,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblCentroCusto288 {
         get {
-            System.Web.UI.WebControls.Label b = _lblCentroCusto288;
-            return b;
+            return _lblCentroCusto288;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -796,8 +731,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloOficina288 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloOficina288;
-            return b;
+            return _RotuloOficina288;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -807,8 +741,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblOficina288 {
         get {
-            System.Web.UI.WebControls.Label b = _lblOficina288;
-            return b;
+            return _lblOficina288;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -818,8 +751,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloAdmissao288 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloAdmissao288;
-            return b;
+            return _RotuloAdmissao288;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -829,8 +761,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblAdmissao288 {
         get {
-            System.Web.UI.WebControls.Label b = _lblAdmissao288;
-            return b;
+            return _lblAdmissao288;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -843,8 +774,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.GridView grdDados288 {
         get {
-            System.Web.UI.WebControls.GridView b = _grdDados288;
-            return b;
+            return _grdDados288;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -864,8 +794,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloHorasPrevistas288 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloHorasPrevistas288;
-            return b;
+            return _RotuloHorasPrevistas288;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -875,8 +804,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblHorasPrevistas288 {
         get {
-            System.Web.UI.WebControls.Label b = _lblHorasPrevistas288;
-            return b;
+            return _lblHorasPrevistas288;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -886,8 +814,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloHorasTrabalhadas288 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloHorasTrabalhadas288;
-            return b;
+            return _RotuloHorasTrabalhadas288;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -897,8 +824,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblHorasTrabalhadas288 {
         get {
-            System.Web.UI.WebControls.Label b = _lblHorasTrabalhadas288;
-            return b;
+            return _lblHorasTrabalhadas288;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -908,8 +834,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloHorasSaldo288 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloHorasSaldo288;
-            return b;
+            return _RotuloHorasSaldo288;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -919,8 +844,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label lblHorasSaldo288 {
         get {
-            System.Web.UI.WebControls.Label b = _lblHorasSaldo288;
-            return b;
+            return _lblHorasSaldo288;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -930,8 +854,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.GridView grdDadosFaltas288 {
         get {
-            System.Web.UI.WebControls.GridView b = _grdDadosFaltas288;
-            return b;
+            return _grdDadosFaltas288;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -941,8 +864,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.GridView grdDadosExtras288 {
         get {
-            System.Web.UI.WebControls.GridView b = _grdDadosExtras288;
-            return b;
+            return _grdDadosExtras288;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -952,8 +874,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloTexto288 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloTexto288;
-            return b;
+            return _RotuloTexto288;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -963,8 +884,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 
     protected virtual System.Web.UI.WebControls.Label RotuloAssinatura288 {
         get {
-            System.Web.UI.WebControls.Label b = _RotuloAssinatura288;
-            return b;
+            return _RotuloAssinatura288;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
@@ -978,8 +898,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     /// </summary>
     protected virtual System.Web.UI.WebControls.Panel pnlRodapeTotais288 {
         get {
-            System.Web.UI.WebControls.Panel b = _pnlRodapeTotais288;
-            return b;
+            return _pnlRodapeTotais288;
         }
         [MethodImpl(MethodImplOptions.Synchronized)]
         set {
