@@ -6,7 +6,7 @@ using Xunit;
 
 namespace Paginas.Tests
 {
-    /// <summary>The staff clock cards page (002, /Pessoal_DadosRelogio.aspx, option 15), driven through the running site.</summary>
+    /// <summary>The staff clock cards page (/Pessoal_DadosRelogio.aspx, option 15), driven through the running site.</summary>
     public class PessoalDadosRelogioTests
     {
         const string Pagina = "Pessoal_DadosRelogio.aspx";

@@ -6,7 +6,7 @@ using Xunit;
 
 namespace Paginas.Tests
 {
-    /// <summary>The punches page (003, /pontopessoal.aspx) and its general report, driven through the running site.</summary>
+    /// <summary>The punches page (/pontopessoal.aspx) and its general report, driven through the running site.</summary>
     public class PontoPessoalTests
     {
         const string Pagina = "pontopessoal.aspx";

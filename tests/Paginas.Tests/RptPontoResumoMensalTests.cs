@@ -7,7 +7,7 @@ using Xunit;
 
 namespace Paginas.Tests
 {
-    /// <summary>The monthly punch summary (004, /relatorios/rptPontoResumoMensalEmpPagina.aspx), printed from the punches page.</summary>
+    /// <summary>The monthly punch summary (/relatorios/rptPontoResumoMensalEmpPagina.aspx), printed from the punches page.</summary>
     public class RptPontoResumoMensalTests
     {
         const string Relatorio = "relatorios/rptPontoResumoMensalEmpPagina.aspx";

@@ -1,4 +1,4 @@
-' Tests of the meals page (007, Refeicoes.aspx) through the running site, signed in through the sign-in
+' Tests of the meals page (Refeicoes.aspx) through the running site, signed in through the sign-in
 ' stand-in. Test rows use employee, meal, meal type, employee type and filter numbers 7001..7099.
 Imports System.Collections.Generic
 Imports System.Net

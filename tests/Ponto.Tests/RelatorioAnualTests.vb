@@ -1,4 +1,4 @@
-' Tests of the condominium annual report (Condominios/RelatorioAnual.aspx, part 006) through the running site,
+' Tests of the condominium annual report (Condominios/RelatorioAnual.aspx) through the running site,
 ' signed in as employee 1. Each test works on its own year (2071..2084) and the items RAQ, RAL, RAS, RAD.
 Imports System.Collections.Generic
 Imports System.Net

@@ -1,4 +1,4 @@
-' The per-employee punch report (005, /relatorios/rptPontoEmpPagina.aspx): printed from the punches page
+' The per-employee punch report (/relatorios/rptPontoEmpPagina.aspx): printed from the punches page
 ' through the running site, then the rules of its grid formatting and of its query. Test rows use
 ' employee and filter numbers 8501..8513 and days of November 2032.
 Imports System.Collections.Generic
