@@ -19,8 +19,8 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 	protected void Imprimir()
 	{
 		DataTable tblEmp = new DataTable();
-		DataTable tblEmpTemp = new DataTable();
-		DataTable tblSQL2;
+		DataTable tblEmpregados = new DataTable();
+		DataTable tblEscaloesExtras;
 		int ic, maxPontosDia;
 		long lNumeroEmpregado;
 		string stSQL, stSQL2, stTotExtras;
@@ -28,9 +28,9 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 		string stOrdenacao2Desc = "";
 		string stCamposIHA = "";
 		string stCampos = "";
-		tblSQL2 = new DataTable();
-		string stWhere, stOrdenacao, stMapeamentoPonto, stSQLPontos, stWPonto;
-		string stSQL1 = LordaVex.Relatorios.LerSQL();
+		tblEscaloesExtras = new DataTable();
+		string stWhere, stOrdenacao, stMapeamentoPonto, stSQLHorasNormais, stSQLSaldos;
+		string stSQLListagem = LordaVex.Relatorios.LerSQL();
 		maxPontosDia = LordaVex.Variaveis.LermaxPontosDia();
 		// The date range is written as yyyy-MM-dd literals, and both ends are inclusive.
 		stWhere = "Ponto.Data>='" + Strings.Format(dtDataInicio, "yyyy-MM-dd") + "' And Ponto.Data<='" + Strings.Format(dtDataFim, "yyyy-MM-dd") + "'";
@@ -50,16 +50,16 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 			// It acts as a label in the slot just before the total columns.
 			stCamposIHA = stCamposIHA + Interaction.IIf(stCamposIHA == "", "", ",") + Interaction.IIf(ic == maxPontosDia, "'Totais'", "Null") + " As [" + Strings.Right("0" + Strings.Trim(Conversion.Str(ic)), 2) + "]";
 		}
-		stSQLPontos = "SELECT HorasEmpregado.NumeroEmpregado, HorasEmpregado.Data, HorasEmpregado.Horas";
-		stSQLPontos = stSQLPontos + " FROM HorasEmpregado";
+		stSQLHorasNormais = "SELECT HorasEmpregado.NumeroEmpregado, HorasEmpregado.Data, HorasEmpregado.Horas";
+		stSQLHorasNormais = stSQLHorasNormais + " FROM HorasEmpregado";
 		// TipoHora=0 rows provide the normal hours per employee and day. Only employee numbers of
 		// 1 and above are included.
-		stSQLPontos = stSQLPontos + " WHERE HorasEmpregado.NumeroEmpregado>= 1 And HorasEmpregado.TipoHora=0 And " + stWhere.Replace("Ponto.", "HorasEmpregado.");
-		stWPonto = "SELECT HorasEmpregado.NumeroEmpregado, HorasEmpregado.Data, HorasEmpregado.Horas, HorasEmpregado.Sinal";
-		stWPonto = stWPonto + " FROM HorasEmpregado";
+		stSQLHorasNormais = stSQLHorasNormais + " WHERE HorasEmpregado.NumeroEmpregado>= 1 And HorasEmpregado.TipoHora=0 And " + stWhere.Replace("Ponto.", "HorasEmpregado.");
+		stSQLSaldos = "SELECT HorasEmpregado.NumeroEmpregado, HorasEmpregado.Data, HorasEmpregado.Horas, HorasEmpregado.Sinal";
+		stSQLSaldos = stSQLSaldos + " FROM HorasEmpregado";
 		// TipoHora=4 rows provide the daily balance. Its Sinal value drives the sign shown in the
 		// Saldo column.
-		stWPonto = stWPonto + " WHERE HorasEmpregado.NumeroEmpregado>= 1 And HorasEmpregado.TipoHora=4 And " + stWhere.Replace("Ponto.", "HorasEmpregado.");
+		stSQLSaldos = stSQLSaldos + " WHERE HorasEmpregado.NumeroEmpregado>= 1 And HorasEmpregado.TipoHora=4 And " + stWhere.Replace("Ponto.", "HorasEmpregado.");
 		// The cost centre is shown as "code-description". When the employee has no cost centre,
 		// the CASE yields NULL and so does the whole column.
 		stCampos = " Pessoal.CentroCusto + Case When Not Pessoal.CentroCusto Is Null Then '-' + (Select Descricao From CentroCusto Where CentroCusto= Pessoal.CentroCusto ) End As [Centro Custo]";
@@ -75,20 +75,20 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 		stSQL2 = stSQL2 + " GROUP BY EspecialidadesEscaloes.Escalao, EspecialidadesEscaloes.Descricao";
 		// The list of overtime categories in the range. It decides how many overtime columns the
 		// main query gets.
-		tblSQL2 = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(stSQL2);
+		tblEscaloesExtras = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(stSQL2);
 		// Adds one overtime column per category that has overtime in the date range. The columns
 		// appear in the order in which the grouped query returns them.
-		for (ic = 0; ic < tblSQL2.Rows.Count; ic++)
+		for (ic = 0; ic < tblEscaloesExtras.Rows.Count; ic++)
 		{
 			// Overtime whose code has no category has no column.
-			if (tblSQL2.Rows[ic]["Escalao"] is DBNull) continue;
+			if (tblEscaloesExtras.Rows[ic]["Escalao"] is DBNull) continue;
 			stSQL = stSQL + ", (Select right('\u00a0' + ltrim(str(Sum(HorasEmpregado.Minutos)/60)),4) + ':' + right('0' + ltrim(str(Sum(HorasEmpregado.Minutos)%60)),2) AS HExtra";
 			stSQL = stSQL + " From JustificacaoExtras RIGHT JOIN (EspecialidadesEscaloes RIGHT JOIN HorasEmpregado ON EspecialidadesEscaloes.Escalao = HorasEmpregado.CodigoExtra) ON JustificacaoExtras.JustificacaoExtra = HorasEmpregado.JustificacaoExtra";
 			// A correlated subquery tied to the outer row through NumeroEmpregado2 and Data2. The
 			// category description becomes the column name, with "]" doubled so the bracketed
 			// identifier stays valid. Two categories with the same description would produce
 			// duplicate column names.
-			stSQL = stSQL + " Where ((HorasEmpregado.TipoHora=2 Or HorasEmpregado.TipoHora=3) ) And JustificacaoExtras.Valor=1 And HorasEmpregado.CodigoExtra=" + tblSQL2.Rows[ic]["Escalao"] + " And HorasEmpregado.NumeroEmpregado=NumeroEmpregado2 And HorasEmpregado.Data=Data2) As [" + Convert.ToString(tblSQL2.Rows[ic]["Descricao"]).Replace("]", "]]") + "]";
+			stSQL = stSQL + " Where ((HorasEmpregado.TipoHora=2 Or HorasEmpregado.TipoHora=3) ) And JustificacaoExtras.Valor=1 And HorasEmpregado.CodigoExtra=" + tblEscaloesExtras.Rows[ic]["Escalao"] + " And HorasEmpregado.NumeroEmpregado=NumeroEmpregado2 And HorasEmpregado.Data=Data2) As [" + Convert.ToString(tblEscaloesExtras.Rows[ic]["Descricao"]).Replace("]", "]]") + "]";
 		}
 		// Keeps punches that are not annulled, and also keeps rows with no DataHoraHorario
 		// whatever their Anulado value.
@@ -126,9 +126,9 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 		stSQL = stSQL + " From (CentroCusto RIGHT JOIN DiasProcEmpregado ON CentroCusto.CentroCusto = DiasProcEmpregado.CentroCusto) INNER JOIN";
 		// Normal hours and the balance are left-joined, so days without them still appear, with
 		// NULL in those columns.
-		stSQL = stSQL + " (Pessoal INNER JOIN (( (" + stMapeamentoPonto + ") As Ponto LEFT JOIN (" + stSQLPontos + ") As qryHorasEmpregadoNormais";
+		stSQL = stSQL + " (Pessoal INNER JOIN (( (" + stMapeamentoPonto + ") As Ponto LEFT JOIN (" + stSQLHorasNormais + ") As qryHorasEmpregadoNormais";
 		stSQL = stSQL + " ON (Ponto.NumeroEmpregado = qryHorasEmpregadoNormais.NumeroEmpregado) AND (Ponto.Data = qryHorasEmpregadoNormais.Data) )";
-		stSQL = stSQL + " LEFT JOIN (" + stWPonto + ") As qryHorasEmpregadoSaldos ON (Ponto.NumeroEmpregado = qryHorasEmpregadoSaldos.NumeroEmpregado) AND (Ponto.Data = qryHorasEmpregadoSaldos.Data)) ON Pessoal.NumeroEmpregado = Ponto.NumeroEmpregado)";
+		stSQL = stSQL + " LEFT JOIN (" + stSQLSaldos + ") As qryHorasEmpregadoSaldos ON (Ponto.NumeroEmpregado = qryHorasEmpregadoSaldos.NumeroEmpregado) AND (Ponto.Data = qryHorasEmpregadoSaldos.Data)) ON Pessoal.NumeroEmpregado = Ponto.NumeroEmpregado)";
 		stSQL = stSQL + " ON (DiasProcEmpregado.Inicio = Ponto.Data) AND (DiasProcEmpregado.NumeroEmpregado = Ponto.NumeroEmpregado)";
 		stSQL = stSQL + " And " + stWhere;
 		// A PIVOT aggregate is required. Min is applied to what should be one value per
@@ -140,7 +140,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 		// Everything from the first "Order By" in the stored report query onward. The match is
 		// case-sensitive. The stored query must contain "Order By" exactly like that: if it
 		// doesn't, InStr returns 0 and Mid throws, because its start must be at least 1.
-		stOrdenacao = Strings.Mid(stSQL1, Strings.InStr(stSQL1, "Order By", CompareMethod.Binary));
+		stOrdenacao = Strings.Mid(stSQLListagem, Strings.InStr(stSQLListagem, "Order By", CompareMethod.Binary));
 		if ((Strings.InStr(stOrdenacao, "[Centro Custo]", CompareMethod.Binary) > 0))
 		{
 			// The outer order must follow the employee list order, so the cost centre goes first
@@ -154,7 +154,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 		// The stored query without its ORDER BY clause. It has to be stripped because it is
 		// wrapped below as a derived table, and SQL Server does not allow ORDER BY there. This
 		// also needs "Order By" to be present, or the length passed to Mid is -1 and Mid throws.
-		stSQL2 = Strings.Mid(stSQL1, 1, Strings.InStr(stSQL1, "Order By", CompareMethod.Binary) - 1);
+		stSQL2 = Strings.Mid(stSQLListagem, 1, Strings.InStr(stSQLListagem, "Order By", CompareMethod.Binary) - 1);
 		// The employee list is grouped by cost centre when the stored ordering mentions either the
 		// raw column or the [Centro Custo] alias. Otherwise it is a plain list of numbers.
 		if ((Strings.InStr(stOrdenacao, "CentroCusto", CompareMethod.Binary) > 0) | (Strings.InStr(stOrdenacao, "[Centro Custo]", CompareMethod.Binary) > 0))
@@ -188,12 +188,12 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
 			stSQL2 = stSQL2 + " Where [Núm] Is Not Null Group By [Núm] Order By [Núm]";
 		}
 		// One row per employee. Each row, in order, becomes one report section.
-		tblEmpTemp = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(stSQL2);
-		for (ic = 0; ic < tblEmpTemp.Rows.Count; ic++)
+		tblEmpregados = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(stSQL2);
+		for (ic = 0; ic < tblEmpregados.Rows.Count; ic++)
 		{
 			// [Núm] is never null here, because every variant of the list query filters out null
 			// numbers.
-			lNumeroEmpregado = Conversions.ToLong(tblEmpTemp.Rows[ic]["Núm"]);
+			lNumeroEmpregado = Conversions.ToLong(tblEmpregados.Rows[ic]["Núm"]);
 			// The row position picks a fixed set of page controls, numbered 1 to 301. An employee
 			// past the 301st row matches no branch and gets no section.
 			if ((ic + 1) == 1)

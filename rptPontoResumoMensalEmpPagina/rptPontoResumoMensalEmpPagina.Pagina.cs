@@ -182,7 +182,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina
     {
         double dblHorasPrevistas;
         int intValorImagemLogotipo, intSinal;
-        double dbl;
+        double dblHorasSemanais;
         string strTmp;
         Label lblNomeEmpresa = Controlo<Label>("lblNomeEmpresa", seccao);
         Image ImgCabecalho = Controlo<Image>("ImgCabecalho", seccao);
@@ -205,15 +205,15 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina
         {
             dtDataFim = DateAndTime.Now;
         }
-        dbl = Conversion.Val(LordaVex.FuncoesWeb.LerCampoTabela("qryHorasSemanaisEmpregado", "HorasSemanais", "NumeroEmpregado=" + lngNumeroEmpregado, "0"));
-        if (dbl == 0)
-            dbl = 40;
-        dblHorasPrevistas = LordaVex.FuncoesWeb.HorasPrevistas(dtDataInicio, dtDataFim, dbl);
+        dblHorasSemanais = Conversion.Val(LordaVex.FuncoesWeb.LerCampoTabela("qryHorasSemanaisEmpregado", "HorasSemanais", "NumeroEmpregado=" + lngNumeroEmpregado, "0"));
+        if (dblHorasSemanais == 0)
+            dblHorasSemanais = 40;
+        dblHorasPrevistas = LordaVex.FuncoesWeb.HorasPrevistas(dtDataInicio, dtDataFim, dblHorasSemanais);
         Controlo<Label>("lblHorasPrevistas", seccao).Text = LordaVex.FuncoesWeb.strHorasMinutos((long)Math.Round(dblHorasPrevistas * 60));
         strTmp = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Sum(HorasEmpregado.Minutos) From HorasEmpregado Where HorasEmpregado.TipoHora=0 And " + Periodo(lngNumeroEmpregado)) + "";
         if (strTmp != "")
         {
-            Controlo<Label>("lblHorasTrabalhadas", seccao).Text = Strings.Right("\u00A0" + Strings.LTrim(Conversion.Str(Conversion.Int(Operators.DivideObject(Conversion.Int((object)strTmp), 60)))), 3) + ":" + Strings.Right("0" + Strings.LTrim(Conversion.Str(Conversions.ToInteger(strTmp) % 60)), 2);
+            Controlo<Label>("lblHorasTrabalhadas", seccao).Text = Strings.Right("\u00A0" + Strings.LTrim(Conversion.Str(Conversion.Int(Operators.DivideObject(Conversion.Int(strTmp), 60)))), 3) + ":" + Strings.Right("0" + Strings.LTrim(Conversion.Str(Conversions.ToInteger(strTmp) % 60)), 2);
         }
         strTmp = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Sum(HorasEmpregado.Minutos * HorasEmpregado.Sinal) From HorasEmpregado Where HorasEmpregado.TipoHora=4 And " + Periodo(lngNumeroEmpregado)) + "";
         intSinal = Conversion.Val(strTmp) < 0 ? -1 : 1;

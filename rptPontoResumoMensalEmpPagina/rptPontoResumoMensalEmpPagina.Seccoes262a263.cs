@@ -18,7 +18,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     {
         double dblHorasPrevistas;
         int intValorImagemLogotipo, intSinal;
-        double dbl;
+        double dblHorasSemanais;
         string strTmp;
         string strHorasTrabalhadas = "";
         string strHorasSaldo = "";
@@ -52,10 +52,10 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
         }
         // A zero, empty or non-numeric weekly-hours value falls back to 40 before the expected
         // hours are computed.
-        dbl = Conversion.Val(LordaVex.FuncoesWeb.LerCampoTabela("qryHorasSemanaisEmpregado", "HorasSemanais", ("NumeroEmpregado=" + lngNumeroEmpregado), 0 + ""));
-        if (dbl == 0)
-            dbl = 40;
-        dblHorasPrevistas = LordaVex.FuncoesWeb.HorasPrevistas(dtDataInicio, dtDataFim, dbl);
+        dblHorasSemanais = Conversion.Val(LordaVex.FuncoesWeb.LerCampoTabela("qryHorasSemanaisEmpregado", "HorasSemanais", ("NumeroEmpregado=" + lngNumeroEmpregado), 0 + ""));
+        if (dblHorasSemanais == 0)
+            dblHorasSemanais = 40;
+        dblHorasPrevistas = LordaVex.FuncoesWeb.HorasPrevistas(dtDataInicio, dtDataFim, dblHorasSemanais);
         // The decimal hours are shown as H:MM: 12.5 shows as "12:30".
         this.lblHorasPrevistas262.Text = LordaVex.FuncoesWeb.strHorasMinutos((long)Math.Round(dblHorasPrevistas * 60));
         strTmp = (LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Sum(HorasEmpregado.Minutos) From HorasEmpregado Where HorasEmpregado.TipoHora=0 And HorasEmpregado.NumeroEmpregado=" + lngNumeroEmpregado + " And HorasEmpregado.Data>='" + Strings.Format(dtDataInicio, ("yyyy-MM-dd")) + ("' And HorasEmpregado.Data<='") + Strings.Format(dtDataFim, ("yyyy-MM-dd")) + ("'")) + "");
@@ -65,7 +65,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
         {
             // Minutes become hours:minutes, with the hours padded by a non-breaking space to three
             // characters. For example, 125 minutes gives " 2:05".
-            this.lblHorasTrabalhadas262.Text = (Strings.Right(("\u00A0") + Strings.LTrim(Conversion.Str(Conversion.Int(Operators.DivideObject(Conversion.Int((object)strTmp), 60)))), 3) + (":") + Strings.Right(("0") + Strings.LTrim(Conversion.Str(Conversions.ToInteger(strTmp) % 60)), 2));
+            this.lblHorasTrabalhadas262.Text = (Strings.Right(("\u00A0") + Strings.LTrim(Conversion.Str(Conversion.Int(Operators.DivideObject(Conversion.Int(strTmp), 60)))), 3) + (":") + Strings.Right(("0") + Strings.LTrim(Conversion.Str(Conversions.ToInteger(strTmp) % 60)), 2));
         }
         strTmp = (LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar(("Select Sum(HorasEmpregado.Minutos * HorasEmpregado.Sinal) From HorasEmpregado Where HorasEmpregado.TipoHora=4 And HorasEmpregado.NumeroEmpregado=") + lngNumeroEmpregado + ((" And HorasEmpregado.Data>='")) + Strings.Format(dtDataInicio, ("yyyy-MM-dd")) + ("' And HorasEmpregado.Data<='") + Strings.Format(dtDataFim, ("yyyy-MM-dd")) + ("'")) + "");
         // The sign picks the colour: a negative balance uses the absence colour, and zero or no
@@ -182,7 +182,7 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     {
         double dblHorasPrevistas;
         int intValorImagemLogotipo, intSinal;
-        double dbl;
+        double dblHorasSemanais;
         string strTmp;
         string strHorasTrabalhadas = "";
         string strHorasSaldo = "";
@@ -206,17 +206,17 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
         {
             dtDataFim = DateAndTime.Now;
         }
-        dbl = Conversion.Val(LordaVex.FuncoesWeb.LerCampoTabela("qryHorasSemanaisEmpregado", "HorasSemanais", ("NumeroEmpregado=" + lngNumeroEmpregado), 0 + ""));
-        if (dbl == 0)
-            dbl = 40;
-        dblHorasPrevistas = LordaVex.FuncoesWeb.HorasPrevistas(dtDataInicio, dtDataFim, dbl);
+        dblHorasSemanais = Conversion.Val(LordaVex.FuncoesWeb.LerCampoTabela("qryHorasSemanaisEmpregado", "HorasSemanais", ("NumeroEmpregado=" + lngNumeroEmpregado), 0 + ""));
+        if (dblHorasSemanais == 0)
+            dblHorasSemanais = 40;
+        dblHorasPrevistas = LordaVex.FuncoesWeb.HorasPrevistas(dtDataInicio, dtDataFim, dblHorasSemanais);
         this.lblHorasPrevistas263.Text = LordaVex.FuncoesWeb.strHorasMinutos((long)Math.Round(dblHorasPrevistas * 60));
         strTmp = (LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Sum(HorasEmpregado.Minutos) From HorasEmpregado Where HorasEmpregado.TipoHora=0 And HorasEmpregado.NumeroEmpregado=" + lngNumeroEmpregado + " And HorasEmpregado.Data>='" + Strings.Format(dtDataInicio, ("yyyy-MM-dd")) + ("' And HorasEmpregado.Data<='") + Strings.Format(dtDataFim, ("yyyy-MM-dd")) + ("'")) + "");
         // When the sum is empty because no rows matched, the label keeps its previous text, as in
         // the 262 header.
         if (!(strTmp == ("") ))
         {
-            this.lblHorasTrabalhadas263.Text = (Strings.Right(("\u00A0") + Strings.LTrim(Conversion.Str(Conversion.Int(Operators.DivideObject(Conversion.Int((object)strTmp), 60)))), 3) + (":") + Strings.Right(("0") + Strings.LTrim(Conversion.Str(Conversions.ToInteger(strTmp) % 60)), 2));
+            this.lblHorasTrabalhadas263.Text = (Strings.Right(("\u00A0") + Strings.LTrim(Conversion.Str(Conversion.Int(Operators.DivideObject(Conversion.Int(strTmp), 60)))), 3) + (":") + Strings.Right(("0") + Strings.LTrim(Conversion.Str(Conversions.ToInteger(strTmp) % 60)), 2));
         }
         strTmp = (LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar(("Select Sum(HorasEmpregado.Minutos * HorasEmpregado.Sinal) From HorasEmpregado Where HorasEmpregado.TipoHora=4 And HorasEmpregado.NumeroEmpregado=") + lngNumeroEmpregado + ((" And HorasEmpregado.Data>='")) + Strings.Format(dtDataInicio, ("yyyy-MM-dd")) + ("' And HorasEmpregado.Data<='") + Strings.Format(dtDataFim, ("yyyy-MM-dd")) + ("'")) + "");
         // A negative balance uses the absence colour, and zero or empty uses the overtime colour.

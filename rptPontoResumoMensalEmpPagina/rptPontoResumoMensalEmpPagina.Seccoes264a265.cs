@@ -32,10 +32,10 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     protected void Cabecalho264(long lngNumeroEmpregado)
     {
         double dblHorasPrevistas = 0.0;
-        double dblHorasIntervalo=0.0;
-        int intSaldo;
+        double dblHorasSemanais=0.0;
+        int intSinal;
         string strCentroCusto;
-        string strHorasIntervalo = "";
+        string strMinutosTrabalhados = "";
         string stHorasSaldo;
         int intImprimirLogo;
 
@@ -60,38 +60,38 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
         // An unset end date means "up to now", so the expected, worked and balance figures all run
         // to the current moment.
         if ((dtDataFim.CompareTo(DateTime.MinValue) == 0)) { dtDataFim = DateAndTime.Now; }
-        dblHorasIntervalo = Conversion.Val(FuncoesWeb.LerCampoTabela("qryHorasSemanaisEmpregado", "HorasSemanais", "NumeroEmpregado=" + lngNumeroEmpregado.ToString(), 0.0.ToString()));
+        dblHorasSemanais = Conversion.Val(FuncoesWeb.LerCampoTabela("qryHorasSemanaisEmpregado", "HorasSemanais", "NumeroEmpregado=" + lngNumeroEmpregado.ToString(), 0.0.ToString()));
         // A missing or zero weekly-hours value falls back to 40 hours, so the expected hours are
         // never based on a zero week.
-        if ((dblHorasIntervalo == 0.0))
+        if ((dblHorasSemanais == 0.0))
         {
-            dblHorasIntervalo = 40.0;
+            dblHorasSemanais = 40.0;
         }
-        dblHorasPrevistas = FuncoesWeb.HorasPrevistas(dtDataInicio, dtDataFim, dblHorasIntervalo);
+        dblHorasPrevistas = FuncoesWeb.HorasPrevistas(dtDataInicio, dtDataFim, dblHorasSemanais);
         // The decimal hours are shown as H:MM: 7.5 shows as "7:30".
         lblHorasPrevistas264.Text = FuncoesWeb.strHorasMinutos(Convert.ToInt64(Math.Round(dblHorasPrevistas * 60)));
 
-        strHorasIntervalo = "" + DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Sum(HorasEmpregado.Minutos) From HorasEmpregado " + "Where HorasEmpregado.TipoHora=" + (int)FuncoesWeb.TiposDeHora.THRTrabalhadas + " And HorasEmpregado.NumeroEmpregado=" + lngNumeroEmpregado + " And HorasEmpregado.Data>='" + Strings.Format(dtDataInicio, "yyyy-MM-dd") + "' And HorasEmpregado.Data<='" + Strings.Format(dtDataFim, "yyyy-MM-dd") + "'");
+        strMinutosTrabalhados = "" + DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Sum(HorasEmpregado.Minutos) From HorasEmpregado " + "Where HorasEmpregado.TipoHora=" + (int)FuncoesWeb.TiposDeHora.THRTrabalhadas + " And HorasEmpregado.NumeroEmpregado=" + lngNumeroEmpregado + " And HorasEmpregado.Data>='" + Strings.Format(dtDataInicio, "yyyy-MM-dd") + "' And HorasEmpregado.Data<='" + Strings.Format(dtDataFim, "yyyy-MM-dd") + "'");
 
         // Sum returns NULL when the range has no worked hours; the label then keeps its markup
         // value.
-        if (Operators.CompareString(strHorasIntervalo, "", false) != 0)
+        if (Operators.CompareString(strMinutosTrabalhados, "", false) != 0)
         {
             // Minutes are split into hours and minutes: hours are right-aligned to 3 characters
             // with a leading non-breaking space, minutes zero-padded to 2. For example, 2535
             // minutes becomes "42:15". Hours of 1000 or more lose their leading digits in this
             // 3-character field.
-            lblHorasTrabalhadas264.Text = (string)Strings.Right("\x00A0" + Strings.LTrim(Conversion.Str(Conversion.Int(Operators.DivideObject(Conversion.Int(strHorasIntervalo), 60)))), 3) + ":" + (string)Strings.Right("0" + Strings.LTrim(Conversion.Str(Conversions.ToInteger(strHorasIntervalo) % 60)), 2);
+            lblHorasTrabalhadas264.Text = Strings.Right("\x00A0" + Strings.LTrim(Conversion.Str(Conversion.Int(Operators.DivideObject(Conversion.Int(strMinutosTrabalhados), 60)))), 3) + ":" + Strings.Right("0" + Strings.LTrim(Conversion.Str(Conversions.ToInteger(strMinutosTrabalhados) % 60)), 2);
         }
         stHorasSaldo = "" + DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Sum(HorasEmpregado.Minutos * HorasEmpregado.Sinal) From HorasEmpregado Where HorasEmpregado.TipoHora=" + (int)FuncoesWeb.TiposDeHora.THRSaldo + " And HorasEmpregado.NumeroEmpregado=" + lngNumeroEmpregado + " And HorasEmpregado.Data>='" + Strings.Format(dtDataInicio, "yyyy-MM-dd") + "' And HorasEmpregado.Data<='" + Strings.Format(dtDataFim, "yyyy-MM-dd") + "'");
 
         // The sign alone picks the colour; a zero or empty balance counts as positive and takes
         // the overtime colour.
-        intSaldo = Convert.ToInt32(Conversion.Val(stHorasSaldo) < 0 ? -1 : 1);
+        intSinal = Conversion.Val(stHorasSaldo) < 0 ? -1 : 1;
         // The balance is the signed minute sum (Minutos times Sinal), rounded to a whole number
         // before formatting. An empty result from the query gives zero.
         lblHorasSaldo264.Text = FuncoesWeb.strHorasMinutos(Convert.ToInt64(Math.Round(Conversion.Val(stHorasSaldo))));
-        lblHorasSaldo264.ForeColor = (intSaldo == -1 ? FuncoesWeb.ConverterCorName(lngCorImpressaoFaltas) : FuncoesWeb.ConverterCorName(lngCorImpressaoExtras));
+        lblHorasSaldo264.ForeColor = (intSinal == -1 ? FuncoesWeb.ConverterCorName(lngCorImpressaoFaltas) : FuncoesWeb.ConverterCorName(lngCorImpressaoExtras));
         lblNumeroEmpregado264.Text = lngNumeroEmpregado + "";
         lblNome264.Text = Conversions.ToString(DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Pessoal.Nome From Pessoal Where Pessoal.NumeroEmpregado=" + lngNumeroEmpregado));
         strCentroCusto = "" + DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Pessoal.CentroCusto From Pessoal Where Pessoal.NumeroEmpregado=" + lngNumeroEmpregado);
@@ -196,10 +196,10 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
     protected void Cabecalho265(long lngNumeroEmpregado)
     {
         double dblHorasPrevistas = 0.0;
-        double dblHorasIntervalo=0.0;
-        int intSaldo;
+        double dblHorasSemanais=0.0;
+        int intSinal;
         string strCentroCusto;
-        string strHorasIntervalo = "";
+        string strMinutosTrabalhados = "";
         string stHorasSaldo;
         int intImprimirLogo;
 
@@ -215,23 +215,23 @@ public partial class relatorios_rptPontoResumoMensalEmpPagina : System.Web.UI.Pa
         }
         lblTitulo265.Text = "Resumo mensal do ponto";
         if ((dtDataFim.CompareTo(DateTime.MinValue) == 0)) { dtDataFim = DateAndTime.Now; }
-        dblHorasIntervalo = Conversion.Val(FuncoesWeb.LerCampoTabela("qryHorasSemanaisEmpregado", "HorasSemanais", "NumeroEmpregado=" + lngNumeroEmpregado.ToString(), 0.0.ToString()));
-        if ((dblHorasIntervalo == 0.0)) { dblHorasIntervalo = 40.0; }
-        dblHorasPrevistas = FuncoesWeb.HorasPrevistas(dtDataInicio, dtDataFim, dblHorasIntervalo);
+        dblHorasSemanais = Conversion.Val(FuncoesWeb.LerCampoTabela("qryHorasSemanaisEmpregado", "HorasSemanais", "NumeroEmpregado=" + lngNumeroEmpregado.ToString(), 0.0.ToString()));
+        if ((dblHorasSemanais == 0.0)) { dblHorasSemanais = 40.0; }
+        dblHorasPrevistas = FuncoesWeb.HorasPrevistas(dtDataInicio, dtDataFim, dblHorasSemanais);
         lblHorasPrevistas265.Text = FuncoesWeb.strHorasMinutos(Convert.ToInt64(Math.Round(dblHorasPrevistas * 60)));
 
-        strHorasIntervalo = "" + DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Sum(HorasEmpregado.Minutos) From HorasEmpregado " + "Where HorasEmpregado.TipoHora=" + (int)FuncoesWeb.TiposDeHora.THRTrabalhadas + " And HorasEmpregado.NumeroEmpregado=" + lngNumeroEmpregado + " And HorasEmpregado.Data>='" + Strings.Format(dtDataInicio, "yyyy-MM-dd") + "' And HorasEmpregado.Data<='" + Strings.Format(dtDataFim, "yyyy-MM-dd") + "'");
+        strMinutosTrabalhados = "" + DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Sum(HorasEmpregado.Minutos) From HorasEmpregado " + "Where HorasEmpregado.TipoHora=" + (int)FuncoesWeb.TiposDeHora.THRTrabalhadas + " And HorasEmpregado.NumeroEmpregado=" + lngNumeroEmpregado + " And HorasEmpregado.Data>='" + Strings.Format(dtDataInicio, "yyyy-MM-dd") + "' And HorasEmpregado.Data<='" + Strings.Format(dtDataFim, "yyyy-MM-dd") + "'");
 
-        if (Operators.CompareString(strHorasIntervalo, "", false) != 0)
+        if (Operators.CompareString(strMinutosTrabalhados, "", false) != 0)
         {
-            lblHorasTrabalhadas265.Text = (string)Strings.Right("\x00A0" + Strings.LTrim(Conversion.Str(Conversion.Int(Operators.DivideObject(Conversion.Int(strHorasIntervalo), 60)))), 3) + ":" + (string)Strings.Right("0" + Strings.LTrim(Conversion.Str(Conversions.ToInteger(strHorasIntervalo) % 60)), 2);
+            lblHorasTrabalhadas265.Text = Strings.Right("\x00A0" + Strings.LTrim(Conversion.Str(Conversion.Int(Operators.DivideObject(Conversion.Int(strMinutosTrabalhados), 60)))), 3) + ":" + Strings.Right("0" + Strings.LTrim(Conversion.Str(Conversions.ToInteger(strMinutosTrabalhados) % 60)), 2);
         }
 
         stHorasSaldo = "" + DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Sum(HorasEmpregado.Minutos * HorasEmpregado.Sinal) From HorasEmpregado Where HorasEmpregado.TipoHora=" + (int)FuncoesWeb.TiposDeHora.THRSaldo + " And HorasEmpregado.NumeroEmpregado=" + lngNumeroEmpregado + " And HorasEmpregado.Data>='" + Strings.Format(dtDataInicio, "yyyy-MM-dd") + "' And HorasEmpregado.Data<='" + Strings.Format(dtDataFim, "yyyy-MM-dd") + "'");
 
-        intSaldo = Convert.ToInt32(Conversion.Val(stHorasSaldo) < 0 ? -1 : 1);
+        intSinal = Conversion.Val(stHorasSaldo) < 0 ? -1 : 1;
         lblHorasSaldo265.Text = FuncoesWeb.strHorasMinutos(Convert.ToInt64(Math.Round(Conversion.Val(stHorasSaldo))));
-        lblHorasSaldo265.ForeColor = (intSaldo == -1 ? FuncoesWeb.ConverterCorName(lngCorImpressaoFaltas) : FuncoesWeb.ConverterCorName(lngCorImpressaoExtras));
+        lblHorasSaldo265.ForeColor = (intSinal == -1 ? FuncoesWeb.ConverterCorName(lngCorImpressaoFaltas) : FuncoesWeb.ConverterCorName(lngCorImpressaoExtras));
         lblNumeroEmpregado265.Text = lngNumeroEmpregado + "";
         lblNome265.Text = Conversions.ToString(DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Pessoal.Nome From Pessoal Where Pessoal.NumeroEmpregado=" + lngNumeroEmpregado));
         strCentroCusto = "" + DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Pessoal.CentroCusto From Pessoal Where Pessoal.NumeroEmpregado=" + lngNumeroEmpregado);
