@@ -8,24 +8,24 @@ Partial Public Class relatorios_rptPontoEmpPagina
     Inherits System.Web.UI.Page
 
     Protected Sub grdDados_RowData(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewRowEventArgs) Handles grdDados248.RowDataBound, grdDados249.RowDataBound, grdDados250.RowDataBound, grdDados251.RowDataBound, grdDados252.RowDataBound, grdDados253.RowDataBound, grdDados254.RowDataBound, grdDados255.RowDataBound, grdDados256.RowDataBound, grdDados257.RowDataBound, grdDados258.RowDataBound, grdDados259.RowDataBound, grdDados260.RowDataBound, grdDados261.RowDataBound, grdDados262.RowDataBound, grdDados263.RowDataBound, grdDados264.RowDataBound, grdDados265.RowDataBound, grdDados266.RowDataBound, grdDados267.RowDataBound, grdDados268.RowDataBound, grdDados269.RowDataBound, grdDados270.RowDataBound, grdDados271.RowDataBound, grdDados272.RowDataBound, grdDados273.RowDataBound, grdDados274.RowDataBound, grdDados275.RowDataBound, grdDados276.RowDataBound, grdDados277.RowDataBound, grdDados278.RowDataBound, grdDados279.RowDataBound, grdDados280.RowDataBound, grdDados281.RowDataBound, grdDados282.RowDataBound, grdDados283.RowDataBound, grdDados284.RowDataBound, grdDados285.RowDataBound, grdDados286.RowDataBound, grdDados287.RowDataBound, grdDados288.RowDataBound
-        Dim intPrimeiraLinhaHorarios, i As Integer
+        Dim intPrimeiraColunaHorarios, i As Integer
         Dim intColunasHorarios, intCor As Integer
 
         Dim blnAcumulado As Boolean
-        Dim dtAcumulado, dtSaldoAcumulado, dtTotalHorasGozadas As Date
+        Dim dtSaldoBH, dtMaximoBHMensal, dtTotalHorasGozadas As Date
 
         Dim dtHoraIF As Date
 
-        Dim intColuna As Integer
+        Dim intCodigoCor As Integer
         Dim intPulaColuna As Integer
 
         Dim lngHorarioEmp As Long
 
 
-        Dim lngHorarioBackColor As Long
+        Dim lngCorPicagem As Long
         Dim lngLocalizacao As Long
 
-        Dim strHora, strAux As String
+        Dim strHora, strCodigoCor As String
         Dim strData As String
         Dim strHoraData As String
         Dim strLocalizacao As String
@@ -34,7 +34,7 @@ Partial Public Class relatorios_rptPontoEmpPagina
         Dim sinModoTrabalho As Integer
 
         Dim strSQL As String = ""
-        Dim SaldoAcumBHFaltaMain As String
+        Dim strMaximoBHMensalHorario As String
         Dim strMaximoBHMensal As String
 
         intColunasHorarios = LermaxPontosDia()
@@ -44,27 +44,27 @@ Partial Public Class relatorios_rptPontoEmpPagina
             If blnAcumulado = True Then
             End If
 
-            intPrimeiraLinhaHorarios = 8
+            intPrimeiraColunaHorarios = 8
             If e.Row.RowType = DataControlRowType.Header Then
-                intPrimeiraLinhaHorarios = 8
+                intPrimeiraColunaHorarios = 8
 
                 'Meter header das picagens
                 sinModoTrabalho = 1
                 For i = 0 To intColunasHorarios
                     If InStr(LerWebConfig("ConnStr"), "sqloledb") Then
-                        If IsNumeric(e.Row.Cells(intPrimeiraLinhaHorarios + i).Text)
-                            e.Row.Cells(intPrimeiraLinhaHorarios + i).Text = IIf(CInt(e.Row.Cells(intPrimeiraLinhaHorarios + i).Text) Mod 2 = 1, "Entrada", "Saída")
+                        If IsNumeric(e.Row.Cells(intPrimeiraColunaHorarios + i).Text)
+                            e.Row.Cells(intPrimeiraColunaHorarios + i).Text = IIf(CInt(e.Row.Cells(intPrimeiraColunaHorarios + i).Text) Mod 2 = 1, "Entrada", "Saída")
                         End If
                     Else
-                        If IsNumeric(e.Row.Cells(CInt(intPrimeiraLinhaHorarios + i + IIf(blnOcultarExtrasFaltasWeb, 2, 0))).Text) Then
-                            e.Row.Cells(CInt(intPrimeiraLinhaHorarios + i + IIf(blnOcultarExtrasFaltasWeb, 2, 0))).Text = IIf(CInt(e.Row.Cells(CInt(intPrimeiraLinhaHorarios + i + IIf(blnOcultarExtrasFaltasWeb, 2, 0))).Text) Mod 2 = 1, "Entrada", "Saída")
+                        If IsNumeric(e.Row.Cells(CInt(intPrimeiraColunaHorarios + i + IIf(blnOcultarExtrasFaltasWeb, 2, 0))).Text) Then
+                            e.Row.Cells(CInt(intPrimeiraColunaHorarios + i + IIf(blnOcultarExtrasFaltasWeb, 2, 0))).Text = IIf(CInt(e.Row.Cells(CInt(intPrimeiraColunaHorarios + i + IIf(blnOcultarExtrasFaltasWeb, 2, 0))).Text) Mod 2 = 1, "Entrada", "Saída")
                         End If
                     End If
 
 
                 Next i
                 If Not blnOcultarExtrasFaltasWeb Then
-                    For i = intPrimeiraLinhaHorarios + intColunasHorarios + 2 To e.Row.Cells.Count - 1
+                    For i = intPrimeiraColunaHorarios + intColunasHorarios + 2 To e.Row.Cells.Count - 1
                         If InStr(e.Row.Cells(i).Text, "E_") = 1 Or InStr(e.Row.Cells(i).Text, "E_") = 2 Then
                             e.Row.Cells(i).Text = Mid(e.Row.Cells(i).Text, InStr(e.Row.Cells(i).Text, "E_") + 2)
                             UltimaColunaExtras = i
@@ -141,8 +141,8 @@ Partial Public Class relatorios_rptPontoEmpPagina
 
                 End If
 
-                If InStr(e.Row.Cells(intPrimeiraLinhaHorarios + intColunasHorarios + 1).Text, "-") > 0 Then
-                    e.Row.Cells(intPrimeiraLinhaHorarios + intColunasHorarios + 1).ForeColor = Drawing.Color.Red
+                If InStr(e.Row.Cells(intPrimeiraColunaHorarios + intColunasHorarios + 1).Text, "-") > 0 Then
+                    e.Row.Cells(intPrimeiraColunaHorarios + intColunasHorarios + 1).ForeColor = Drawing.Color.Red
                 End If
 
                 If strCodigosFaltaCompensacao <> "" Then
@@ -196,15 +196,15 @@ Partial Public Class relatorios_rptPontoEmpPagina
                             If strSaldoBH <> "" And InStr(strSaldoBH, "-") = 0 Then
                                 lngHorarioEmp = CLng(Val(DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Top 1 HorarioEmpregado.Horario From HorarioEmpregado Where HorarioEmpregado.NumeroEmpregado=" & lngNumeroPessoal & " And HorarioEmpregado.DataVigor<='" & Format(dtData, "yyyy-MM-dd") & "' Order By HorarioEmpregado.DataVigor Desc") & ""))
                                 strSQL = "Select Horarios.MaximoBHMensal From Horarios Where Horarios.Horario=" & lngHorarioEmp
-                                SaldoAcumBHFaltaMain = DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar(strSQL) & ""
+                                strMaximoBHMensalHorario = DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar(strSQL) & ""
 
-                                If SaldoAcumBHFaltaMain <> "" Then
-                                    dtSaldoAcumulado = CDate(SaldoAcumBHFaltaMain)
+                                If strMaximoBHMensalHorario <> "" Then
+                                    dtMaximoBHMensal = CDate(strMaximoBHMensalHorario)
                                 End If
                                 strSaldoBH = strSaldoBH.Replace("-", "")
-                                dtAcumulado = ConverteHorasData(strSaldoBH)
-                                If dtAcumulado > dtSaldoAcumulado Then
-                                    strSaldoBH = Format(dtSaldoAcumulado, "HH:mm")
+                                dtSaldoBH = ConverteHorasData(strSaldoBH)
+                                If dtSaldoBH > dtMaximoBHMensal Then
+                                    strSaldoBH = Format(dtMaximoBHMensal, "HH:mm")
                                 End If
 
                             End If
@@ -237,7 +237,7 @@ Partial Public Class relatorios_rptPontoEmpPagina
                             e.Row.Cells(e.Row.Cells.Count - IndexNotas).Visible = False
                         End If
                         If blnOcultarSaldo Then
-                            e.Row.Cells(intPrimeiraLinhaHorarios + intColunasHorarios + 1).Visible = False
+                            e.Row.Cells(intPrimeiraColunaHorarios + intColunasHorarios + 1).Visible = False
                         End If
                     End If
 
@@ -306,7 +306,7 @@ Partial Public Class relatorios_rptPontoEmpPagina
                 End If
 
                 'Data
-                intPrimeiraLinhaHorarios = 8
+                intPrimeiraColunaHorarios = 8
                 If Not IsDBNull(e.Row.DataItem("Data")) Then
                     dtData = CDate(e.Row.DataItem("Data"))
                 End If
@@ -315,16 +315,16 @@ Partial Public Class relatorios_rptPontoEmpPagina
                 If blnOcultarExtrasFaltasWeb Then
                     If Weekday(dtData, FirstDayOfWeek.Sunday) = _
                                   vbSunday Or Weekday(dtData, FirstDayOfWeek.Sunday) = vbSaturday Or e.Row.Cells(e.Row.Cells.Count - 4).Text = "-1" Then
-                        e.Row.Cells(intPrimeiraLinhaHorarios - 1 - 1).ForeColor = Drawing.Color.Red
+                        e.Row.Cells(intPrimeiraColunaHorarios - 1 - 1).ForeColor = Drawing.Color.Red
                     End If
                 Else
                     If Weekday(dtData, FirstDayOfWeek.Sunday) = _
                                   vbSunday Or Weekday(dtData, FirstDayOfWeek.Sunday) = vbSaturday Or e.Row.Cells(e.Row.Cells.Count - 4).Text = "-1" Then
-                        e.Row.Cells(intPrimeiraLinhaHorarios - 1 - 1).ForeColor = Drawing.Color.Red
+                        e.Row.Cells(intPrimeiraColunaHorarios - 1 - 1).ForeColor = Drawing.Color.Red
                     End If
                 End If
 
-                e.Row.Cells(intPrimeiraLinhaHorarios - 1).Text = Format(dtData, "dd-MM-yyyy")
+                e.Row.Cells(intPrimeiraColunaHorarios - 1).Text = Format(dtData, "dd-MM-yyyy")
 
                 If blnOcultarExtrasFaltasWeb Then
                     intPulaColuna = 2
@@ -341,24 +341,24 @@ Partial Public Class relatorios_rptPontoEmpPagina
                     sinModoTrabalho = 6
                     intPulaColuna = 0
                     For i = 0 To intColunasHorarios - 1
-                        If e.Row.DataItem(intPrimeiraLinhaHorarios + i + intPulaColuna) & "" <> "" Then
-                            strHora = Left(RTrim(e.Row.Cells(intPrimeiraLinhaHorarios + i + intPulaColuna).Text), 5)
+                        If e.Row.DataItem(intPrimeiraColunaHorarios + i + intPulaColuna) & "" <> "" Then
+                            strHora = Left(RTrim(e.Row.Cells(intPrimeiraColunaHorarios + i + intPulaColuna).Text), 5)
                             strData = Left(e.Row.DataItem("Data"), 10) & " " & strHora
                             dtData = CDate(strData)
                             strHoraData = Right("0" & Day(dtData), 2) & "-" & Right("0" & Month(dtData), 2) & "-" & Year(dtData) & " " & strHora
-                            strAux = Mid(e.Row.Cells(intPrimeiraLinhaHorarios + i + intPulaColuna).Text, 6)
-                            If strAux = "" Or Not IsNumeric(strAux) Then
-                                intColuna = 0
+                            strCodigoCor = Mid(e.Row.Cells(intPrimeiraColunaHorarios + i + intPulaColuna).Text, 6)
+                            If strCodigoCor = "" Or Not IsNumeric(strCodigoCor) Then
+                                intCodigoCor = 0
                             Else
-                                intColuna = CInt(strAux)
+                                intCodigoCor = CInt(strCodigoCor)
                             End If
-                            lngHorarioBackColor = IIf(intColuna = 0, intCor0, _
-                                          IIf(intColuna = -1, intCor1, _
-                                           IIf(intColuna = -2, intCor2, _
-                                            IIf(intColuna = -3, intCor3, _
-                                             IIf(intColuna = -4, intCor4, _
-                                              IIf(intColuna = -5, intCor5, _
-                                               IIf(intColuna = -6, intCor6, intCor7)))))))
+                            lngCorPicagem = IIf(intCodigoCor = 0, intCor0, _
+                                          IIf(intCodigoCor = -1, intCor1, _
+                                           IIf(intCodigoCor = -2, intCor2, _
+                                            IIf(intCodigoCor = -3, intCor3, _
+                                             IIf(intCodigoCor = -4, intCor4, _
+                                              IIf(intCodigoCor = -5, intCor5, _
+                                               IIf(intCodigoCor = -6, intCor6, intCor7)))))))
                         Else
                             dtData = CDate(Left(e.Row.DataItem("Data"), 10))
                             strData = Right("0" & Day(dtData), 2) & "-" & Right("0" & Month(dtData), 2) & "-" & Year(dtData)
@@ -372,46 +372,46 @@ Partial Public Class relatorios_rptPontoEmpPagina
                         sinModoTrabalho = 7
                         intPulaColuna = 0
                         For i = 0 To intColunasHorarios - 1
-                            If e.Row.DataItem(intPrimeiraLinhaHorarios + i + intPulaColuna) & "" <> "" Then
-                                strHora = Left(RTrim(e.Row.Cells(intPrimeiraLinhaHorarios + i + intPulaColuna).Text), 5)
+                            If e.Row.DataItem(intPrimeiraColunaHorarios + i + intPulaColuna) & "" <> "" Then
+                                strHora = Left(RTrim(e.Row.Cells(intPrimeiraColunaHorarios + i + intPulaColuna).Text), 5)
                                 strData = Left(e.Row.DataItem("Data"), 10) & " " & strHora
                                 dtData = CDate(strData)
                                 strHoraData = Right("0" & Day(dtData), 2) & "-" & Right("0" & Month(dtData), 2) & "-" & Year(dtData) & " " & strHora
-                                strAux = Mid(e.Row.Cells(intPrimeiraLinhaHorarios + i + intPulaColuna).Text, 6)
-                                If strAux = "" Or Not IsNumeric(strAux) Then
-                                    intColuna = 0
+                                strCodigoCor = Mid(e.Row.Cells(intPrimeiraColunaHorarios + i + intPulaColuna).Text, 6)
+                                If strCodigoCor = "" Or Not IsNumeric(strCodigoCor) Then
+                                    intCodigoCor = 0
                                 Else
-                                    intColuna = CInt(strAux)
+                                    intCodigoCor = CInt(strCodigoCor)
                                 End If
-                                lngHorarioBackColor = IIf(intColuna = 0, intCor0, _
-                                              IIf(intColuna = -1, intCor1, _
-                                               IIf(intColuna = -2, intCor2, _
-                                                IIf(intColuna = -3, intCor3, _
-                                                 IIf(intColuna = -4, intCor4, _
-                                                  IIf(intColuna = -5, intCor5, _
-                                                   IIf(intColuna = -6, intCor6, intCor7)))))))
-                                e.Row.Cells(intPrimeiraLinhaHorarios + i + intPulaColuna).Text = strHora
+                                lngCorPicagem = IIf(intCodigoCor = 0, intCor0, _
+                                              IIf(intCodigoCor = -1, intCor1, _
+                                               IIf(intCodigoCor = -2, intCor2, _
+                                                IIf(intCodigoCor = -3, intCor3, _
+                                                 IIf(intCodigoCor = -4, intCor4, _
+                                                  IIf(intCodigoCor = -5, intCor5, _
+                                                   IIf(intCodigoCor = -6, intCor6, intCor7)))))))
+                                e.Row.Cells(intPrimeiraColunaHorarios + i + intPulaColuna).Text = strHora
                             Else
                                 dtData = CDate(Left(e.Row.DataItem("Data"), 10))
                                 strData = Right("0" & Day(dtData), 2) & "-" & Right("0" & Month(dtData), 2) & "-" & Year(dtData)
-                                e.Row.Cells(intPrimeiraLinhaHorarios + i + intPulaColuna).Text = strHoraVazia
+                                e.Row.Cells(intPrimeiraColunaHorarios + i + intPulaColuna).Text = strHoraVazia
                             End If
                         Next i
                         If InStr(LerWebConfig("ConnStr"), "sqloledb") Then
                             If Not IsDBNull(e.Row.DataItem("Total")) Then
-                                e.Row.Cells(intPrimeiraLinhaHorarios + intColunasHorarios).Text = Left(e.Row.DataItem("Total"), 5)
+                                e.Row.Cells(intPrimeiraColunaHorarios + intColunasHorarios).Text = Left(e.Row.DataItem("Total"), 5)
                             End If
-                            If Left(e.Row.Cells(intPrimeiraLinhaHorarios + intColunasHorarios + 1).Text, 1) = "-" Then
-                                e.Row.Cells(intPrimeiraLinhaHorarios + intColunasHorarios + 1).Text = Left(e.Row.DataItem("Saldo"), 6)
+                            If Left(e.Row.Cells(intPrimeiraColunaHorarios + intColunasHorarios + 1).Text, 1) = "-" Then
+                                e.Row.Cells(intPrimeiraColunaHorarios + intColunasHorarios + 1).Text = Left(e.Row.DataItem("Saldo"), 6)
                             Else
-                                e.Row.Cells(intPrimeiraLinhaHorarios + intColunasHorarios + 1).Text = Left(e.Row.DataItem("Saldo"), 5)
+                                e.Row.Cells(intPrimeiraColunaHorarios + intColunasHorarios + 1).Text = Left(e.Row.DataItem("Saldo"), 5)
                             End If
 
                         Else
-                            e.Row.Cells(intPrimeiraLinhaHorarios + intColunasHorarios).Text = e.Row.DataItem("Total")
-                            e.Row.Cells(intPrimeiraLinhaHorarios + intColunasHorarios + 1).Text = e.Row.DataItem("Saldo")
+                            e.Row.Cells(intPrimeiraColunaHorarios + intColunasHorarios).Text = e.Row.DataItem("Total")
+                            e.Row.Cells(intPrimeiraColunaHorarios + intColunasHorarios + 1).Text = e.Row.DataItem("Saldo")
                         End If
-                        For i = intPrimeiraLinhaHorarios + intColunasHorarios + 2 To e.Row.Cells.Count - 1
+                        For i = intPrimeiraColunaHorarios + intColunasHorarios + 2 To e.Row.Cells.Count - 1
                             If i <= UltimaColunaExtras Then
                                 If InStr(LerWebConfig("ConnStr"), "sqloledb") Then
                                     If IsDate(e.Row.Cells(i).Text) And Len(e.Row.Cells(i).Text) > 6 And InStr(e.Row.Cells(i).Text, ":") Then
@@ -456,7 +456,7 @@ Partial Public Class relatorios_rptPontoEmpPagina
                     e.Row.Cells(e.Row.Cells.Count - IndexNotas).Visible = False
                 End If
                 If blnOcultarSaldo Then
-                    e.Row.Cells(intPrimeiraLinhaHorarios + intColunasHorarios + 1).Visible = False
+                    e.Row.Cells(intPrimeiraColunaHorarios + intColunasHorarios + 1).Visible = False
                 End If
             End If
 

@@ -16,7 +16,7 @@ Partial Class relatorios_rptPontoEmpPagina
     ''' </summary>
     Protected Sub Imprimir()
         Dim dtFaltaTempoCasaSala As New Data.DataTable
-        Dim dtEmp2 As New Data.DataTable
+        Dim dtEmpregados As New Data.DataTable
         ' Only absence codes with TipoFalta=4 go into the compensation list; the rest of the
         ' Faltas table is ignored here.
         dtFaltaTempoCasaSala = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecReader("Select CodigoFalta From Faltas Where TipoFalta=4")
@@ -100,13 +100,13 @@ Partial Class relatorios_rptPontoEmpPagina
         End If
         ' Each row of this table is one printed page, and its position in the table decides which
         ' numbered header and grid pair draws it.
-        dtEmp2 = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(strNovoSQL)
+        dtEmpregados = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(strNovoSQL)
 
         intT = 0
         ' No rows means no header or grid is drawn at all.
-        Do While intT < dtEmp2.Rows.Count
+        Do While intT < dtEmpregados.Rows.Count
             ' This conversion relies on the Is Not Null filter in every query form above.
-            lngNumEmpregado = CLng(dtEmp2.Rows(intT)("Núm"))
+            lngNumEmpregado = CLng(dtEmpregados.Rows(intT)("Núm"))
             ' Row position intT + 1 picks the matching numbered pair: position 1 uses Cabecalho1
             ' and CarregaGrelha1, position 2 uses the pair numbered 2, and so on. The header is
             ' always drawn before the grid for the same employee, and each grid gets the employee
