@@ -39,7 +39,7 @@ public partial class pontopessoal
     public const int intEsta_OpcaoJustificacaoExtras = 64;
 
     // Linhas por página das grelhas das tabelas auxiliares
-    public const int IndexFaltasExtrasConfirmacaoFalta = 10;
+    public const int LinhasPaginaTabelasAuxiliares = 10;
 
     // Objectos.TipoObjecto dos relógios
     public const int OBJ_RELOGIOS = 57;
@@ -135,7 +135,7 @@ public partial class pontopessoal
         for (int i = 0; i < linhas.Rows.Count && i < 6; i++)
         {
             DataRow linha = linhas.Rows[i];
-            if (Conversions.ToString(linha["Valor"] + "") == "?")
+            if (linha["Valor"] + "" == "?")
             {
                 string valorFiltro = linha["ValorFiltro"] + "";
                 if (Conversion.Val(linha["Tipo"] + "") == 2d && Strings.Right(linha["Campo"] + "", 1) != ")")

@@ -14,8 +14,7 @@ public partial class pontopessoal : System.Web.UI.Page, System.Web.SessionState.
         if (numeroEmpregado != 0L)
         {
             DateTime dataHoraOriginal = Conversions.ToDate(lblDataHoraDiaOriginal9.Text);
-            string dataProcessamentoTexto = LordaVex.FuncoesWeb.FormataStrData(Strings.Left(txtDataProcDia9.Text, 10), "#");
-            DateTime dataProcessamento = Conversions.ToDate(dataProcessamentoTexto);
+            DateTime dataProcessamento = Conversions.ToDate(LordaVex.FuncoesWeb.FormataStrData(Strings.Left(txtDataProcDia9.Text, 10), "#"));
             DateTime dataRegisto = Conversions.ToDate(LordaVex.FuncoesWeb.FormataStrData(Strings.Left(txtDataDia9.Text, 10), "#"));
             string hora = LordaVex.FuncoesWeb.validaHorasMinutos(txtHoraDia9.Text);
             gravarRegisto(numeroEmpregado, dataHoraOriginal, dataProcessamento, dataRegisto, hora, "", false);
@@ -29,8 +28,7 @@ public partial class pontopessoal : System.Web.UI.Page, System.Web.SessionState.
         if (numeroEmpregado != 0L)
         {
             DateTime dataHoraOriginal = Conversions.ToDate(lblDataHoraDiaOriginal10.Text);
-            string dataProcessamentoTexto = LordaVex.FuncoesWeb.FormataStrData(Strings.Left(txtDataProcDia10.Text, 10), "#");
-            DateTime dataProcessamento = Conversions.ToDate(dataProcessamentoTexto);
+            DateTime dataProcessamento = Conversions.ToDate(LordaVex.FuncoesWeb.FormataStrData(Strings.Left(txtDataProcDia10.Text, 10), "#"));
             DateTime dataRegisto = Conversions.ToDate(LordaVex.FuncoesWeb.FormataStrData(Strings.Left(txtDataDia10.Text, 10), "#"));
             string hora = LordaVex.FuncoesWeb.validaHorasMinutos(txtHoraDia10.Text);
             gravarRegisto(numeroEmpregado, dataHoraOriginal, dataProcessamento, dataRegisto, hora, "", false);
@@ -44,8 +42,7 @@ public partial class pontopessoal : System.Web.UI.Page, System.Web.SessionState.
         if (numeroEmpregado != 0L)
         {
             DateTime dataHoraOriginal = Conversions.ToDate(lblDataHoraDiaOriginal11.Text);
-            string dataProcessamentoTexto = LordaVex.FuncoesWeb.FormataStrData(Strings.Left(txtDataProcDia11.Text, 10), "#");
-            DateTime dataProcessamento = Conversions.ToDate(dataProcessamentoTexto);
+            DateTime dataProcessamento = Conversions.ToDate(LordaVex.FuncoesWeb.FormataStrData(Strings.Left(txtDataProcDia11.Text, 10), "#"));
             DateTime dataRegisto = Conversions.ToDate(LordaVex.FuncoesWeb.FormataStrData(Strings.Left(txtDataDia11.Text, 10), "#"));
             string hora = LordaVex.FuncoesWeb.validaHorasMinutos(txtHoraDia11.Text);
             gravarRegisto(numeroEmpregado, dataHoraOriginal, dataProcessamento, dataRegisto, hora, "", false);
@@ -59,8 +56,7 @@ public partial class pontopessoal : System.Web.UI.Page, System.Web.SessionState.
         if (numeroEmpregado != 0L)
         {
             DateTime dataHoraOriginal = Conversions.ToDate(lblDataHoraDiaOriginal12.Text);
-            string dataProcessamentoTexto = LordaVex.FuncoesWeb.FormataStrData(Strings.Left(txtDataProcDia12.Text, 10), "#");
-            DateTime dataProcessamento = Conversions.ToDate(dataProcessamentoTexto);
+            DateTime dataProcessamento = Conversions.ToDate(LordaVex.FuncoesWeb.FormataStrData(Strings.Left(txtDataProcDia12.Text, 10), "#"));
             DateTime dataRegisto = Conversions.ToDate(LordaVex.FuncoesWeb.FormataStrData(Strings.Left(txtDataDia12.Text, 10), "#"));
             string hora = LordaVex.FuncoesWeb.validaHorasMinutos(txtHoraDia12.Text);
             gravarRegisto(numeroEmpregado, dataHoraOriginal, dataProcessamento, dataRegisto, hora, "", false);
@@ -167,7 +163,7 @@ public partial class pontopessoal : System.Web.UI.Page, System.Web.SessionState.
             DataTable dados = new DataTable();
             string[,] filtros = new string[7, 3];
             string filtro = "";
-            grdDadosTabelasAuxiliares.PageSize = IndexFaltasExtrasConfirmacaoFalta;
+            grdDadosTabelasAuxiliares.PageSize = LinhasPaginaTabelasAuxiliares;
             grdDadosTabelasAuxiliares.PagerSettings.Mode = PagerButtons.NumericFirstLast;
             string sql = "";
             string tabela = cboTabela.SelectedValue.Split('-')[0];
@@ -187,9 +183,8 @@ public partial class pontopessoal : System.Web.UI.Page, System.Web.SessionState.
                     filtros[5, 1] = txtFiltroData5.Text;
                     filtros[6, 0] = txtFiltroValor6.Text;
                     filtros[6, 1] = txtFiltroData6.Text;
-                    int numeroFiltro = Conversions.ToInteger(txtFiltro.Text);
                     string filtroSaida = "";
-                    filtro = LordaVex.FuncoesWeb.CriaFiltro2(numeroFiltro, filtros, "", ref filtroSaida);
+                    filtro = LordaVex.FuncoesWeb.CriaFiltro2(Conversions.ToInteger(txtFiltro.Text), filtros, "", ref filtroSaida);
                 }
                 sql = "Select JustificacaoExtras.JustificacaoExtra As Codigo, str(JustificacaoExtras.JustificacaoExtra) + ' - ' + JustificacaoExtras.Descricao As Descricao";
                 sql += ", Null As Cor, JustificacaoExtras.Activa, Null As Meses";
@@ -232,7 +227,7 @@ public partial class pontopessoal : System.Web.UI.Page, System.Web.SessionState.
         {
             LordaVex.DAL.OLEDB.LigacaoOLEDB ligacao = new LordaVex.DAL.OLEDB.LigacaoOLEDB();
             DataTable dados = new DataTable();
-            grdDadosTabelasAuxiliaresObjectos.PageSize = IndexFaltasExtrasConfirmacaoFalta;
+            grdDadosTabelasAuxiliaresObjectos.PageSize = LinhasPaginaTabelasAuxiliares;
             grdDadosTabelasAuxiliaresObjectos.PagerSettings.Mode = PagerButtons.NumericFirstLast;
             long resultado;
             string sql;
@@ -284,8 +279,7 @@ public partial class pontopessoal : System.Web.UI.Page, System.Web.SessionState.
             {
                 if (cboTabela.SelectedValue.Split('-')[0] == "JustificacaoExtras")
                 {
-                    bool activa = e.Row.Cells[checked(e.Row.Cells.Count - 1)].Text == "-1";
-                    ((CheckBox)e.Row.Cells[1].FindControl("chkNotasActiva")).Checked = activa;
+                    ((CheckBox)e.Row.Cells[1].FindControl("chkNotasActiva")).Checked = e.Row.Cells[checked(e.Row.Cells.Count - 1)].Text == "-1";
                 }
             }
             if (e.Row.RowType == DataControlRowType.Header || e.Row.RowType == DataControlRowType.DataRow)
