@@ -155,8 +155,8 @@ public partial class PessoalDadosRelogio : System.Web.UI.Page
 
     private void CarregaGrelha(long lngNumeroEmpregado, bool blnPesquisar)
     {
-        LigacaoOLEDB objDtAdapt = new LigacaoOLEDB();
-        DataTable objDTSel = new DataTable();
+        LigacaoOLEDB ligacao = new LigacaoOLEDB();
+        DataTable dados = new DataTable();
         DataTable tblOcultar;
         string strSqlSelect;
 
@@ -169,9 +169,9 @@ public partial class PessoalDadosRelogio : System.Web.UI.Page
             if (lblSqlFiltro.Text != "") strSqlSelect += " And " + lblSqlFiltro.Text;
             strSqlSelect += " Order By ConversaoNumCartaoNumEmp.NumeroEmpregado, ConversaoNumCartaoNumEmp.NumeroCartaoPonto";
 
-            objDtAdapt.DefinirComando(strSqlSelect, "@Numero", lngNumeroEmpregado);
-            objDtAdapt.DataAdapter.Fill(objDTSel);
-            grdDados.DataSource = objDTSel;
+            ligacao.DefinirComando(strSqlSelect, "@Numero", lngNumeroEmpregado);
+            ligacao.DataAdapter.Fill(dados);
+            grdDados.DataSource = dados;
             grdDados.DataBind();
 
             //Colunas ocultas (OpcoesCampos.Ocultar): só as células, a linha guarda os valores que a eliminação lê
@@ -185,7 +185,7 @@ public partial class PessoalDadosRelogio : System.Web.UI.Page
                     foreach (GridViewRow linha in grdDados.Rows) linha.Cells[i].Visible = false;
                 }
             }
-            MsgSemRegistos(objDTSel);
+            MsgSemRegistos(dados);
         }
         catch (Exception ex)
         {
@@ -197,8 +197,8 @@ public partial class PessoalDadosRelogio : System.Web.UI.Page
 
     private void CarregaGrelhaDigitaisFaces(long lngNumeroEmpregado, bool blnPesquisar)
     {
-        LigacaoOLEDB objDtAdapt = new LigacaoOLEDB();
-        DataTable objDTSel = new DataTable();
+        LigacaoOLEDB ligacao = new LigacaoOLEDB();
+        DataTable dados = new DataTable();
         string strSqlSelect;
 
         try
@@ -210,11 +210,11 @@ public partial class PessoalDadosRelogio : System.Web.UI.Page
             if (lblSqlFiltro.Text != "") strSqlSelect += " And " + lblSqlFiltro.Text;
             strSqlSelect += " Order By QryDigitais.NumeroEmpregado, QryDigitais.Indice";
 
-            objDtAdapt.DefinirComando(strSqlSelect, "@Numero", lngNumeroEmpregado);
-            objDtAdapt.DataAdapter.Fill(objDTSel);
-            grdDadosDigitaisFaces.DataSource = objDTSel;
+            ligacao.DefinirComando(strSqlSelect, "@Numero", lngNumeroEmpregado);
+            ligacao.DataAdapter.Fill(dados);
+            grdDadosDigitaisFaces.DataSource = dados;
             grdDadosDigitaisFaces.DataBind();
-            MsgSemRegistos(objDTSel);
+            MsgSemRegistos(dados);
         }
         catch (Exception ex)
         {
@@ -235,9 +235,9 @@ public partial class PessoalDadosRelogio : System.Web.UI.Page
         }
     }
 
-    private void MsgSemRegistos(DataTable objDTSel)
+    private void MsgSemRegistos(DataTable dados)
     {
-        if (objDTSel.Rows.Count == 0 && lblMsg.Visible == false)
+        if (dados.Rows.Count == 0 && lblMsg.Visible == false)
         {
             lblMsg.ForeColor = Color.Blue;
             lblMsg.Text = "Não existem registos para o filtro indicado";

@@ -83,8 +83,8 @@ public partial class PessoalDadosRelogio : System.Web.UI.Page
     {
         GridViewRow gridViewRow = (GridViewRow)((Control)sender).Parent.Parent;
         string strCampo = gridViewRow.Cells[2].Text;
-        bool blnVisualizarEdicao = !((CheckBox)(((Control)sender).FindControl("chkVisualizar"))).Checked;
-        LigacaoFastOLEDB.FastExecNonQuery("UPDATE OpcoesCampos SET Ocultar=" + Interaction.IIf(blnVisualizarEdicao, -1, 0) + " WHERE OpcoesCampos.Opcao =" + intEsta_Opcao + " And OpcoesCampos.Campo='" + strCampo.Replace("'", "''") + "'");
+        bool blnOcultar = !((CheckBox)(((Control)sender).FindControl("chkVisualizar"))).Checked;
+        LigacaoFastOLEDB.FastExecNonQuery("UPDATE OpcoesCampos SET Ocultar=" + Interaction.IIf(blnOcultar, -1, 0) + " WHERE OpcoesCampos.Opcao =" + intEsta_Opcao + " And OpcoesCampos.Campo='" + strCampo.Replace("'", "''") + "'");
     }
 
     protected void lnkTabelaAuxiliarSair_Click(System.Object sender, System.EventArgs e)
