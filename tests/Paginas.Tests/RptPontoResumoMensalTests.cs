@@ -78,22 +78,22 @@ namespace Paginas.Tests
 
             string pagina = Imprimir(Filtro(9401, 94001, 94002)).Pagina;
 
-            string ana = Seccao(pagina, 1);
-            Assert.Contains("Resumo mensal do ponto", ana);
-            Assert.Matches("(?s)lblNumeroEmpregado1\">94001<.*lblNome1\">Resumo 94001<.*lblCentroCusto1\">CC94 - Oficina 94<", ana);
-            Assert.Matches("<th scope=\"col\">Dia</th><th scope=\"col\">Data</th><th scope=\"col\">Entrada</th><th scope=\"col\">Saída</th><th scope=\"col\">Entrada</th><th scope=\"col\">Saída</th><th scope=\"col\">Extra 94</th><th scope=\"col\">Faltas</th><th scope=\"col\">Total</th><th scope=\"col\">Saldo</th><th scope=\"col\">Obs</th>", ana);
-            Assert.Matches("<td>Segunda</td><td>03-03-2031</td><td>08:00</td><td>12:00</td><td style=\"font-style:italic;\">13:00</td><td>19:00</td><td>" + Nbsp + "2:00</td><td>&nbsp;</td><td>10:00</td>", ana);
-            Assert.Matches("<td>Terça</td><td>04-03-2031</td><td>09:00</td><td>13:00</td><td>&nbsp;</td><td>&nbsp;</td><td>&nbsp;</td><td>" + Nbsp + "4:00</td><td>04:00</td><td>-04:00</td><td>CM</td>", ana);
+            string seccao1 = Seccao(pagina, 1);
+            Assert.Contains("Resumo mensal do ponto", seccao1);
+            Assert.Matches("(?s)lblNumeroEmpregado1\">94001<.*lblNome1\">Resumo 94001<.*lblCentroCusto1\">CC94 - Oficina 94<", seccao1);
+            Assert.Matches("<th scope=\"col\">Dia</th><th scope=\"col\">Data</th><th scope=\"col\">Entrada</th><th scope=\"col\">Saída</th><th scope=\"col\">Entrada</th><th scope=\"col\">Saída</th><th scope=\"col\">Extra 94</th><th scope=\"col\">Faltas</th><th scope=\"col\">Total</th><th scope=\"col\">Saldo</th><th scope=\"col\">Obs</th>", seccao1);
+            Assert.Matches("<td>Segunda</td><td>03-03-2031</td><td>08:00</td><td>12:00</td><td style=\"font-style:italic;\">13:00</td><td>19:00</td><td>" + Nbsp + "2:00</td><td>&nbsp;</td><td>10:00</td>", seccao1);
+            Assert.Matches("<td>Terça</td><td>04-03-2031</td><td>09:00</td><td>13:00</td><td>&nbsp;</td><td>&nbsp;</td><td>&nbsp;</td><td>" + Nbsp + "4:00</td><td>04:00</td><td>-04:00</td><td>CM</td>", seccao1);
             // Expected hours of March 2031 (21 weekdays of 8 hours), worked hours and the negative balance in red.
-            Assert.Contains("lblHorasPrevistas1\">168:00<", ana);
-            Assert.Matches("lblHorasTrabalhadas1\">" + Nbsp + "14:00<", ana);
-            Assert.Contains("lblHorasSaldo1\" style=\"color:Red;\">-2:00<", ana);
-            Assert.Matches("(?s)grdDadosFaltas1.*<td>Consulta m(é|&#233;)dica</td><td>" + Nbsp + "4:00</td>.*grdDadosExtras1.*<td>Extra 94</td><td>" + Nbsp + "2:00</td>", ana);
+            Assert.Contains("lblHorasPrevistas1\">168:00<", seccao1);
+            Assert.Matches("lblHorasTrabalhadas1\">" + Nbsp + "14:00<", seccao1);
+            Assert.Contains("lblHorasSaldo1\" style=\"color:Red;\">-2:00<", seccao1);
+            Assert.Matches("(?s)grdDadosFaltas1.*<td>Consulta m(é|&#233;)dica</td><td>" + Nbsp + "4:00</td>.*grdDadosExtras1.*<td>Extra 94</td><td>" + Nbsp + "2:00</td>", seccao1);
 
-            string bruno = Seccao(pagina, 2);
-            Assert.Contains("lblNome2\">Resumo 94002<", bruno);
-            Assert.Contains("<td>Segunda</td><td>03-03-2031</td><td>08:30</td><td>17:30</td>", bruno);
-            Assert.Contains("lblHorasSaldo2\" style=\"color:Blue;\">0:00<", bruno);
+            string seccao2 = Seccao(pagina, 2);
+            Assert.Contains("lblNome2\">Resumo 94002<", seccao2);
+            Assert.Contains("<td>Segunda</td><td>03-03-2031</td><td>08:30</td><td>17:30</td>", seccao2);
+            Assert.Contains("lblHorasSaldo2\" style=\"color:Blue;\">0:00<", seccao2);
             Assert.DoesNotContain("pnlNumeroEmpregado3\"", pagina);
         }
 
