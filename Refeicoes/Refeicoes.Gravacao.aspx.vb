@@ -11,23 +11,23 @@ Partial Class Refeicoes
     Protected Sub dropConjuncao_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim row As GridViewRow
         Dim strCampo As String
-        Dim int2RegistoLinha As Integer
-        Dim int2Contador As Integer
-        Dim str2Conjuncao As String
+        Dim intFiltro As Integer
+        Dim intContador As Integer
+        Dim strConjuncao As String
         Dim strUpdate As String
 
         Try
             If permissoesTabelasAuxiliares.Alterar Then
                 row = CType(sender.parent.parent, GridViewRow)
-                int2RegistoLinha = CInt(Val(row.Cells(10).Text))
+                intFiltro = CInt(Val(row.Cells(IndexFiltrosCamposgrdFiltro).Text))
                 strCampo = row.Cells(IndexFiltrosCamposgrdCampo).Text
-                int2Contador = CInt(Val(row.Cells(IndexFiltrosCamposgrdContador).Text))
-                str2Conjuncao = CType(row.Cells(1).FindControl("dropConjuncao"), DropDownList).SelectedValue
-                strUpdate = "Update OpcoesFiltrosLinhas Set OpcoesFiltrosLinhas.Conjuncao=" & IIf(str2Conjuncao = "", "Null", Val(str2Conjuncao)) &
-                            " Where OpcoesFiltrosLinhas.Filtro=" & int2RegistoLinha & " And OpcoesFiltrosLinhas.Campo='" & strCampo.Replace("'", "''") & "' And OpcoesFiltrosLinhas.Contador=" & int2Contador & " And OpcoesFiltrosLinhas.Opcao=" & intEsta_Opcao
+                intContador = CInt(Val(row.Cells(IndexFiltrosCamposgrdContador).Text))
+                strConjuncao = CType(row.Cells(1).FindControl("dropConjuncao"), DropDownList).SelectedValue
+                strUpdate = "Update OpcoesFiltrosLinhas Set OpcoesFiltrosLinhas.Conjuncao=" & IIf(strConjuncao = "", "Null", Val(strConjuncao)) &
+                            " Where OpcoesFiltrosLinhas.Filtro=" & intFiltro & " And OpcoesFiltrosLinhas.Campo='" & strCampo.Replace("'", "''") & "' And OpcoesFiltrosLinhas.Contador=" & intContador & " And OpcoesFiltrosLinhas.Opcao=" & intEsta_Opcao
                 FastExecNonQuery(strUpdate)
-                txtContador.Text = ProximoNumero("Contador", "OpcoesFiltrosLinhas", 1, "OpcoesFiltrosLinhas.Filtro=" & int2RegistoLinha & " And OpcoesFiltrosLinhas.Opcao=" & intEsta_Opcao, 0, 1)
-                CarregaGrelhaOpcoesFiltrosCampos(int2RegistoLinha)
+                txtContador.Text = ProximoNumero("Contador", "OpcoesFiltrosLinhas", 1, "OpcoesFiltrosLinhas.Filtro=" & intFiltro & " And OpcoesFiltrosLinhas.Opcao=" & intEsta_Opcao, 0, 1)
+                CarregaGrelhaOpcoesFiltrosCampos(intFiltro)
             Else
                 lblMsg.ForeColor = Drawing.Color.Blue
                 lblMsg.Text = "Aviso: Não tem permissão para alterar dados."
@@ -63,15 +63,15 @@ Partial Class Refeicoes
         Dim strCodigo As String = ""
         Dim strTabelaCodigo As String = ""
         Dim strReg As String
-        Dim intRegisto As Integer
+        Dim intFiltro As Integer
         Dim int2Contador As Integer
 
         Try
             strTabela = cboTabela.SelectedValue
             If strTabela = "OpcoesFiltros" Then
                 If blnNovoRegisto Then
-                    intRegisto = CInt(ProximoNumero("Filtro", "OpcoesFiltros", 1, "", 0, 1))
-                    strCodigo = CStr(intRegisto)
+                    intFiltro = CInt(ProximoNumero("Filtro", "OpcoesFiltros", 1, "", 0, 1))
+                    strCodigo = CStr(intFiltro)
                 Else
                     strCodigo = txtTabelaAuxiliarCodigo.Text
                 End If
@@ -127,7 +127,7 @@ Partial Class Refeicoes
                                 strSQL &= " Values(" & int2Contador & ", '" & txtTabelaAuxiliarDescricao.Text.Replace("'", "''") & "', 0"
 
                             ElseIf strTabela = "OpcoesFiltros" Then
-                                strSQL &= " Values(" & intRegisto & ", '" & txtTabelaAuxiliarDescricao.Text.Replace("'", "''") & "', " & intEsta_Opcao & ", 1, '" & cboCampo1Ordenacao.SelectedValue.Replace("'", "''") & "'"
+                                strSQL &= " Values(" & intFiltro & ", '" & txtTabelaAuxiliarDescricao.Text.Replace("'", "''") & "', " & intEsta_Opcao & ", 1, '" & cboCampo1Ordenacao.SelectedValue.Replace("'", "''") & "'"
 
                             Else
                                 strSQL &= " Values('" & txtTabelaAuxiliarCodigo.Text.Replace("'", "''") & "', '" & txtTabelaAuxiliarDescricao.Text.Replace("'", "''") & "'"
@@ -235,60 +235,60 @@ Partial Class Refeicoes
     End Sub
 
     Protected Sub btnNovoCampo_Click(ByVal sender As Object, ByVal e As System.Web.UI.ImageClickEventArgs) Handles btnNovoCampo.Click
-        Dim int2Contador As Integer
-        Dim int2Filtro As Integer
-        Dim int2ContadorAtual As Integer
+        Dim intContador As Integer
+        Dim intFiltro As Integer
+        Dim intContadorDestino As Integer
         Dim strInsert As String
 
         If txtTabelaAuxiliarCodigo.Text.Replace("&nbsp;", "") <> "" Then
-            int2Filtro = CInt(Val(txtTabelaAuxiliarCodigo.Text.Replace("&nbsp;", "")))
+            intFiltro = CInt(Val(txtTabelaAuxiliarCodigo.Text.Replace("&nbsp;", "")))
         End If
-        If int2Filtro > 0 And cboCamposOpcoesFiltros.SelectedValue <> "" And cboOperadores.SelectedValue <> "" And txtValor.Text.Replace("&nbsp;", "") <> "" Then
-            int2Contador = ProximoNumero("Contador", "OpcoesFiltrosLinhas", 1, "OpcoesFiltrosLinhas.Filtro=" & int2Filtro & " And OpcoesFiltrosLinhas.Opcao=" & intEsta_Opcao, 0, 1)
+        If intFiltro > 0 And cboCamposOpcoesFiltros.SelectedValue <> "" And cboOperadores.SelectedValue <> "" And txtValor.Text.Replace("&nbsp;", "") <> "" Then
+            intContador = ProximoNumero("Contador", "OpcoesFiltrosLinhas", 1, "OpcoesFiltrosLinhas.Filtro=" & intFiltro & " And OpcoesFiltrosLinhas.Opcao=" & intEsta_Opcao, 0, 1)
             strInsert = "Insert into OpcoesFiltrosLinhas(Filtro, Contador, Opcao, Parenteses1, Campo, Condicao, Valor, Parenteses2, Conjuncao)" &
-                        "Values(" & int2Filtro & ", " & int2Contador & ", " & intEsta_Opcao & ", " & IIf(txtParenteses1.Text.Replace("&nbsp;", "") <> "", "'" & txtParenteses1.Text.Replace("&nbsp;", "").Replace("'", "''") & "'", "Null") & ", '" & cboCamposOpcoesFiltros.SelectedValue.Replace("'", "''") & "', " & Val(cboOperadores.SelectedValue) & ", '" & txtValor.Text.Replace("&nbsp;", "").Replace("'", "''") & "', " & IIf(txtParenteses2.Text.Replace("&nbsp;", "") <> "", "'" & txtParenteses2.Text.Replace("&nbsp;", "").Replace("'", "''") & "'", "Null") & ", " & IIf(cboCondicao.SelectedValue <> "", Val(cboCondicao.SelectedValue), "Null") & ")"
+                        "Values(" & intFiltro & ", " & intContador & ", " & intEsta_Opcao & ", " & IIf(txtParenteses1.Text.Replace("&nbsp;", "") <> "", "'" & txtParenteses1.Text.Replace("&nbsp;", "").Replace("'", "''") & "'", "Null") & ", '" & cboCamposOpcoesFiltros.SelectedValue.Replace("'", "''") & "', " & Val(cboOperadores.SelectedValue) & ", '" & txtValor.Text.Replace("&nbsp;", "").Replace("'", "''") & "', " & IIf(txtParenteses2.Text.Replace("&nbsp;", "") <> "", "'" & txtParenteses2.Text.Replace("&nbsp;", "").Replace("'", "''") & "'", "Null") & ", " & IIf(cboCondicao.SelectedValue <> "", Val(cboCondicao.SelectedValue), "Null") & ")"
             FastExecNonQuery(strInsert)
 
             If txtContador.Text.Replace("&nbsp;", "") <> "" Then
-                int2ContadorAtual = CInt(Val(txtContador.Text.Replace("&nbsp;", "")))
+                intContadorDestino = CInt(Val(txtContador.Text.Replace("&nbsp;", "")))
             End If
 
-            If int2Contador <> int2ContadorAtual Then
-                actualizarOrdemFiltrosOpcoesCampos(intEsta_Opcao, int2Filtro, int2Contador, int2ContadorAtual)
+            If intContador <> intContadorDestino Then
+                actualizarOrdemFiltrosOpcoesCampos(intEsta_Opcao, intFiltro, intContador, intContadorDestino)
             Else
-                actualizarOrdemFiltrosOpcoesCampos(intEsta_Opcao, int2Filtro, 0, 0)
+                actualizarOrdemFiltrosOpcoesCampos(intEsta_Opcao, intFiltro, 0, 0)
             End If
 
-            txtContador.Text = int2Contador + 1
-            CarregaGrelhaOpcoesFiltrosCampos(int2Filtro)
+            txtContador.Text = intContador + 1
+            CarregaGrelhaOpcoesFiltrosCampos(intFiltro)
         End If
     End Sub
 
     Protected Sub btnAlterarCampo_Click(ByVal sender As Object, ByVal e As System.Web.UI.ImageClickEventArgs) Handles btnAlterarCampo.Click
-        Dim int2ContadorAtual As Integer
-        Dim int2Contador As Integer
-        Dim int2Filtro As Integer
+        Dim intContadorDestino As Integer
+        Dim intContador As Integer
+        Dim intFiltro As Integer
         Dim strOpcoesFiltros As String
         Dim strCampo As String
 
         If txtTabelaAuxiliarCodigo.Text.Replace("&nbsp;", "") <> "" Then
-            int2Filtro = CInt(Val(txtTabelaAuxiliarCodigo.Text.Replace("&nbsp;", "")))
+            intFiltro = CInt(Val(txtTabelaAuxiliarCodigo.Text.Replace("&nbsp;", "")))
         End If
 
-        If int2Filtro > 0 And txtValor.Text.Replace("&nbsp;", "") <> "" Then
-            int2Contador = CInt(Val(lblAccao.Text))
+        If intFiltro > 0 And txtValor.Text.Replace("&nbsp;", "") <> "" Then
+            intContador = CInt(Val(lblAccao.Text))
             If txtContador.Text.Replace("&nbsp;", "") <> "" Then
-                int2ContadorAtual = CInt(Val(txtContador.Text.Replace("&nbsp;", "")))
+                intContadorDestino = CInt(Val(txtContador.Text.Replace("&nbsp;", "")))
             End If
             strCampo = grdDadosOpcoesFiltrosCampos.SelectedRow.Cells(IndexFiltrosCamposgrdCampo).Text.Replace("&nbsp;", "")
-            strOpcoesFiltros = "Update OpcoesFiltrosLinhas Set OpcoesFiltrosLinhas.Parenteses1=" & IIf(txtParenteses1.Text.Replace("&nbsp;", "") <> "", "'" & txtParenteses1.Text.Replace("&nbsp;", "").Replace("'", "''") & "'", "Null") & ", OpcoesFiltrosLinhas.Valor='" & txtValor.Text.Replace("&nbsp;", "").Replace("'", "''") & "', OpcoesFiltrosLinhas.Parenteses2=" & IIf(txtParenteses2.Text.Replace("&nbsp;", "") <> "", "'" & txtParenteses2.Text.Replace("&nbsp;", "").Replace("'", "''") & "'", "Null") & " Where OpcoesFiltrosLinhas.Filtro=" & int2Filtro & " And OpcoesFiltrosLinhas.Campo='" & strCampo.Replace("'", "''") & "' And OpcoesFiltrosLinhas.Contador=" & int2Contador & " And OpcoesFiltrosLinhas.Opcao=" & intEsta_Opcao
+            strOpcoesFiltros = "Update OpcoesFiltrosLinhas Set OpcoesFiltrosLinhas.Parenteses1=" & IIf(txtParenteses1.Text.Replace("&nbsp;", "") <> "", "'" & txtParenteses1.Text.Replace("&nbsp;", "").Replace("'", "''") & "'", "Null") & ", OpcoesFiltrosLinhas.Valor='" & txtValor.Text.Replace("&nbsp;", "").Replace("'", "''") & "', OpcoesFiltrosLinhas.Parenteses2=" & IIf(txtParenteses2.Text.Replace("&nbsp;", "") <> "", "'" & txtParenteses2.Text.Replace("&nbsp;", "").Replace("'", "''") & "'", "Null") & " Where OpcoesFiltrosLinhas.Filtro=" & intFiltro & " And OpcoesFiltrosLinhas.Campo='" & strCampo.Replace("'", "''") & "' And OpcoesFiltrosLinhas.Contador=" & intContador & " And OpcoesFiltrosLinhas.Opcao=" & intEsta_Opcao
             FastExecNonQuery(strOpcoesFiltros)
-            If int2Contador <> int2ContadorAtual Then
-                actualizarOrdemFiltrosOpcoesCampos(intEsta_Opcao, int2Filtro, int2Contador, int2ContadorAtual)
+            If intContador <> intContadorDestino Then
+                actualizarOrdemFiltrosOpcoesCampos(intEsta_Opcao, intFiltro, intContador, intContadorDestino)
             End If
-            txtContador.Text = ProximoNumero("Contador", "OpcoesFiltrosLinhas", 1, "OpcoesFiltrosLinhas.Filtro=" & int2Filtro & " And OpcoesFiltrosLinhas.Opcao=" & intEsta_Opcao, 0, 1)
-            CarregaGrelhaOpcoesFiltrosCampos(int2Filtro)
-            OpcoesFiltrosCamposEdicao(True, True, int2Filtro)
+            txtContador.Text = ProximoNumero("Contador", "OpcoesFiltrosLinhas", 1, "OpcoesFiltrosLinhas.Filtro=" & intFiltro & " And OpcoesFiltrosLinhas.Opcao=" & intEsta_Opcao, 0, 1)
+            CarregaGrelhaOpcoesFiltrosCampos(intFiltro)
+            OpcoesFiltrosCamposEdicao(True, True, intFiltro)
         End If
     End Sub
 

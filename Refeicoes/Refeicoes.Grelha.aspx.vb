@@ -23,20 +23,20 @@ Partial Class Refeicoes
 
             If permissoes.Executar = True Then
 
-                Dim intFiltroAnos As Integer = 0
+                Dim intFiltro As Integer = 0
 
                 If permissoes.Alterar AndAlso Request("acc") = "e" Then
                     lblAccao.Text = Request("EmpregadoEdicao") & ";" & Request("AnoEdicao") & ";" & Request("SaldoInicialEdicao")
                 End If
 
                 If Val(Request("EmpregadoEdicao")) = 0 Then
-                    intFiltroAnos = 0
-                    CarregaCombosFiltros(intFiltroAnos)
+                    intFiltro = 0
+                    CarregaCombosFiltros(intFiltro)
                 Else
-                    CarregaCombosFiltros(intFiltroAnos)
+                    CarregaCombosFiltros(intFiltro)
                 End If
 
-                intLinhasPagina = LordaVex.FuncoesWeb.LerCampoTabela("OpcoesFiltrosLinhasValores", "LinhasPagina", "OpcoesFiltrosLinhasValores.Filtro = " & intFiltroAnos & " And OpcoesFiltrosLinhasValores.NumeroEmpregado=" & System.Web.HttpContext.Current.Session("NumeroEmpregado"), "0")
+                intLinhasPagina = LordaVex.FuncoesWeb.LerCampoTabela("OpcoesFiltrosLinhasValores", "LinhasPagina", "OpcoesFiltrosLinhasValores.Filtro = " & intFiltro & " And OpcoesFiltrosLinhasValores.NumeroEmpregado=" & System.Web.HttpContext.Current.Session("NumeroEmpregado"), "0")
 
                 If intLinhasPagina = 0 Then
                     intLinhasPagina = LordaVex.FuncoesWeb.LerCampoTabela("FixaOpcoesMenus", "LinhasPagina", "OpcaoMenu=412", "20")
@@ -57,7 +57,7 @@ Partial Class Refeicoes
 
     End Sub
 
-    Private Sub CarregaGrelha(ByVal lngNumeroEmpregado As Long, ByVal intAno As Integer, ByVal dblPesquisar As Boolean)
+    Private Sub CarregaGrelha(ByVal lngNumeroEmpregado As Long, ByVal intAno As Integer, ByVal blnPesquisar As Boolean)
         Dim objCmd As System.Data.OleDb.OleDbCommand
         Dim objConn As System.Data.OleDb.OleDbConnection
         Dim objDtAdapt As New LordaVex.DAL.OLEDB.LigacaoOLEDB
@@ -78,7 +78,7 @@ Partial Class Refeicoes
         Try
 
             Dim campoCodigoReporte As String
-            Dim campoDescricao As String
+            Dim campoCentroCusto As String
             Dim campoCodpost As String
             Dim CampoTipoCliente As String
             Dim ClienteAnulado As String
@@ -89,9 +89,9 @@ Partial Class Refeicoes
             PermissoesPorCC = Not (LordaVex.FuncoesWeb.LerCampoTabela("PessoalCentrosCusto", "CentroCusto", "NumeroEmpregado=" & login.NumeroEmpregado, "") = "") And Not permissoes.Pessoal
 
             campoCodigoReporte = "'"
-            campoDescricao = " Pessoal.CentroCusto + Case When Not Pessoal.CentroCusto Is Null Then '-' + (Select Descricao From CentroCusto Where CentroCusto= Pessoal.CentroCusto ) End As CentroCusto,"
+            campoCentroCusto = " Pessoal.CentroCusto + Case When Not Pessoal.CentroCusto Is Null Then '-' + (Select Descricao From CentroCusto Where CentroCusto= Pessoal.CentroCusto ) End As CentroCusto,"
 
-            strSqlSelect = "SELECT RefeicoesUtente.NumeroEmpregado As Utente, Pessoal.Nome," & campoDescricao & " dbo.DiaSemana(datePart(dw,RefeicoesUtente.DataHora)) As DiaRegisto, RefeicoesUtente.DataHora, dbo.DiaSemana(datePart(dw,RefeicoesUtente.Data)) As DiaRefeicao, RefeicoesUtente.Data, Refeicoes.Descricao As DescRefeicao, Case When RefeicoesUtente.Efectuada<>0 Then 'Efectuada' Else Case When RefeicoesUtente.Anulada<>0 Then 'Anulada' Else 'Marcada' End End As Situacao, FixaTipoRefeicao.Descricao As DescTipoRefeicao, RefeicoesUtente.TipoRefeicao " &
+            strSqlSelect = "SELECT RefeicoesUtente.NumeroEmpregado As Utente, Pessoal.Nome," & campoCentroCusto & " dbo.DiaSemana(datePart(dw,RefeicoesUtente.DataHora)) As DiaRegisto, RefeicoesUtente.DataHora, dbo.DiaSemana(datePart(dw,RefeicoesUtente.Data)) As DiaRefeicao, RefeicoesUtente.Data, Refeicoes.Descricao As DescRefeicao, Case When RefeicoesUtente.Efectuada<>0 Then 'Efectuada' Else Case When RefeicoesUtente.Anulada<>0 Then 'Anulada' Else 'Marcada' End End As Situacao, FixaTipoRefeicao.Descricao As DescTipoRefeicao, RefeicoesUtente.TipoRefeicao " &
                             "FROM Refeicoes INNER JOIN (Pessoal INNER JOIN (FixaTipoRefeicao INNER JOIN (Cursos RIGHT JOIN (CursosAccoes RIGHT JOIN (RefeicoesUtente LEFT JOIN PessoalIefp ON RefeicoesUtente.NumeroEmpregado = PessoalIefp.NumeroEmpregado) ON (CursosAccoes.Accao = PessoalIefp.Accao) AND (CursosAccoes.Curso = PessoalIefp.Curso)) ON Cursos.Curso = CursosAccoes.Curso) ON FixaTipoRefeicao.TipoRefeicao = RefeicoesUtente.TipoRefeicao) ON Pessoal.NumeroEmpregado = RefeicoesUtente.NumeroEmpregado) ON Refeicoes.Refeicao = RefeicoesUtente.Refeicao"
 
             strSqlSelectExport = strSqlSelect
@@ -197,7 +197,7 @@ Partial Class Refeicoes
         Try
 
             Dim campoCodigoReporte As String
-            Dim campoDescricao As String
+            Dim campoCentroCusto As String
             Dim campoCodpost As String
             Dim CampoTipoCliente As String
             Dim ClienteAnulado As String
@@ -209,7 +209,7 @@ Partial Class Refeicoes
             PermissoesPorCC = Not (LordaVex.FuncoesWeb.LerCampoTabela("PessoalCentrosCusto", "CentroCusto", "NumeroEmpregado=" & login.NumeroEmpregado, "") = "") And Not permissoes.Pessoal
 
             campoCodigoReporte = "'"
-            campoDescricao = " Pessoal.CentroCusto + Case When Not Pessoal.CentroCusto Is Null Then '-' + (Select Descricao From CentroCusto Where CentroCusto= Pessoal.CentroCusto ) End As CentroCusto,"
+            campoCentroCusto = " Pessoal.CentroCusto + Case When Not Pessoal.CentroCusto Is Null Then '-' + (Select Descricao From CentroCusto Where CentroCusto= Pessoal.CentroCusto ) End As CentroCusto,"
 
 
             If blnMarcacaoRefeicoes Then

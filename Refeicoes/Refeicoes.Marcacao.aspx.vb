@@ -21,8 +21,8 @@ Partial Public Class Refeicoes
             End If
 
             If e.Row.RowType = DataControlRowType.DataRow Then
-                e.Row.Cells(5).Text = Format(CDate(e.Row.Cells(5).Text.Replace("&nbsp;", "")), "dd-MM-yyyy")
-                e.Row.Cells(7).Text = Format(CDate(e.Row.Cells(7).Text.Replace("&nbsp;", "")), "dd-MM-yyyy")
+                e.Row.Cells(IndexDataRegisto).Text = Format(CDate(e.Row.Cells(IndexDataRegisto).Text.Replace("&nbsp;", "")), "dd-MM-yyyy")
+                e.Row.Cells(IndexDataRefeicao).Text = Format(CDate(e.Row.Cells(IndexDataRefeicao).Text.Replace("&nbsp;", "")), "dd-MM-yyyy")
             End If
 
             If e.Row.RowType = DataControlRowType.Header Or e.Row.RowType = DataControlRowType.DataRow Then
@@ -199,7 +199,7 @@ L0:
     End Sub
 
     Protected Sub dropTipoRefeicao_Load(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim result As New DataTable
+        Dim dtTiposRefeicao As New DataTable
         Try
             lblMsg.Visible = False
 
@@ -208,11 +208,11 @@ L0:
                 Dim row As GridViewRow
                 row = sender.parent.parent
                 Dim txtSQL As String = "SELECT FixaTipoRefeicao.TipoRefeicao, FixaTipoRefeicao.Descricao, FixaTipoRefeicao.Activo FROM FixaTipoRefeicao"
-                result = LigacaoFastOLEDB.FastExecReader(txtSQL)
+                dtTiposRefeicao = LigacaoFastOLEDB.FastExecReader(txtSQL)
                 CType(sender, DropDownList).Items.Add(New ListItem("", "")) 'Sem tipo (Null)
 
-                For index = 0 To result.Rows.Count - 1
-                    CType(sender, DropDownList).Items.Add(New ListItem(Left(result.Rows(index)("Descricao"), 40), "" & result.Rows(index)("TipoRefeicao")))
+                For index = 0 To dtTiposRefeicao.Rows.Count - 1
+                    CType(sender, DropDownList).Items.Add(New ListItem(Left(dtTiposRefeicao.Rows(index)("Descricao"), 40), "" & dtTiposRefeicao.Rows(index)("TipoRefeicao")))
 
                 Next
             End If
@@ -228,9 +228,9 @@ L0:
 
         Dim row As GridViewRow
         row = sender.parent.parent
-        Dim TipoRefeicao As New Integer
-        Dim NovoTipoRefeicao As New Integer
-        Dim result As New Long
+        Dim TipoRefeicao As Integer
+        Dim NovoTipoRefeicao As Integer
+        Dim result As Long
         TipoRefeicao = row.Cells(1).Text
         If CType(row.Cells(0).FindControl("dropTipoRefeicao"), DropDownList).SelectedValue <> "" Then
             NovoTipoRefeicao = CType(row.Cells(0).FindControl("dropTipoRefeicao"), DropDownList).SelectedValue
@@ -246,12 +246,12 @@ L0:
 
 
     Protected Sub chkTipoRefeicaoActivo_Clicked(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim Estado As Boolean
+        Dim blnActivo As Boolean
         Dim result As Long
         Dim row As GridViewRow = sender.parent.parent
-        Dim TipoRefeicao As Integer = row.Cells(9).Text
-        Estado = sender.FindControl("chkTipoRefeicaoActivo").Checked
-        result = LigacaoFastOLEDB.FastExecNonQuery("UPDATE FixaTipoRefeicao SET FixaTipoRefeicao.Activo=" & IIf(Estado, -1, 0) & " WHERE FixaTipoRefeicao.TipoRefeicao =" & TipoRefeicao)
+        Dim TipoRefeicao As Integer = row.Cells(IndexTabelasAuxiliaresTipoRefeicao).Text
+        blnActivo = sender.FindControl("chkTipoRefeicaoActivo").Checked
+        result = LigacaoFastOLEDB.FastExecNonQuery("UPDATE FixaTipoRefeicao SET FixaTipoRefeicao.Activo=" & IIf(blnActivo, -1, 0) & " WHERE FixaTipoRefeicao.TipoRefeicao =" & TipoRefeicao)
         CarregaGrelhaTabelasAuxiliares() 'Update na Grelha
 
     End Sub
@@ -262,22 +262,22 @@ L0:
     Protected Sub chkRefeicoesAnular_Clicked(ByVal sender As Object, ByVal e As System.EventArgs)
 
         Dim NumeroEmpregado, result As Long
-        Dim Estado As Boolean
+        Dim blnAnulada As Boolean
         Dim DataHora As String
         Dim row As GridViewRow
         Dim Sqlstring As String
-        Dim Avoid As String = "'"
+        Dim strDelimitador As String = "'"
         row = sender.parent.parent 'do Botao
-        NumeroEmpregado = row.Cells(1).Text 'Retorna contudo desde que não tenha sido ocultada, caso esteja sempre N/ dado
-        DataHora = FormataStrData(row.Cells(8).Text, Avoid)
-        Estado = sender.FindControl("chkRefeicoesAnular").Checked
-        Sqlstring = "UPDATE RefeicoesUtente SET RefeicoesUtente.Anulada=" & IIf(Estado, -1, 0) & " WHERE RefeicoesUtente.NumeroEmpregado=" & NumeroEmpregado & " And RefeicoesUtente.DataHora=" & DataHora
+        NumeroEmpregado = row.Cells(IndexRefeicoesNumeroEmpregado).Text 'Retorna contudo desde que não tenha sido ocultada, caso esteja sempre N/ dado
+        DataHora = FormataStrData(row.Cells(IndexRefeicoesDataHora).Text, strDelimitador)
+        blnAnulada = sender.FindControl("chkRefeicoesAnular").Checked
+        Sqlstring = "UPDATE RefeicoesUtente SET RefeicoesUtente.Anulada=" & IIf(blnAnulada, -1, 0) & " WHERE RefeicoesUtente.NumeroEmpregado=" & NumeroEmpregado & " And RefeicoesUtente.DataHora=" & DataHora
         result = LigacaoFastOLEDB.FastExecNonQuery(Sqlstring)
 
         CarregaGrelhaRefeicoesUtente(lblMarcacoes.Text = "1") 'Update na Grelha
     End Sub
 
-    Protected Sub grdDadosRefeicoes_RowDataBound(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewRowEventArgs) Handles grdDadosRefeicoesUtente.RowDataBound
+    Protected Sub grdDadosRefeicoesUtente_RowDataBound(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewRowEventArgs) Handles grdDadosRefeicoesUtente.RowDataBound
         Try
             If e.Row.RowType = DataControlRowType.Header Then
 
@@ -285,24 +285,24 @@ L0:
 
 
             If e.Row.RowType = DataControlRowType.DataRow Then
-                e.Row.Cells(3).Text = Format(CDate(e.Row.Cells(3).Text.Replace("&nbsp;", "")), "dd-MM-yyyy")
-                Dim chkRefeicoesAnular As Boolean = IIf(e.Row.Cells(9).Text = "True", True, False)
+                e.Row.Cells(IndexRefeicoesData).Text = Format(CDate(e.Row.Cells(IndexRefeicoesData).Text.Replace("&nbsp;", "")), "dd-MM-yyyy")
+                Dim blnAnulada As Boolean = IIf(e.Row.Cells(IndexRefeicoesAnulada).Text = "True", True, False)
 
-                CType(e.Row.Cells(0).FindControl("chkRefeicoesAnular"), CheckBox).Checked = chkRefeicoesAnular
+                CType(e.Row.Cells(0).FindControl("chkRefeicoesAnular"), CheckBox).Checked = blnAnulada
 
 
             End If
 
             If e.Row.RowType = DataControlRowType.Header Or e.Row.RowType = DataControlRowType.DataRow Then
                 If lblMarcacoes.Text = "1" Then
-                    e.Row.Cells(5).Visible = False
+                    e.Row.Cells(IndexRefeicoesProximaRefeicao).Visible = False
                 Else
-                    e.Row.Cells(3).Visible = False
-                    e.Row.Cells(6).Visible = False
+                    e.Row.Cells(IndexRefeicoesData).Visible = False
+                    e.Row.Cells(IndexRefeicoesAnular).Visible = False
                 End If
-                e.Row.Cells(7).Visible = False
-                e.Row.Cells(8).Visible = False
-                e.Row.Cells(9).Visible = False
+                e.Row.Cells(IndexRefeicoesRefeicao).Visible = False
+                e.Row.Cells(IndexRefeicoesDataHora).Visible = False
+                e.Row.Cells(IndexRefeicoesAnulada).Visible = False
 
             End If
 

@@ -15,14 +15,14 @@ Partial Class Refeicoes
 
     Private Sub CarregaGrelhaOpcoesFiltrosCampos(ByVal intFiltro As Integer)
         On Error GoTo eTrata
-        Dim strSQL1 As String
-        Dim dtResultados2 As New DataTable
+        Dim strSQL As String
+        Dim dtLinhas As New DataTable
         Dim dtResultados2_Tags As New DataTable
-        Dim ligacao2 As New LigacaoOLEDB
+        Dim ligacao As New LigacaoOLEDB
 
         actualizarOrdemFiltrosOpcoesCampos(Me.intEsta_Opcao, intFiltro, 0, 0)
 
-        strSQL1 = "SELECT * FROM ( " & _
+        strSQL = "SELECT * FROM ( " & _
             "SELECT OpcoesFiltros.Filtro, OpcoesFiltros.Descricao, '' As Contador, Null As Parenteses1, Null As Campo, '' As Condicao, Null As Valor, Null As Parenteses2, '' As Conjuncao, 0 As Tipo, OpcoesFiltros.Filtro As Filtro2, OpcoesFiltros.Opcao As Opcao2, Null As Campo2, 0 As Contador2, OpcoesFiltros.NumeroEmpregado As NumeroEmpregado2 " & _
                 "FROM OpcoesFiltros WHERE (OpcoesFiltros.NumeroEmpregado = 0 Or OpcoesFiltros.NumeroEmpregado Is Null) And OpcoesFiltros.Opcao = " & Me.intEsta_Opcao & " And OpcoesFiltros.Filtro=" & intFiltro & " " & _
                 "UNION " & _
@@ -30,10 +30,10 @@ Partial Class Refeicoes
                     "FROM OpcoesFiltrosLinhas INNER JOIN OpcoesFiltros ON OpcoesFiltrosLinhas.Filtro = OpcoesFiltros.Filtro WHERE OpcoesFiltrosLinhas.Opcao = " & Me.intEsta_Opcao & " And OpcoesFiltrosLinhas.Filtro=" & intFiltro & ") " & _
             "AS OpcFiltros Order By NumeroEmpregado2 DESC , Filtro2, Tipo, Opcao2, Contador2, Campo2"
 
-        ligacao2.DataAdapter.SelectCommand.CommandText = strSQL1
-        ligacao2.DataAdapter.Fill(dtResultados2)
+        ligacao.DataAdapter.SelectCommand.CommandText = strSQL
+        ligacao.DataAdapter.Fill(dtLinhas)
 
-        Me.grdDadosOpcoesFiltrosCampos.DataSource = dtResultados2
+        Me.grdDadosOpcoesFiltrosCampos.DataSource = dtLinhas
         Me.grdDadosOpcoesFiltrosCampos.DataBind()
         Exit Sub
 eTrata:
@@ -47,9 +47,9 @@ eTrata:
 
         Try
             If Me.permissoesTabelasAuxiliares.Apagar Then
-                intFiltro = Val(e.Values(6))
-                CampoOriginal = e.Values(8)
-                ContadorOriginal = e.Values(9)
+                intFiltro = Val(e.Values(Me.IndexFiltrosCamposFiltro))
+                CampoOriginal = e.Values(Me.IndexFiltrosCamposCampo)
+                ContadorOriginal = e.Values(Me.IndexFiltrosCamposContador)
 
                 If intFiltro <> 0 Then
                     lblAccao.Text = ""
@@ -81,7 +81,7 @@ eTrata:
         If Me.permissoesTabelasAuxiliares.Alterar Then
             If Me.grdDadosOpcoesFiltrosCampos.SelectedIndex > -1 Then
 
-                intFiltro = Val(Me.grdDadosOpcoesFiltrosCampos.SelectedRow.Cells(10).Text.Replace("&nbsp;", ""))
+                intFiltro = Val(Me.grdDadosOpcoesFiltrosCampos.SelectedRow.Cells(Me.IndexFiltrosCamposgrdFiltro).Text.Replace("&nbsp;", ""))
 
                 strCampo = Me.grdDadosOpcoesFiltrosCampos.SelectedRow.Cells(Me.IndexFiltrosCamposgrdCampo).Text.Replace("&nbsp;", "")
 
@@ -119,24 +119,24 @@ eTrata:
 
             If e.Row.RowType = DataControlRowType.DataRow Then
 
-                If Val(e.Row.Cells(e.Row.Cells.Count - 8).Text.Replace("&nbsp;", "") & "") = 0 Then
+                If Val(e.Row.Cells(e.Row.Cells.Count - 8).Text.Replace("&nbsp;", "")) = 0 Then
                     DirectCast(e.Row.Cells(2).FindControl("dropOpcoesCampos"), DropDownList).Visible = False
 
                     DirectCast(e.Row.Cells(3).FindControl("DropOperacao"), DropDownList).Visible = False
 
                     DirectCast(e.Row.Cells(5).FindControl("DropConjuncao"), DropDownList).Visible = False
                 Else
-                    valor = e.Row.Cells(e.Row.Cells.Count - 5).Text.Replace("&nbsp;", "") & ""
+                    valor = e.Row.Cells(e.Row.Cells.Count - 5).Text.Replace("&nbsp;", "")
                     If valor <> "" Then
                         DirectCast(e.Row.Cells(2).FindControl("dropOpcoesCampos"), DropDownList).SelectedValue = valor
                     End If
 
-                    valor = e.Row.Cells(e.Row.Cells.Count - 2).Text.Replace("&nbsp;", "") & ""
+                    valor = e.Row.Cells(e.Row.Cells.Count - 2).Text.Replace("&nbsp;", "")
                     If valor <> "" Then
                         DirectCast(e.Row.Cells(3).FindControl("DropOperacao"), DropDownList).SelectedValue = valor
                     End If
 
-                    valor = e.Row.Cells(e.Row.Cells.Count - 1).Text.Replace("&nbsp;", "") & ""
+                    valor = e.Row.Cells(e.Row.Cells.Count - 1).Text.Replace("&nbsp;", "")
                     If valor <> "" Then
                         DirectCast(e.Row.Cells(5).FindControl("DropConjuncao"), DropDownList).SelectedValue = valor
                     End If
@@ -163,16 +163,16 @@ eTrata:
         Dim intRegistos As Integer
         Dim strSQL As String
         Dim linha As GridViewRow
-        Dim datRecordset1_LIC_IDIOMA As String
+        Dim strIdioma As String
         Dim CamposDescricao As String
 
         Try
             If DirectCast(sender, DropDownList).Items.Count = 0 Then
                 linha = sender.parent.parent
 
-                datRecordset1_LIC_IDIOMA = LigacaoFastOLEDB.FastExecScalar("SELECT Idioma From logUtilizadores Where Contador = (SELECT Max(Contador) As Num FROM logUtilizadores WHERE logUtilizadores.NumeroEmpregado=" & HttpContext.Current.Session("NumeroEmpregado") & ")") & ""
+                strIdioma = LigacaoFastOLEDB.FastExecScalar("SELECT Idioma From logUtilizadores Where Contador = (SELECT Max(Contador) As Num FROM logUtilizadores WHERE logUtilizadores.NumeroEmpregado=" & HttpContext.Current.Session("NumeroEmpregado") & ")") & ""
 
-                CamposDescricao = "Case When OpcoesCampos.Descricao" & datRecordset1_LIC_IDIOMA & " Is Null Then OpcoesCampos.Descricao Else OpcoesCampos.Descricao" & datRecordset1_LIC_IDIOMA & " End"
+                CamposDescricao = "Case When OpcoesCampos.Descricao" & strIdioma & " Is Null Then OpcoesCampos.Descricao Else OpcoesCampos.Descricao" & strIdioma & " End"
 
                 strSQL = "SELECT OpcoesCampos.Campo, " & CamposDescricao & " As Descricao FROM OpcoesCampos Where OpcoesCampos.Opcao = " & intEsta_Opcao & " Order By Campo"
 
@@ -210,7 +210,7 @@ eTrata:
                 intOpcao = intEsta_Opcao
                 linha = sender.parent.parent
 
-                intFiltro = Val(linha.Cells(10).Text)
+                intFiltro = Val(linha.Cells(Me.IndexFiltrosCamposgrdFiltro).Text)
                 intContador = Val(linha.Cells(Me.IndexFiltrosCamposgrdContador).Text)
 
                 CampoOriginal = linha.Cells(Me.IndexFiltrosCamposgrdCampo).Text
@@ -277,7 +277,7 @@ eTrata:
             If Me.permissoesTabelasAuxiliares.Alterar Then
                 linha = sender.parent.parent
 
-                intFiltro = Val(linha.Cells(10).Text)
+                intFiltro = Val(linha.Cells(Me.IndexFiltrosCamposgrdFiltro).Text)
 
                 strCampo = linha.Cells(Me.IndexFiltrosCamposgrdCampo).Text
                 intContador = Val(linha.Cells(Me.IndexFiltrosCamposgrdContador).Text)

@@ -14,7 +14,7 @@ Partial Class Refeicoes
     '********************************************************************************
     Private Sub CarregaCombosTabelasAuxiliares()
 
-        Dim NovoRegisto As String, sSQLFast As String, Readerfast As OleDbDataReader
+        Dim strInsert As String, sSQLFast As String, Readerfast As OleDbDataReader
         Dim lngRegistos As Long, LinguaCodigo As String
         Dim strSelect As String
 
@@ -23,23 +23,23 @@ Partial Class Refeicoes
         ' page run on every load without creating duplicates, and the combo below always lists all
         ' four tables.
         If LordaVex.FuncoesWeb.LerCampoTabela("FixaImportacaoTabelas", "Opcao", "Opcao = " & intEsta_Opcao & " And CodigoTabela = 8 And Tabela = 'FixaTipoEmpregados'", 0) = 0 Then
-            NovoRegisto = "Insert into FixaImportacaoTabelas(Opcao, CodigoTabela, Tabela, Descricao) " & " values( " & intEsta_Opcao & ", 8, 'FixaTipoEmpregados', 'Tipo Empregados')"
-            lngRegistos = LigacaoFastOLEDB.FastExecNonQuery(NovoRegisto)
+            strInsert = "Insert into FixaImportacaoTabelas(Opcao, CodigoTabela, Tabela, Descricao) " & " values( " & intEsta_Opcao & ", 8, 'FixaTipoEmpregados', 'Tipo Empregados')"
+            lngRegistos = LigacaoFastOLEDB.FastExecNonQuery(strInsert)
         End If
 
         If LordaVex.FuncoesWeb.LerCampoTabela("FixaImportacaoTabelas", "Opcao", "Opcao = " & intEsta_Opcao & " And CodigoTabela = 12 And Tabela = 'OpcoesFiltros'", 0) = 0 Then
-            NovoRegisto = "Insert into FixaImportacaoTabelas(Opcao, CodigoTabela, Tabela, Descricao) " & " values( " & intEsta_Opcao & ", 12, 'OpcoesFiltros', 'Filtros')"
-            lngRegistos = LigacaoFastOLEDB.FastExecNonQuery(NovoRegisto)
+            strInsert = "Insert into FixaImportacaoTabelas(Opcao, CodigoTabela, Tabela, Descricao) " & " values( " & intEsta_Opcao & ", 12, 'OpcoesFiltros', 'Filtros')"
+            lngRegistos = LigacaoFastOLEDB.FastExecNonQuery(strInsert)
         End If
 
         If LordaVex.FuncoesWeb.LerCampoTabela("FixaImportacaoTabelas", "Opcao", "Opcao = " & intEsta_Opcao & " And CodigoTabela = 2 And Tabela = 'Refeicoes'", 0) = 0 Then
-            NovoRegisto = "Insert into FixaImportacaoTabelas(Opcao, CodigoTabela, Tabela, Descricao) " & " values( " & intEsta_Opcao & ", 2, 'Refeicoes', 'Refeições')"
-            lngRegistos = LigacaoFastOLEDB.FastExecNonQuery(NovoRegisto)
+            strInsert = "Insert into FixaImportacaoTabelas(Opcao, CodigoTabela, Tabela, Descricao) " & " values( " & intEsta_Opcao & ", 2, 'Refeicoes', 'Refeições')"
+            lngRegistos = LigacaoFastOLEDB.FastExecNonQuery(strInsert)
         End If
 
         If LordaVex.FuncoesWeb.LerCampoTabela("FixaImportacaoTabelas", "Opcao", "Opcao = " & intEsta_Opcao & " And CodigoTabela = 3 And Tabela = 'FixaTipoRefeicao'", 0) = 0 Then
-            NovoRegisto = "Insert into FixaImportacaoTabelas(Opcao, CodigoTabela, Tabela, Descricao) " & " values( " & intEsta_Opcao & ", 3, 'FixaTipoRefeicao', 'Tipo Refeição')"
-            lngRegistos = LigacaoFastOLEDB.FastExecNonQuery(NovoRegisto)
+            strInsert = "Insert into FixaImportacaoTabelas(Opcao, CodigoTabela, Tabela, Descricao) " & " values( " & intEsta_Opcao & ", 3, 'FixaTipoRefeicao', 'Tipo Refeição')"
+            lngRegistos = LigacaoFastOLEDB.FastExecNonQuery(strInsert)
         End If
 
         ' The trailing & "" turns a Nothing result, when the employee has no log row, into an
@@ -66,7 +66,7 @@ Partial Class Refeicoes
     Protected Sub grdDadosTabelasAuxiliares_RowDeleting(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewDeleteEventArgs) Handles grdDadosTabelasAuxiliares.RowDeleting
         Dim SqlApagarFast As String, controlo As String, Tabela As String
         Dim ReaderFast As OleDbDataReader
-        Dim LocalizacaoCodigoInterno As String, strFieldName As String
+        Dim strCondicao As String, strFieldName As String
 
 
         Try
@@ -77,21 +77,21 @@ Partial Class Refeicoes
                 Tabela = Me.cboTabela.SelectedValue
                 ' Tables other than the three below keep this quoted TipoEmpregado condition.
                 strFieldName = "TipoEmpregado"
-                LocalizacaoCodigoInterno = "TipoEmpregado='" & Replace(controlo, "'", "''") & "'"
+                strCondicao = "TipoEmpregado='" & Replace(controlo, "'", "''") & "'"
                 If Tabela = "FixaTipoEmpregados" Then
                     strFieldName = "TipoEmpregado"
-                    LocalizacaoCodigoInterno = "TipoEmpregado=" & CodigoNumerico(controlo)
+                    strCondicao = "TipoEmpregado=" & CodigoNumerico(controlo)
                 ElseIf Tabela = "FixaTipoRefeicao" Then
                     strFieldName = "TipoRefeicao"
-                    LocalizacaoCodigoInterno = "TipoRefeicao=" & CodigoNumerico(controlo)
+                    strCondicao = "TipoRefeicao=" & CodigoNumerico(controlo)
                 ElseIf Tabela = "Refeicoes" Then
                     strFieldName = "Refeicao"
-                    LocalizacaoCodigoInterno = "Refeicao=" & CodigoNumerico(controlo)
+                    strCondicao = "Refeicao=" & CodigoNumerico(controlo)
                 End If
 
                 ' The lookup's default is "", so any other result means a meal booked (an employee in
                 ' Pessoal, for employee types) still uses this code. The delete must then be refused.
-                If LordaVex.FuncoesWeb.LerCampoTabela(IIf(Tabela = "FixaTipoEmpregados", "Pessoal", "RefeicoesUtente"), strFieldName, LocalizacaoCodigoInterno, "") <> "" Then
+                If LordaVex.FuncoesWeb.LerCampoTabela(IIf(Tabela = "FixaTipoEmpregados", "Pessoal", "RefeicoesUtente"), strFieldName, strCondicao, "") <> "" Then
                     lblMsg.ForeColor = System.Drawing.Color.Blue
                     lblMsg.Text = "Registo associado a Empregados, não pode ser eliminado."
                     lblMsg.Visible = True
@@ -101,7 +101,7 @@ Partial Class Refeicoes
                 ' An empty code skips the delete but still reloads nothing.
                 If controlo <> "" Then
                     lblAccao.Text = ""
-                    SqlApagarFast = "Delete From " & Tabela & " WHERE " & LocalizacaoCodigoInterno
+                    SqlApagarFast = "Delete From " & Tabela & " WHERE " & strCondicao
                     LigacaoFastOLEDB.FastExecNonQuery(SqlApagarFast)
                     CarregaGrelhaTabelasAuxiliares()
                 End If
@@ -363,16 +363,16 @@ TrataErro:
 
     Protected Sub grdDadosTabelasAuxiliares_RowDataBound(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewRowEventArgs) Handles grdDadosTabelasAuxiliares.RowDataBound
 
-        Dim botãoValor As CheckBox, Valor As Boolean
+        Dim chkActivo As CheckBox, blnActivo As Boolean
 
         Try
             If e.Row.RowType = DataControlRowType.DataRow Then
                 If Me.cboTabela.SelectedValue = "FixaTipoRefeicao" Then
                     ' Only the text "0" unchecks. A Null Activo renders as "&nbsp;" and therefore
                     ' shows as checked. Cell 10 must be the Activo column in the grid layout.
-                    Valor = IIf(e.Row.Cells(10).Text = "0", False, True)
-                    botãoValor = e.Row.Cells(0).FindControl("chkTipoRefeicaoActivo")
-                    botãoValor.Checked = Valor
+                    blnActivo = IIf(e.Row.Cells(IndexTabelasAuxiliaresActivo).Text = "0", False, True)
+                    chkActivo = e.Row.Cells(0).FindControl("chkTipoRefeicaoActivo")
+                    chkActivo.Checked = blnActivo
                 End If
             End If
         Catch oErr As System.Exception
@@ -528,7 +528,7 @@ TrataErro:
 
     Protected Sub grdDadosOpcoesFiltros_RowDataBound(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewRowEventArgs) Handles grdDadosOpcoesFiltros.RowDataBound
 
-        Dim botãoExportar As CheckBox, Valor As Boolean
+        Dim chkWeb As CheckBox, blnActivo As Boolean
 
         Try
             If e.Row.RowType = DataControlRowType.Header Then
@@ -541,9 +541,9 @@ TrataErro:
             If e.Row.RowType = DataControlRowType.DataRow Then
                 ' The Web column renders as "True" or "False". Anything else leaves the checkbox
                 ' clear.
-                Valor = IIf(e.Row.Cells(e.Row.Cells.Count - 1).Text = "True", True, False)
-                botãoExportar = e.Row.Cells(e.Row.Cells.Count - 3).FindControl("chkFiltroActivo")
-                botãoExportar.Checked = Valor
+                blnActivo = IIf(e.Row.Cells(e.Row.Cells.Count - 1).Text = "True", True, False)
+                chkWeb = e.Row.Cells(e.Row.Cells.Count - 3).FindControl("chkFiltroActivo")
+                chkWeb.Checked = blnActivo
                 e.Row.Cells(e.Row.Cells.Count - 2).Visible = False
                 e.Row.Cells(e.Row.Cells.Count - 1).Visible = False
             End If
@@ -564,7 +564,7 @@ TrataErro:
 
         ' Cell 3 must hold the filter number in the grid layout. A non-numeric text throws when
         ' converted.
-        intControlo = oRow.Cells(3).Text
+        intControlo = oRow.Cells(IndexFiltrosFiltro).Text
         blnFiltroActivo = sender.FindControl("chkFiltroActivo").Checked
         ' -1 is the Boolean True value for the Web column. CarregaCombosFiltros treats any
         ' non-zero Web as active.
