@@ -42,7 +42,7 @@ Partial Class RelatorioAnual
 
                 ' Position 3 is the material code and position 4 the date. The grid's bound fields
                 ' must keep this order.
-                CodigoMaterial = e.Values(3)
+                CodigoMaterial = e.Values(indexPagamentosgrdCodigoMaterial)
                 If InStr(LerWebConfig("ConnStr"), "sqloledb") <> 0 Then
                     Delim = "'"
                 Else
@@ -51,7 +51,7 @@ Partial Class RelatorioAnual
 
                 'Validar Datas
                 'Validar data
-                DataMovimento = e.Values(4)
+                DataMovimento = e.Values(indexPagamentosgrdData)
 
                 ' Start and end are both the movement date, so only that one month is checked. A
                 ' result of 2 stops here, before lblAccao is set, so a row whose month fails the
@@ -137,7 +137,7 @@ Partial Class RelatorioAnual
         Dim row As GridViewRow = sender.parent.parent
         Dim Data As Date
         Dim TipoMovimentoTag As Integer
-        Dim CodigoMaterial, CodigoEmpregado, CodigoObra, Exist As String
+        Dim CodigoMaterial, Receita, Despesa, Exist As String
         Dim Condomino As Long
 
         ' GridView renders empty cells as &nbsp;, so stripping it turns a blank cell into "". A
@@ -152,24 +152,24 @@ Partial Class RelatorioAnual
 
             cboNumeroEmpregado.Visible = False
 
-            lblTipo.Text = row.Cells(5).Text.Replace("&nbsp;", "")
+            lblTipo.Text = row.Cells(indexRelatorioTipo).Text.Replace("&nbsp;", "")
             ' Movement type 11 is used by both lookups below. The payments edit uses 10.
             lblTipoMovimento.Text = "11"
-            CodigoMaterial = row.Cells(7).Text.Replace("&nbsp;", "") 'CodigoMaterial
+            CodigoMaterial = row.Cells(indexRelatorioCodigoMaterial).Text.Replace("&nbsp;", "") 'CodigoMaterial
             ' Cell text is converted to Date using the current culture. Text that is not a date
             ' throws, and this handler has no Try.
-            Data = row.Cells(8).Text.Replace("&nbsp;", "") 'Data
-            CodigoObra = row.Cells(3).Text.Replace("&nbsp;", "") 'Obra
-            CodigoEmpregado = row.Cells(4).Text.Replace("&nbsp;", "") 'Codigo Empregado
+            Data = row.Cells(indexRelatorioData).Text.Replace("&nbsp;", "") 'Data
+            Despesa = row.Cells(indexRelatorioDespesa).Text.Replace("&nbsp;", "") 'Despesa
+            Receita = row.Cells(indexRelatorioReceita).Text.Replace("&nbsp;", "") 'Receita
 
             TipoMovimentoTag = LigacaoFastOLEDB.FastExecScalar("Select MeiosMateriais.CodigoTipo From MeiosMateriais Where MeiosMateriais.codigoMaterial='" & Replace(CodigoMaterial, "'", "''") & "'") & ""
 
             'Utensilio, Armas, Fardamento
             If TipoMovimentoTag >= 6 And TipoMovimentoTag <= 8 Then
 
-                ' An employee code looks up the number on entries; otherwise a work code looks it
+                ' A Receita value looks up the number on entries; otherwise a Despesa value looks it
                 ' up on exits. With neither, Condomino stays 0.
-                If CodigoEmpregado <> "" Then
+                If Receita <> "" Then
                     Exist = "Select MeiosMateriaisEntradas.NumeroEmpregado"
                     Exist += " FROM MeiosMateriaisEntradasLinhas INNER JOIN MeiosMateriaisEntradas "
                     Exist += " ON MeiosMateriaisEntradasLinhas.Armazem=MeiosMateriaisEntradas.Armazem And"
@@ -180,7 +180,7 @@ Partial Class RelatorioAnual
                     ' leading digits, e.g. "42x" gives 42.
                     Condomino = Val(LigacaoFastOLEDB.FastExecScalar(Exist) & "")
 
-                ElseIf CodigoObra <> "" Then
+                ElseIf Despesa <> "" Then
                     Exist = "Select MeiosMateriaisSaidas.NumeroEmpregado"
                     Exist += " FROM MeiosMateriaisSaidasLinhas INNER JOIN MeiosMateriaisSaidas "
                     Exist += " ON MeiosMateriaisSaidasLinhas.Armazem=MeiosMateriaisSaidas.Armazem And"
@@ -200,7 +200,7 @@ Partial Class RelatorioAnual
             End If
 
             lblOrigemDados.Text = "Relatorio"
-            CarregaEdicao(CodigoMaterial, Data, CodigoObra, CodigoEmpregado)
+            CarregaEdicao(CodigoMaterial, Data, Despesa, Receita)
 
         Else
             lblMsg.ForeColor = Drawing.Color.Blue
@@ -237,11 +237,11 @@ Partial Class RelatorioAnual
                 ' The cell text is converted to Integer; non-numeric text throws and the Catch
                 ' shows it in red. Any value other than 0 looks up an exit, but only 1 deletes, so
                 ' other values remove nothing.
-                TipoMovimentoTag = row.Cells(5).Text.Replace("&nbsp;", "") 'Tabela 0 -> Entradas, 1 -> Saidas
+                TipoMovimentoTag = row.Cells(indexRelatorioTipo).Text.Replace("&nbsp;", "") 'Tabela 0 -> Entradas, 1 -> Saidas
                 TipoMovimento = "11" 'lblmov
-                CodigoMaterial = row.Cells(7).Text.Replace("&nbsp;", "") 'CodigoMaterial
+                CodigoMaterial = row.Cells(indexRelatorioCodigoMaterial).Text.Replace("&nbsp;", "") 'CodigoMaterial
                 'Validar data
-                DataMovimento = row.Cells(8).Text.Replace("&nbsp;", "") 'Data
+                DataMovimento = row.Cells(indexRelatorioData).Text.Replace("&nbsp;", "") 'Data
                 If InStr(LerWebConfig("ConnStr"), "sqloledb") <> 0 Then
                     Delim = "'"
                 Else
@@ -328,8 +328,8 @@ Partial Class RelatorioAnual
         Dim Data As Date
         Dim row As GridViewRow
         Dim CodigoMaterial As String
-        Dim Obras As String = ""
-        Dim CodigoEmpregado As String = ""
+        Dim Despesa As String = ""
+        Dim Anual As String = ""
 
         row = sender.parent.parent
 
@@ -337,17 +337,17 @@ Partial Class RelatorioAnual
 
         If permissoes.Alterar = True Then
 
-            ' Fixed type 0 and movement 10 mark this edit as a payment. Obras stays "" because
-            ' payment rows carry no work code here.
+            ' Fixed type 0 and movement 10 mark this edit as a payment. Despesa stays "" because
+            ' payment rows carry no expense here.
             lblTipo.Text = "0"
             lblTipoMovimento.Text = "10"
             lblOrigemDados.Text = "Pagamentos"
-            ' Payment grid column positions: 2 employee, 4 material, 5 date.
-            CodigoMaterial = row.Cells(4).Text.Replace("&nbsp;", "") 'CodigoMaterial
-            Data = row.Cells(5).Text.Replace("&nbsp;", "") 'Data
-            CodigoEmpregado = row.Cells(2).Text.Replace("&nbsp;", "") 'Codigo Empregado
+            ' Payment grid column positions: 2 annual, 4 material, 5 date.
+            CodigoMaterial = row.Cells(indexPagamentosCodigoMaterial).Text.Replace("&nbsp;", "") 'CodigoMaterial
+            Data = row.Cells(indexPagamentosData).Text.Replace("&nbsp;", "") 'Data
+            Anual = row.Cells(indexPagamentosAnual).Text.Replace("&nbsp;", "") 'Anual
 
-            CarregaEdicao(CodigoMaterial, Data, Obras, CodigoEmpregado)
+            CarregaEdicao(CodigoMaterial, Data, Despesa, Anual)
 
         Else
             lblMsg.ForeColor = Drawing.Color.Blue
@@ -384,9 +384,9 @@ Partial Class RelatorioAnual
                 ' in cell 5.
                 TipoMovimentoTag = 0 'Tabela 0 -> Entradas, 1 -> Saidas
                 TipoMovimento = "10" 'lblmov
-                CodigoMaterial = row.Cells(4).Text.Replace("&nbsp;", "") 'CodigoMaterial
+                CodigoMaterial = row.Cells(indexPagamentosCodigoMaterial).Text.Replace("&nbsp;", "") 'CodigoMaterial
                 'Validar data
-                DataMovimento = row.Cells(5).Text.Replace("&nbsp;", "") 'Data
+                DataMovimento = row.Cells(indexPagamentosData).Text.Replace("&nbsp;", "") 'Data
                 If InStr(LerWebConfig("ConnStr"), "sqloledb") <> 0 Then
                     Delim = "'"
                 Else

@@ -168,15 +168,15 @@ Partial Public Class RelatorioAnual
 
                     ' GridView renders an empty value as &nbsp;, so stripping it keeps blank
                     ' amounts blank instead of showing 0.00.
-                    If e.Row.Cells(4).Text.Replace("&nbsp;", "") <> "" Then
+                    If e.Row.Cells(indexPrevisaoReceita).Text.Replace("&nbsp;", "") <> "" Then
                         ' The raw DataItem value is formatted, not the cell text. "F" gives fixed
                         ' point with the culture's default decimals, e.g. 1234.5 shows as 1234.50
                         ' followed by strMoedaSimbolo.
-                        e.Row.Cells(4).Text = Format(e.Row.DataItem("Receita"), "F") & strMoedaSimbolo 'currency
+                        e.Row.Cells(indexPrevisaoReceita).Text = Format(e.Row.DataItem("Receita"), "F") & strMoedaSimbolo 'currency
                     End If
 
-                    If e.Row.Cells(3).Text.Replace("&nbsp;", "") <> "" Then
-                        e.Row.Cells(3).Text = Format(e.Row.DataItem("Despesa"), "F") & strMoedaSimbolo 'currency
+                    If e.Row.Cells(indexPrevisaoDespesa).Text.Replace("&nbsp;", "") <> "" Then
+                        e.Row.Cells(indexPrevisaoDespesa).Text = Format(e.Row.DataItem("Despesa"), "F") & strMoedaSimbolo 'currency
                     End If
 
                 End If
@@ -203,7 +203,7 @@ Partial Public Class RelatorioAnual
         Dim iTipoEntrada As Integer = RelatorioAnual.IndexFiltrosCamposgrdFiltro
         Dim iTipoSaida As Integer = iTipoEntrada
         Dim Marcador As String
-        Dim nEntrada, nResp As Long
+        Dim nEntrada, lngLinhasApagadas As Long
         Dim strCodigoMaterial As String
         Dim strCodigoMaterialSql As String
         Dim strMensAux As String = ""
@@ -221,7 +221,7 @@ Partial Public Class RelatorioAnual
             If permissoes.Apagar Then
                 ' Positions follow the grid's fields: 5 is the material code, 6 the date and 4 the
                 ' entry/exit type.
-                strCodigoMaterial = e.Values(5)
+                strCodigoMaterial = e.Values(indexPrevisaogrdCodigoMaterial)
 
                 If InStr(FuncoesWeb.LerWebConfig("ConnStr"), "sqloledb") <> 0 Then
                     Marcador = "'"
@@ -229,7 +229,7 @@ Partial Public Class RelatorioAnual
                     Marcador = "#"
                 End If
 
-                dtData = e.Values(6)
+                dtData = e.Values(indexPrevisaogrdData)
                 ' The open-month check runs before the confirmation step, so a row in a month that
                 ' gives 2 never arms the confirmation. Only the value 2 blocks; any other result
                 ' lets the delete go on.
@@ -258,8 +258,8 @@ Partial Public Class RelatorioAnual
                 strCodigoMaterialSql = Replace(strCodigoMaterial, "'", "''")
 
                 ' A type of 0 works on entries. Any other value looks up an exit, but only 1
-                ' deletes. For other values nResp stays 0 and the grid is not reloaded.
-                iTipo = e.Values(4)
+                ' deletes. For other values lngLinhasApagadas stays 0 and the grid is not reloaded.
+                iTipo = e.Values(indexPrevisaogrdTipo)
 
                 '1º Obter valor para Delete
                 If iTipo = 0 Then
@@ -292,18 +292,18 @@ Partial Public Class RelatorioAnual
                     ' MeiosMateriaisEntradas stays.
                     strExec = strExec & " WHERE MeiosMateriaisEntradasLinhas.Entrada=" & nEntrada
                     strExec = strExec & " AND MeiosMateriaisEntradasLinhas.CodigoMaterial='" & strCodigoMaterialSql & "'"
-                    nResp = LigacaoFastOLEDB.FastExecNonQuery(strExec)
+                    lngLinhasApagadas = LigacaoFastOLEDB.FastExecNonQuery(strExec)
                 Else
                     If iTipo = 1 Then
                         strExec = "Delete From MeiosMateriaisSaidasLinhas "
                         strExec = strExec & " WHERE MeiosMateriaisSaidasLinhas.Saida=" & nEntrada
                         strExec = strExec & " AND MeiosMateriaisSaidasLinhas.CodigoMaterial='" & strCodigoMaterialSql & "'"
-                        nResp = LigacaoFastOLEDB.FastExecNonQuery(strExec)
+                        lngLinhasApagadas = LigacaoFastOLEDB.FastExecNonQuery(strExec)
                     End If
                 End If
 
                 ' The grids are reloaded only when the delete removed at least one line.
-                If nResp > 0 Then
+                If lngLinhasApagadas > 0 Then
                     CarregaGrelha()
                 End If
             Else
@@ -339,26 +339,26 @@ Partial Public Class RelatorioAnual
                 ' Cell 6 holds the line type and is read before it is hidden below. Only rows of
                 ' type indexEditTipo (11) keep their edit and delete buttons. Val turns a blank
                 ' cell into 0, so those rows lose the buttons too.
-                iTipo = Val(e.Row.Cells(6).Text.Replace("&nbsp;", ""))
+                iTipo = Val(e.Row.Cells(indexRelatorioTipoMovimento).Text.Replace("&nbsp;", ""))
                 If iTipo <> indexEditTipo Then
                     CType(e.Row.Cells(0).FindControl("btnEliminarMovimento"), ImageButton).Visible = False
                     CType(e.Row.Cells(0).FindControl("btnEditarMovimento"), ImageButton).Visible = False
                 End If
-                If e.Row.Cells(4).Text.Replace("&nbsp;", "") <> "" Then
-                    e.Row.Cells(4).Text = Format(e.Row.DataItem("Receita"), "F") & strMoedaSimbolo
+                If e.Row.Cells(indexRelatorioReceita).Text.Replace("&nbsp;", "") <> "" Then
+                    e.Row.Cells(indexRelatorioReceita).Text = Format(e.Row.DataItem("Receita"), "F") & strMoedaSimbolo
                 End If
 
-                If e.Row.Cells(3).Text.Replace("&nbsp;", "") <> "" Then
-                    e.Row.Cells(3).Text = Format(e.Row.DataItem("Despesa"), "F") & strMoedaSimbolo
+                If e.Row.Cells(indexRelatorioDespesa).Text.Replace("&nbsp;", "") <> "" Then
+                    e.Row.Cells(indexRelatorioDespesa).Text = Format(e.Row.DataItem("Despesa"), "F") & strMoedaSimbolo
                 End If
             End If
 
             If e.Row.RowType = DataControlRowType.Header Or e.Row.RowType = DataControlRowType.DataRow Then
                 ' Header and data cells are hidden together so the columns stay aligned.
-                e.Row.Cells(5).Visible = False
-                e.Row.Cells(6).Visible = False
-                e.Row.Cells(7).Visible = False
-                e.Row.Cells(8).Visible = False
+                e.Row.Cells(indexRelatorioTipo).Visible = False
+                e.Row.Cells(indexRelatorioTipoMovimento).Visible = False
+                e.Row.Cells(indexRelatorioCodigoMaterial).Visible = False
+                e.Row.Cells(indexRelatorioData).Visible = False
             End If
 
         Catch ex As Exception
@@ -390,15 +390,15 @@ Partial Public Class RelatorioAnual
 
                 ' The test is on the rendered text, so only a cell that shows exactly "0" blanks
                 ' both the annual and the instalment amount.
-                If e.Row.Cells(2).Text.Replace("&nbsp;", "") = "0" Then ' 2ª verificação
-                    e.Row.Cells(2).Text = ""
-                    e.Row.Cells(3).Text = ""
+                If e.Row.Cells(indexPagamentosAnual).Text.Replace("&nbsp;", "") = "0" Then ' 2ª verificação
+                    e.Row.Cells(indexPagamentosAnual).Text = ""
+                    e.Row.Cells(indexPagamentosPrestacao).Text = ""
                 Else
-                    If e.Row.Cells(2).Text.Replace("&nbsp;", "") <> "" Then
-                        e.Row.Cells(2).Text = Format(e.Row.DataItem("Anual"), "F") & strMoedaSimbolo
+                    If e.Row.Cells(indexPagamentosAnual).Text.Replace("&nbsp;", "") <> "" Then
+                        e.Row.Cells(indexPagamentosAnual).Text = Format(e.Row.DataItem("Anual"), "F") & strMoedaSimbolo
                     End If
-                    If e.Row.Cells(3).Text.Replace("&nbsp;", "") <> "" Then
-                        e.Row.Cells(3).Text = Format(e.Row.DataItem("Prestacao"), "F") & strMoedaSimbolo
+                    If e.Row.Cells(indexPagamentosPrestacao).Text.Replace("&nbsp;", "") <> "" Then
+                        e.Row.Cells(indexPagamentosPrestacao).Text = Format(e.Row.DataItem("Prestacao"), "F") & strMoedaSimbolo
                     End If
                 End If
 
@@ -433,8 +433,8 @@ Partial Public Class RelatorioAnual
 
             If e.Row.RowType = DataControlRowType.DataRow Then
 
-                If e.Row.Cells(2).Text.Replace("&nbsp;", "") <> "" Then
-                    e.Row.Cells(2).Text = Format(e.Row.DataItem("Receita"), "F") & strMoedaSimbolo
+                If e.Row.Cells(indexContaPrazoReceita).Text.Replace("&nbsp;", "") <> "" Then
+                    e.Row.Cells(indexContaPrazoReceita).Text = Format(e.Row.DataItem("Receita"), "F") & strMoedaSimbolo
                 End If
 
             End If
@@ -472,10 +472,10 @@ Partial Public Class RelatorioAnual
                     lblTipoMovimento.Text = "10" 'vem do gridview Coluna Origem
                     lblOrigemDados.Text = "ContaPrazo"
 
-                    strReceita = grdDadosContaPrazo.SelectedRow.Cells(2).Text.Replace("&nbsp;", "")
-                    strCodigoMaterial = grdDadosContaPrazo.SelectedRow.Cells(4).Text.Replace("&nbsp;", "")
+                    strReceita = grdDadosContaPrazo.SelectedRow.Cells(indexContaPrazoReceita).Text.Replace("&nbsp;", "")
+                    strCodigoMaterial = grdDadosContaPrazo.SelectedRow.Cells(indexContaPrazoCodigoMaterial).Text.Replace("&nbsp;", "")
                     ' The cell text is converted to Date using the current culture's rules.
-                    dtData = grdDadosContaPrazo.SelectedRow.Cells(3).Text.Replace("&nbsp;", "")
+                    dtData = grdDadosContaPrazo.SelectedRow.Cells(indexContaPrazoData).Text.Replace("&nbsp;", "")
 
                     CarregaEdicao(strCodigoMaterial, dtData, "", strReceita) 'Passar Valor Columna TipoLinhaGrelha
                 Else
@@ -497,7 +497,7 @@ Partial Public Class RelatorioAnual
         Dim iTipoEntrada As Integer = RelatorioAnual.IndexFiltrosCamposgrdFiltro
         Dim iTipoSaida As Integer = iTipoEntrada
         Dim Marcador As String
-        Dim nEntrada, nResp As Long
+        Dim nEntrada, lngLinhasApagadas As Long
         Dim strCodigoMaterial As String
         Dim strCodigoMaterialSql As String
         Dim strMensAux As String = ""
@@ -512,7 +512,7 @@ Partial Public Class RelatorioAnual
 
             If permissoes.Apagar Then
                 ' In this grid, 3 is the material code and 2 the date.
-                strCodigoMaterial = e.Values(3)
+                strCodigoMaterial = e.Values(indexContaPrazogrdCodigoMaterial)
 
                 If InStr(FuncoesWeb.LerWebConfig("ConnStr"), "sqloledb") <> 0 Then
                     Marcador = "'"
@@ -520,7 +520,7 @@ Partial Public Class RelatorioAnual
                     Marcador = "#"
                 End If
 
-                dtData = e.Values(2)
+                dtData = e.Values(indexContaPrazogrdData)
                 If FuncoesWeb.ValidaMesAberto(dtData, dtData, strMensAux) = 2 Then
                     lblMsg.Text = strMensAux
                     lblMsg.Visible = True
@@ -568,17 +568,17 @@ Partial Public Class RelatorioAnual
                     strExec = "Delete From MeiosMateriaisEntradasLinhas "
                     strExec = strExec & " WHERE MeiosMateriaisEntradasLinhas.Entrada=" & nEntrada
                     strExec = strExec & " AND MeiosMateriaisEntradasLinhas.CodigoMaterial='" & strCodigoMaterialSql & "'"
-                    nResp = LigacaoFastOLEDB.FastExecNonQuery(strExec)
+                    lngLinhasApagadas = LigacaoFastOLEDB.FastExecNonQuery(strExec)
                 Else
                     If iTipo = 1 Then
                         strExec = "Delete From MeiosMateriaisSaidasLinhas "
                         strExec = strExec & " WHERE MeiosMateriaisSaidasLinhas.Saida=" & nEntrada
                         strExec = strExec & " AND MeiosMateriaisSaidasLinhas.CodigoMaterial='" & strCodigoMaterialSql & "'"
-                        nResp = LigacaoFastOLEDB.FastExecNonQuery(strExec)
+                        lngLinhasApagadas = LigacaoFastOLEDB.FastExecNonQuery(strExec)
                     End If
                 End If
 
-                If nResp > 0 Then
+                If lngLinhasApagadas > 0 Then
                     CarregaGrelha()
                 End If
             Else
@@ -607,8 +607,8 @@ Partial Public Class RelatorioAnual
                 nItem = grdDadosPrevisao.SelectedIndex
 
                 If nItem > -1 Then
-                    ' Cell 5 holds the description that is shown as the edit type.
-                    lblTipo.Text = grdDadosPrevisao.SelectedRow.Cells(5).Text.Replace("&nbsp;", "") 'Descricao 
+                    ' Cell 5 holds the Tipo that is shown as the edit type.
+                    lblTipo.Text = grdDadosPrevisao.SelectedRow.Cells(indexPrevisaoTipo).Text.Replace("&nbsp;", "") 'Tipo 
                     Dim dtData As Date
                     Dim strCodigoMaterial As String
                     Dim strDespesa As String
@@ -618,10 +618,10 @@ Partial Public Class RelatorioAnual
                     ' Cells 3 to 7 are read by position; their order must match the hidden columns
                     ' set in RowDataBound.
                     lblTipoMovimento.Text = "10" 'vem do gridview Coluna Origem
-                    strCodigoMaterial = grdDadosPrevisao.SelectedRow.Cells(6).Text.Replace("&nbsp;", "") 'CodigoMaterial
-                    dtData = grdDadosPrevisao.SelectedRow.Cells(7).Text.Replace("&nbsp;", "") 'Data
-                    strDespesa = grdDadosPrevisao.SelectedRow.Cells(3).Text.Replace("&nbsp;", "") & "" 'Despesa
-                    strReceita = grdDadosPrevisao.SelectedRow.Cells(4).Text.Replace("&nbsp;", "") & "" 'Receita
+                    strCodigoMaterial = grdDadosPrevisao.SelectedRow.Cells(indexPrevisaoCodigoMaterial).Text.Replace("&nbsp;", "") 'CodigoMaterial
+                    dtData = grdDadosPrevisao.SelectedRow.Cells(indexPrevisaoData).Text.Replace("&nbsp;", "") 'Data
+                    strDespesa = grdDadosPrevisao.SelectedRow.Cells(indexPrevisaoDespesa).Text.Replace("&nbsp;", "") & "" 'Despesa
+                    strReceita = grdDadosPrevisao.SelectedRow.Cells(indexPrevisaoReceita).Text.Replace("&nbsp;", "") & "" 'Receita
                     lblOrigemDados.Text = "Previsao"
 
                     CarregaEdicao(strCodigoMaterial, dtData, strDespesa, strReceita) 'Passar Valor Columna TipoLinhaGrelha

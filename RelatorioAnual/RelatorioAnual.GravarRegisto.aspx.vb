@@ -16,7 +16,7 @@ Partial Class RelatorioAnual
         Dim Preco As Double
         Dim Data As Date
         Dim Tipo, TipoMovimento, UnidadeMovimentacao As Integer
-        Dim Contador, NumeroEmpregado, Quarto, TotalRegistos As Long
+        Dim Contador, NumeroEmpregado, NumeroMovimento, TotalRegistos As Long
         Dim strSQL, Armazem, CodigoMaterial As String
         Dim Parte() As String
 
@@ -34,14 +34,14 @@ Partial Class RelatorioAnual
             ' For type 10, the annual payment box takes precedence when it is visible.
             ' NumeroEmpregado is never assigned here, so the header stores 0.
             If TipoMovimento = IndexFiltrosCamposgrdFiltro And txtPagamentosAnual.Visible = True Then
-                Quarto = ProximoNumero("Entrada", "MeiosMateriaisEntradas", 1, "", 0, 1)
+                NumeroMovimento = ProximoNumero("Entrada", "MeiosMateriaisEntradas", 1, "", 0, 1)
                 CodigoMaterial = TextoSQL(cboCodigoMaterialDescricao.SelectedValue)
                 ' If the material has no row, the scalar plus "" becomes "" and CInt throws
                 ' InvalidCastException before any insert.
                 Tipo = CInt(FastExecScalar("Select MeiosMateriais.CodigoTipo From MeiosMateriais Where MeiosMateriais.codigoMaterial='" & CodigoMaterial & "'") & "")
                 ReDim Parte(10)
                 Parte(0) = "Insert Into MeiosMateriaisEntradas(Entrada, Armazem, TipoEntrada, Data, NumeroEmpregado) Values("
-                Parte(1) = Quarto
+                Parte(1) = NumeroMovimento
                 Parte(2) = ", '"
                 Parte(3) = Armazem
                 Parte(4) = "', "
@@ -59,15 +59,15 @@ Partial Class RelatorioAnual
                 ' insert decides the grid refresh at the end.
                 TotalRegistos = FastExecNonQuery(strSQL)
 
-                ' The line number is scoped to this entry and warehouse, so it depends on Quarto
+                ' The line number is scoped to this entry and warehouse, so it depends on NumeroMovimento
                 ' from the header above.
-                Contador = ProximoNumero("Contador", "MeiosMateriaisEntradasLinhas", 1, "Entrada=" & Quarto & " And Armazem='" & Armazem & "'", 0, 1)
+                Contador = ProximoNumero("Contador", "MeiosMateriaisEntradasLinhas", 1, "Entrada=" & NumeroMovimento & " And Armazem='" & Armazem & "'", 0, 1)
                 ' Val reads only a dot as the decimal separator and stops at the first character
                 ' it cannot parse. "12,50" becomes "12.50", giving 12.5, and empty text gives 0.
                 Preco = Val(txtPagamentosAnual.Text.Replace(",", "."))
                 ReDim Parte(12)
                 Parte(0) = "Insert Into MeiosMateriaisEntradasLinhas(Entrada, Armazem, Contador, CodigoMaterial, Data, Preco) Values("
-                Parte(1) = Quarto
+                Parte(1) = NumeroMovimento
                 Parte(2) = ", '"
                 Parte(3) = Armazem
                 Parte(4) = "', "
@@ -87,7 +87,7 @@ Partial Class RelatorioAnual
                 ' A receipt wins over an expense when both boxes are filled. A receipt also needs
                 ' a selected material, while an expense does not.
                 If txtReceita.Text <> "" And cboCodigoMaterialDescricao.SelectedValue <> "" Then
-                    Quarto = ProximoNumero("Entrada", "MeiosMateriaisEntradas", 1, "", 0, 1)
+                    NumeroMovimento = ProximoNumero("Entrada", "MeiosMateriaisEntradas", 1, "", 0, 1)
                     CodigoMaterial = TextoSQL(cboCodigoMaterialDescricao.SelectedValue)
                     Tipo = CInt(FastExecScalar("Select MeiosMateriais.CodigoTipo From MeiosMateriais Where MeiosMateriais.codigoMaterial='" & CodigoMaterial & "'") & "")
                     ' An employee is linked only for material types 6 or 7 and only when one is
@@ -97,7 +97,7 @@ Partial Class RelatorioAnual
                     End If
                     ReDim Parte(10)
                     Parte(0) = "Insert Into MeiosMateriaisEntradas(Entrada, Armazem, TipoEntrada, Data, NumeroEmpregado) Values("
-                    Parte(1) = Quarto
+                    Parte(1) = NumeroMovimento
                     Parte(2) = ", '"
                     Parte(3) = Armazem
                     Parte(4) = "', "
@@ -110,11 +110,11 @@ Partial Class RelatorioAnual
                     strSQL = Join(Parte, "")
                     TotalRegistos = FastExecNonQuery(strSQL)
 
-                    Contador = ProximoNumero("Contador", "MeiosMateriaisEntradasLinhas", 1, "Entrada=" & Quarto & " And Armazem='" & Armazem & "'", 0, 1)
+                    Contador = ProximoNumero("Contador", "MeiosMateriaisEntradasLinhas", 1, "Entrada=" & NumeroMovimento & " And Armazem='" & Armazem & "'", 0, 1)
                     Preco = Val(txtReceita.Text.Replace(",", "."))
                     ReDim Parte(12)
                     Parte(0) = "Insert Into MeiosMateriaisEntradasLinhas(Entrada, Armazem, Contador, CodigoMaterial, Data, Preco) Values("
-                    Parte(1) = Quarto
+                    Parte(1) = NumeroMovimento
                     Parte(2) = ", '"
                     Parte(3) = Armazem
                     Parte(4) = "', "
@@ -132,10 +132,10 @@ Partial Class RelatorioAnual
                 ElseIf txtDespesa.Text <> "" Then
                     ' Exits get their own numbering in MeiosMateriaisSaidas, separate from entry
                     ' numbers.
-                    Quarto = ProximoNumero("Saida", "MeiosMateriaisSaidas", 1, "", 0, 1)
+                    NumeroMovimento = ProximoNumero("Saida", "MeiosMateriaisSaidas", 1, "", 0, 1)
                     ReDim Parte(8)
                     Parte(0) = "Insert Into MeiosMateriaisSaidas(Saida, Armazem, TipoSaida, Data) Values("
-                    Parte(1) = Quarto
+                    Parte(1) = NumeroMovimento
                     Parte(2) = ", '"
                     Parte(3) = Armazem
                     Parte(4) = "', "
@@ -150,7 +150,7 @@ Partial Class RelatorioAnual
                     Preco = Val(txtDespesa.Text.Replace(",", "."))
                     ReDim Parte(12)
                     Parte(0) = "Insert Into MeiosMateriaisSaidasLinhas(Saida, Armazem, UnidadeMovimentacao, CodigoMaterial, Data, Preco) Values("
-                    Parte(1) = Quarto
+                    Parte(1) = NumeroMovimento
                     Parte(2) = ", '"
                     Parte(3) = Armazem
                     Parte(4) = "', "
@@ -170,7 +170,7 @@ Partial Class RelatorioAnual
                 End If
             ElseIf TipoMovimento = indexEditTipo Then
                 If txtReceita.Text <> "" And cboCodigoMaterialDescricao.SelectedValue <> "" Then
-                    Quarto = ProximoNumero("Entrada", "MeiosMateriaisEntradas", 1, "", 0, 1)
+                    NumeroMovimento = ProximoNumero("Entrada", "MeiosMateriaisEntradas", 1, "", 0, 1)
                     CodigoMaterial = TextoSQL(cboCodigoMaterialDescricao.SelectedValue)
                     Tipo = CInt(FastExecScalar("Select MeiosMateriais.CodigoTipo From MeiosMateriais Where MeiosMateriais.codigoMaterial='" & CodigoMaterial & "'") & "")
                     If (Tipo = 6 Or Tipo = 7) And cboNumeroEmpregado.Visible And cboNumeroEmpregado.SelectedValue <> "" Then
@@ -178,7 +178,7 @@ Partial Class RelatorioAnual
                     End If
                     ReDim Parte(10)
                     Parte(0) = "Insert Into MeiosMateriaisEntradas(Entrada, Armazem, TipoEntrada, Data, NumeroEmpregado) Values("
-                    Parte(1) = Quarto
+                    Parte(1) = NumeroMovimento
                     Parte(2) = ", '"
                     Parte(3) = Armazem
                     Parte(4) = "', "
@@ -191,11 +191,11 @@ Partial Class RelatorioAnual
                     strSQL = Join(Parte, "")
                     TotalRegistos = FastExecNonQuery(strSQL)
 
-                    Contador = ProximoNumero("Contador", "MeiosMateriaisEntradasLinhas", 1, "Entrada=" & Quarto & " And Armazem='" & Armazem & "'", 0, 1)
+                    Contador = ProximoNumero("Contador", "MeiosMateriaisEntradasLinhas", 1, "Entrada=" & NumeroMovimento & " And Armazem='" & Armazem & "'", 0, 1)
                     Preco = Val(txtReceita.Text.Replace(",", "."))
                     ReDim Parte(12)
                     Parte(0) = "Insert Into MeiosMateriaisEntradasLinhas(Entrada, Armazem, Contador, CodigoMaterial, Data, Preco) Values("
-                    Parte(1) = Quarto
+                    Parte(1) = NumeroMovimento
                     Parte(2) = ", '"
                     Parte(3) = Armazem
                     Parte(4) = "', "
@@ -211,10 +211,10 @@ Partial Class RelatorioAnual
                     TotalRegistos = FastExecNonQuery(strSQL)
 
                 ElseIf txtDespesa.Text <> "" Then
-                    Quarto = ProximoNumero("Saida", "MeiosMateriaisSaidas", 1, "", 0, 1)
+                    NumeroMovimento = ProximoNumero("Saida", "MeiosMateriaisSaidas", 1, "", 0, 1)
                     ReDim Parte(8)
                     Parte(0) = "Insert Into MeiosMateriaisSaidas(Saida, Armazem, TipoSaida, Data) Values("
-                    Parte(1) = Quarto
+                    Parte(1) = NumeroMovimento
                     Parte(2) = ", '"
                     Parte(3) = Armazem
                     Parte(4) = "', "
@@ -229,7 +229,7 @@ Partial Class RelatorioAnual
                     Preco = Val(txtDespesa.Text.Replace(",", "."))
                     ReDim Parte(12)
                     Parte(0) = "Insert Into MeiosMateriaisSaidasLinhas(Saida, Armazem, UnidadeMovimentacao, CodigoMaterial, Data, Preco) Values("
-                    Parte(1) = Quarto
+                    Parte(1) = NumeroMovimento
                     Parte(2) = ", '"
                     Parte(3) = Armazem
                     Parte(4) = "', "
@@ -351,8 +351,8 @@ Partial Class RelatorioAnual
             ' GridView renders empty cells as "&nbsp;", which is stripped before parsing. Column 7
             ' holds the date and column 6 the material. A row must be selected, or SelectedRow is
             ' Nothing.
-            Data = CDate(grdDadosPrevisao.SelectedRow.Cells(7).Text.Replace("&nbsp;", ""))
-            CodigoMaterial = TextoSQL(grdDadosPrevisao.SelectedRow.Cells(6).Text.Replace("&nbsp;", ""))
+            Data = CDate(grdDadosPrevisao.SelectedRow.Cells(indexPrevisaoData).Text.Replace("&nbsp;", ""))
+            CodigoMaterial = TextoSQL(grdDadosPrevisao.SelectedRow.Cells(indexPrevisaoCodigoMaterial).Text.Replace("&nbsp;", ""))
             ' As in the insert, the receipt box takes precedence over the expense box.
             If txtReceita.Text <> "" Then
                 Preco = CDbl(txtReceita.Text)
@@ -380,8 +380,8 @@ Partial Class RelatorioAnual
             ' Annual payments are always entries. In this grid, column 5 holds the date and column
             ' 4 the material.
             Preco = CDbl(txtPagamentosAnual.Text)
-            Data = CDate(grdDadosPagamentos.SelectedRow.Cells(5).Text.Replace("&nbsp;", ""))
-            CodigoMaterial = TextoSQL(grdDadosPagamentos.SelectedRow.Cells(4).Text.Replace("&nbsp;", ""))
+            Data = CDate(grdDadosPagamentos.SelectedRow.Cells(indexPagamentosData).Text.Replace("&nbsp;", ""))
+            CodigoMaterial = TextoSQL(grdDadosPagamentos.SelectedRow.Cells(indexPagamentosCodigoMaterial).Text.Replace("&nbsp;", ""))
             strSQL = "Update MeiosMateriaisEntradasLinhas Set Preco=" & Str(Preco).Replace(",", ".")
             strSQL &= " Where MeiosMateriaisEntradasLinhas.Armazem='" & Armazem & "'"
             strSQL &= " And MeiosMateriaisEntradasLinhas.CodigoMaterial='" & CodigoMaterial & "'"
@@ -392,8 +392,8 @@ Partial Class RelatorioAnual
             Preco = CDbl(txtReceita.Text)
             ' In the term-account grid, the date is in column 3 and the material in column 4, the
             ' reverse of the payments grid.
-            Data = CDate(grdDadosContaPrazo.SelectedRow.Cells(3).Text.Replace("&nbsp;", ""))
-            CodigoMaterial = TextoSQL(grdDadosContaPrazo.SelectedRow.Cells(4).Text.Replace("&nbsp;", ""))
+            Data = CDate(grdDadosContaPrazo.SelectedRow.Cells(indexContaPrazoData).Text.Replace("&nbsp;", ""))
+            CodigoMaterial = TextoSQL(grdDadosContaPrazo.SelectedRow.Cells(indexContaPrazoCodigoMaterial).Text.Replace("&nbsp;", ""))
             strSQL = "Update MeiosMateriaisEntradasLinhas Set Preco=" & Str(Preco).Replace(",", ".")
             strSQL &= " Where MeiosMateriaisEntradasLinhas.Armazem='" & Armazem & "'"
             strSQL &= " And MeiosMateriaisEntradasLinhas.CodigoMaterial='" & CodigoMaterial & "'"

@@ -21,7 +21,7 @@ Partial Public Class RelatorioAnual
         Dim strOrdem As String = ""
         Dim strAbrirNegritoGrelha As String = "<FONT style=""BACKGROUND-COLOR: #330099"" color=""#ffffff"">"
         Dim strFecharNegritoGrelha As String = "</FONT>"
-        Dim matSansoes(6, 2) As String
+        Dim matFiltroValores(6, 2) As String
         Dim transacoes As String
 
 
@@ -31,19 +31,19 @@ Partial Public Class RelatorioAnual
             Dim strArmazem As String = "1"
             Dim strFiltro2 As String = ""
             If txtFiltro.Text <> "" Then
-                matSansoes(1, 0) = txtFiltroValor1.Text
-                matSansoes(1, 1) = txtFiltroData1.Text
-                matSansoes(2, 0) = txtFiltroValor2.Text
-                matSansoes(2, 1) = txtFiltroData2.Text
-                matSansoes(3, 0) = txtFiltroValor3.Text
-                matSansoes(3, 1) = txtFiltroData3.Text
-                matSansoes(4, 0) = txtFiltroValor4.Text
-                matSansoes(4, 1) = txtFiltroData4.Text
-                matSansoes(5, 0) = txtFiltroValor5.Text
-                matSansoes(5, 1) = txtFiltroData5.Text
-                matSansoes(6, 0) = txtFiltroValor6.Text
-                matSansoes(6, 1) = txtFiltroData6.Text
-                strFiltro2 = FuncoesWeb.CriaFiltro2(CInt(txtFiltro.SelectedValue), matSansoes, "", "")
+                matFiltroValores(1, 0) = txtFiltroValor1.Text
+                matFiltroValores(1, 1) = txtFiltroData1.Text
+                matFiltroValores(2, 0) = txtFiltroValor2.Text
+                matFiltroValores(2, 1) = txtFiltroData2.Text
+                matFiltroValores(3, 0) = txtFiltroValor3.Text
+                matFiltroValores(3, 1) = txtFiltroData3.Text
+                matFiltroValores(4, 0) = txtFiltroValor4.Text
+                matFiltroValores(4, 1) = txtFiltroData4.Text
+                matFiltroValores(5, 0) = txtFiltroValor5.Text
+                matFiltroValores(5, 1) = txtFiltroData5.Text
+                matFiltroValores(6, 0) = txtFiltroValor6.Text
+                matFiltroValores(6, 1) = txtFiltroData6.Text
+                strFiltro2 = FuncoesWeb.CriaFiltro2(CInt(txtFiltro.SelectedValue), matFiltroValores, "", "")
                 If strFiltro2 <> "" AndAlso InStr(FuncoesWeb.LerWebConfig("ConnStr"), "sqloledb") <> 0 Then
                     strFiltro2 = FuncoesWeb.StrTran(strFiltro2, "#", "'", 0, 0)
                 End If
@@ -169,12 +169,12 @@ Partial Public Class RelatorioAnual
         Try
             If e.Row.RowType = DataControlRowType.DataRow Then
                 intTipo = CInt(e.Row.Cells(indexEditTipo).Text.Replace("&nbsp;", ""))
-                e.Row.Cells(1).Text = Format$(CDate(e.Row.DataItem("Data")), "dd-MM-yyyy")
-                If e.Row.Cells(4).Text.Replace("&nbsp;", "") <> "" Then
-                    e.Row.Cells(4).Text = Format$(e.Row.DataItem("Receita"), "F") & strMoedaSimbolo
+                e.Row.Cells(indexEditData).Text = Format$(CDate(e.Row.DataItem("Data")), "dd-MM-yyyy")
+                If e.Row.Cells(indexEditReceita).Text.Replace("&nbsp;", "") <> "" Then
+                    e.Row.Cells(indexEditReceita).Text = Format$(e.Row.DataItem("Receita"), "F") & strMoedaSimbolo
                 End If
-                If e.Row.Cells(3).Text.Replace("&nbsp;", "") <> "" Then
-                    e.Row.Cells(3).Text = Format$(e.Row.DataItem("Despesa"), "F") & strMoedaSimbolo
+                If e.Row.Cells(indexEditDespesa).Text.Replace("&nbsp;", "") <> "" Then
+                    e.Row.Cells(indexEditDespesa).Text = Format$(e.Row.DataItem("Despesa"), "F") & strMoedaSimbolo
                 End If
                 If lblDataInicioAno.Text <> "" Then
                     sdata1 = CDate(lblDataInicioAno.Text)
@@ -190,12 +190,12 @@ Partial Public Class RelatorioAnual
                 strArmazem = "1"
 
                 fSoma = FuncoesWeb.SaldoAcumuladoPreco(strArmazem, lngSaldoEntrada, lngSaldoSaida, sdata1, e.Row.DataItem("Data"), intTipo, fSoma)
-                e.Row.Cells(5).Text = CStr(fSoma)
-                If e.Row.Cells(5).Text.Replace("&nbsp;", "") <> "" Then
-                    e.Row.Cells(5).Text = Format$(CDbl(fSoma), "F") & strMoedaSimbolo
+                e.Row.Cells(indexEditSaldo).Text = CStr(fSoma)
+                If e.Row.Cells(indexEditSaldo).Text.Replace("&nbsp;", "") <> "" Then
+                    e.Row.Cells(indexEditSaldo).Text = Format$(CDbl(fSoma), "F") & strMoedaSimbolo
                 End If
                 If fSoma < 0 Then
-                    e.Row.Cells(5).ForeColor = System.Drawing.Color.Red
+                    e.Row.Cells(indexEditSaldo).ForeColor = System.Drawing.Color.Red
                 End If
             End If
             If e.Row.RowType = DataControlRowType.Header Or e.Row.RowType = DataControlRowType.DataRow Then

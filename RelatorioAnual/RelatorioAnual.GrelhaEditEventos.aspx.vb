@@ -22,17 +22,17 @@ Partial Public Class RelatorioAnual
 
         ' GridView renders empty cells as &nbsp;, so it is stripped before testing. Rows with an
         ' empty date cell do nothing on select.
-        If grdDadosEdit.SelectedRow.Cells(1).Text.Replace("&nbsp;", "") <> "" Then
+        If grdDadosEdit.SelectedRow.Cells(indexEditData).Text.Replace("&nbsp;", "") <> "" Then
             If permissoes.Alterar Then
                 If (grdDadosEdit.SelectedIndex > -1) Then
                     lblTipo.Text = Val(grdDadosEdit.SelectedRow.Cells(indexEditTipo).Text.Replace("&nbsp;", "")) - 1
-                    Dim TipoDefaultComboBox As String = grdDadosEdit.SelectedRow.Cells(8).Text.Replace("&nbsp;", "")
+                    Dim CodigoMaterial As String = grdDadosEdit.SelectedRow.Cells(indexEditCodigoMaterial).Text.Replace("&nbsp;", "")
                     ' This converts the cell text to a Date using the current culture. Text that
                     ' is not a date raises an exception, which nothing here catches.
-                    Dim ArmazemDefaultComboBox As Date = grdDadosEdit.SelectedRow.Cells(1).Text.Replace("&nbsp;", "")
-                    Dim EntradaDefaultTextBox As String = grdDadosEdit.SelectedRow.Cells(3).Text.Replace("&nbsp;", "") & ""
-                    Dim SaidaDefaultTextBox As String = grdDadosEdit.SelectedRow.Cells(4).Text.Replace("&nbsp;", "") & ""
-                    CarregaEdicao(TipoDefaultComboBox, ArmazemDefaultComboBox, EntradaDefaultTextBox, SaidaDefaultTextBox)
+                    Dim DataMovimento As Date = grdDadosEdit.SelectedRow.Cells(indexEditData).Text.Replace("&nbsp;", "")
+                    Dim Despesa As String = grdDadosEdit.SelectedRow.Cells(indexEditDespesa).Text.Replace("&nbsp;", "") & ""
+                    Dim Receita As String = grdDadosEdit.SelectedRow.Cells(indexEditReceita).Text.Replace("&nbsp;", "") & ""
+                    CarregaEdicao(CodigoMaterial, DataMovimento, Despesa, Receita)
                 Else
                     lblMsg.ForeColor = Color.Blue
                     lblMsg.Text = "Aviso:  Nenhum registo seleccionado."
@@ -61,11 +61,11 @@ Partial Public Class RelatorioAnual
         Try
 
             ' Rows with no value in the first column are ignored without a message.
-            If (e.Values(0) = Nothing) Then
+            If (e.Values(indexEditgrdData) = Nothing) Then
                 Exit Sub
             End If
             If permissoes.Apagar Then
-                Cod = e.Values(7)
+                Cod = e.Values(indexEditgrdCodigoMaterial)
 
                 '----DATA---
                 If InStr(LordaVex.FuncoesWeb.LerWebConfig("ConnStr"), "sqloledb") Then
@@ -75,7 +75,7 @@ Partial Public Class RelatorioAnual
                 End If
 
                 '----DATA---
-                Dim Data As Date = e.Values(0)
+                Dim Data As Date = e.Values(indexEditgrdData)
 
                 Dim msgAux As String = ""
                 ' The month is checked before the confirmation step, so a closed month is reported
@@ -159,14 +159,14 @@ Partial Public Class RelatorioAnual
 
     Protected Sub txtPagamentosAnual_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtPagamentosAnual.TextChanged
         If Not IsDate(txtData.Text) Then Exit Sub
-        Dim DeputadoDataInicio As Date = txtData.Text
+        Dim DataMovimento As Date = txtData.Text
 
         Dim q As String
         q = "SELECT MeiosMateriaisEntradasLinhas.Preco AS Anual"
         q += " FROM (MeiosMateriaisEntradasLinhas INNER JOIN MeiosMateriaisEntradas ON (MeiosMateriaisEntradasLinhas.Armazem = MeiosMateriaisEntradas.Armazem) AND (MeiosMateriaisEntradasLinhas.Entrada = MeiosMateriaisEntradas.Entrada)) INNER JOIN MeiosMateriais ON MeiosMateriaisEntradasLinhas.CodigoMaterial = MeiosMateriais.CodigoMaterial"
         q += " Where MeiosMateriais.CodigoTipo=9 And MeiosMateriaisEntradas.TipoEntrada=10 And And MeiosMateriaisEntradasLinhas.Preco>0"
-        q += " And MeiosMateriaisEntradasLinhas.Data>='" & Format(DeputadoDataInicio, "yyyy-MM-dd") & "'"
-        q += " And MeiosMateriaisEntradasLinhas.Data<='" & Format(DeputadoDataInicio, "yyyy-MM-dd") & "'"
+        q += " And MeiosMateriaisEntradasLinhas.Data>='" & Format(DataMovimento, "yyyy-MM-dd") & "'"
+        q += " And MeiosMateriaisEntradasLinhas.Data<='" & Format(DataMovimento, "yyyy-MM-dd") & "'"
 
     End Sub
 

@@ -35,13 +35,13 @@ Partial Public Class RelatorioAnual
         Dim SqlSelectTemSaidasCorrente As String
         Dim SqlSelectTemSaidasAnoAnterior As String
         Dim Valor As Double
-        Dim AnoAlvo As Integer
+        Dim AnoOrigem As Integer
         Dim AnoPrevisao As Integer
-        Dim DataInicioAlvo As Date
-        Dim DataFimAlvo As Date
+        Dim DataInicioOrigem As Date
+        Dim DataFimOrigem As Date
         Dim DataInicioPrevisao As Date
         Dim DataFimPrevisao As Date
-        Dim Concorrencia As Long
+        Dim NumeroMovimento As Long
         Dim CodigoTipo As Integer
         Dim TipoMovimento As Integer
         Dim Itens As Integer
@@ -65,15 +65,15 @@ Partial Public Class RelatorioAnual
 
         Try
             ' Val returns 0 for text that is not a number, so an empty label gives AnoPrevisao 0
-            ' and AnoAlvo -1.
+            ' and AnoOrigem -1.
             AnoPrevisao = Val(lblAno.Text)
-            ' AnoAlvo is the source year whose movements are read. AnoPrevisao is the year that
+            ' AnoOrigem is the source year whose movements are read. AnoPrevisao is the year that
             ' receives the copies.
-            AnoAlvo = AnoPrevisao - 1
+            AnoOrigem = AnoPrevisao - 1
             ' The year bounds come from MesesAberturaFecho rather than the calendar year, and only
             ' the first row returned for each year is used.
-            DataInicioAlvo = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Top 1 DataInicio From MesesAberturaFecho Where MesesAberturaFecho.Ano=" & AnoAlvo)
-            DataFimAlvo = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Top 1 DataFim From MesesAberturaFecho Where MesesAberturaFecho.Ano=" & AnoAlvo)
+            DataInicioOrigem = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Top 1 DataInicio From MesesAberturaFecho Where MesesAberturaFecho.Ano=" & AnoOrigem)
+            DataFimOrigem = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Top 1 DataFim From MesesAberturaFecho Where MesesAberturaFecho.Ano=" & AnoOrigem)
             DataInicioPrevisao = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Top 1 DataInicio From MesesAberturaFecho Where MesesAberturaFecho.Ano=" & AnoPrevisao)
             DataFimPrevisao = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Top 1 DataFim From MesesAberturaFecho Where MesesAberturaFecho.Ano=" & AnoPrevisao)
 
@@ -97,8 +97,8 @@ Partial Public Class RelatorioAnual
                 SqlPrevisaoCorrente += ", MeiosMateriais.CodigoTipo, MeiosMateriaisEntradas.Armazem, MeiosMateriaisEntradas.TipoEntrada"
                 SqlPrevisaoCorrente += " FROM (MeiosMateriaisEntradasLinhas INNER JOIN MeiosMateriaisEntradas ON (MeiosMateriaisEntradasLinhas.Armazem = MeiosMateriaisEntradas.Armazem) AND (MeiosMateriaisEntradasLinhas.Entrada = MeiosMateriaisEntradas.Entrada)) INNER JOIN MeiosMateriais ON MeiosMateriaisEntradasLinhas.CodigoMaterial = MeiosMateriais.CodigoMaterial"
                 SqlPrevisaoCorrente += " Where Not MeiosMateriais.CodigoTipo In(9,10) And MeiosMateriaisEntradas.TipoEntrada=10"
-                SqlPrevisaoCorrente += " And MeiosMateriaisEntradasLinhas.Data>='" & Format(DataInicioAlvo, "yyyy-MM-dd") & "'"
-                SqlPrevisaoCorrente += " And MeiosMateriaisEntradasLinhas.Data<='" & Format(DataFimAlvo, "yyyy-MM-dd") & "'"
+                SqlPrevisaoCorrente += " And MeiosMateriaisEntradasLinhas.Data>='" & Format(DataInicioOrigem, "yyyy-MM-dd") & "'"
+                SqlPrevisaoCorrente += " And MeiosMateriaisEntradasLinhas.Data<='" & Format(DataFimOrigem, "yyyy-MM-dd") & "'"
                 SqlPrevisaoCorrente += " GROUP BY MeiosMateriais.ImprimirEtiquetas, MeiosMateriais.CodigoMaterial, MeiosMateriais.Descricao, MeiosMateriais.CodigoTipo, MeiosMateriaisEntradas.Armazem, MeiosMateriaisEntradas.TipoEntrada"
                 dtEntradasCorrente = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(SqlPrevisaoCorrente)
                 ' With no source rows, nothing is inserted and no number is reserved.
@@ -106,7 +106,7 @@ Partial Public Class RelatorioAnual
                     Empregado = login.NumeroEmpregado
                     ' The header number is taken once for the whole step, so every row in the loop
                     ' below is written under this same Entrada value.
-                    Concorrencia = LordaVex.FuncoesWeb.ProximoNumero("Entrada", "MeiosMateriaisEntradas", 1, "", 0, 1)
+                    NumeroMovimento = LordaVex.FuncoesWeb.ProximoNumero("Entrada", "MeiosMateriaisEntradas", 1, "", 0, 1)
                     ' Every copied movement is dated on the last day of the target year. That date
                     ' falls inside the range the existence check reads, so the check sees these
                     ' rows on the next run.
@@ -120,17 +120,17 @@ Partial Public Class RelatorioAnual
                         TipoMovimento = CType(dtEntradasCorrente.Rows(Itens)("TipoEntrada"), Integer)
                         ' This header carries the logged-in employee number. The issue header in
                         ' the second step does not set NumeroEmpregado.
-                        SqlInsert = "Insert Into MeiosMateriaisEntradas(Entrada, Armazem, TipoEntrada, Data, NumeroEmpregado) Values(" & Concorrencia & ", '" & Armazem & "', " & TipoMovimento & ", '" & Format(DataMovimento, "yyyy-MM-dd") & "', " & Empregado & ")"
+                        SqlInsert = "Insert Into MeiosMateriaisEntradas(Entrada, Armazem, TipoEntrada, Data, NumeroEmpregado) Values(" & NumeroMovimento & ", '" & Armazem & "', " & TipoMovimento & ", '" & Format(DataMovimento, "yyyy-MM-dd") & "', " & Empregado & ")"
                         Resultado = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SqlInsert)
 
                         ' The line counter is numbered within this Entrada and Armazem pair. It is
                         ' fetched after the header insert, once per row.
-                        Contador = LordaVex.FuncoesWeb.ProximoNumero("Contador", "MeiosMateriaisEntradasLinhas", 1, "Entrada=" & Concorrencia & " And Armazem='" & Armazem & "'", 0, 1)
+                        Contador = LordaVex.FuncoesWeb.ProximoNumero("Contador", "MeiosMateriaisEntradasLinhas", 1, "Entrada=" & NumeroMovimento & " And Armazem='" & Armazem & "'", 0, 1)
                         Valor = Val(dtEntradasCorrente.Rows(Itens)("Receita"))
                         ' Str always writes a period as the decimal separator and puts a leading
                         ' space before positive values. For example, 12.5 becomes " 12.5". The
                         ' Replace keeps the literal free of commas.
-                        SqlInsert = "Insert Into MeiosMateriaisEntradasLinhas(Entrada, Armazem, Contador, CodigoMaterial, Data, Preco) Values(" & Concorrencia & ", '" & Armazem & "', " & Contador & ", '" & Codigo & "', '" & Format(DataMovimento, "yyyy-MM-dd") & "', " & Str(Valor).Replace(",", ".") & ")"
+                        SqlInsert = "Insert Into MeiosMateriaisEntradasLinhas(Entrada, Armazem, Contador, CodigoMaterial, Data, Preco) Values(" & NumeroMovimento & ", '" & Armazem & "', " & Contador & ", '" & Codigo & "', '" & Format(DataMovimento, "yyyy-MM-dd") & "', " & Str(Valor).Replace(",", ".") & ")"
                         Resultado = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SqlInsert)
                     Next Itens
                 End If
@@ -152,8 +152,8 @@ Partial Public Class RelatorioAnual
                 SqlPrevisaoCorrente += ", MeiosMateriais.CodigoTipo, MeiosMateriaisSaidas.Armazem, MeiosMateriaisSaidas.TipoSaida"
                 SqlPrevisaoCorrente += " FROM (MeiosMateriaisSaidasLinhas INNER JOIN MeiosMateriaisSaidas ON (MeiosMateriaisSaidasLinhas.Saida = MeiosMateriaisSaidas.Saida) AND (MeiosMateriaisSaidasLinhas.Armazem = MeiosMateriaisSaidas.Armazem)) INNER JOIN MeiosMateriais ON MeiosMateriaisSaidasLinhas.CodigoMaterial = MeiosMateriais.CodigoMaterial"
                 SqlPrevisaoCorrente += " Where Not MeiosMateriais.CodigoTipo In(9,10) And MeiosMateriaisSaidas.TipoSaida=10"
-                SqlPrevisaoCorrente += " And MeiosMateriaisSaidasLinhas.Data>='" & Format(DataInicioAlvo, "yyyy-MM-dd") & "'"
-                SqlPrevisaoCorrente += " And MeiosMateriaisSaidasLinhas.Data<='" & Format(DataFimAlvo, "yyyy-MM-dd") & "'"
+                SqlPrevisaoCorrente += " And MeiosMateriaisSaidasLinhas.Data>='" & Format(DataInicioOrigem, "yyyy-MM-dd") & "'"
+                SqlPrevisaoCorrente += " And MeiosMateriaisSaidasLinhas.Data<='" & Format(DataFimOrigem, "yyyy-MM-dd") & "'"
                 SqlPrevisaoCorrente += " GROUP BY MeiosMateriais.ImprimirEtiquetas, MeiosMateriais.CodigoMaterial, MeiosMateriais.Descricao"
                 SqlPrevisaoCorrente += ", MeiosMateriais.CodigoTipo, MeiosMateriaisSaidas.Armazem, MeiosMateriaisSaidas.TipoSaida"
 
@@ -163,21 +163,21 @@ Partial Public Class RelatorioAnual
                 If dtEntradasCorrente.Rows.Count > 0 Then
                     Empregado = login.NumeroEmpregado
                     ' One Saida number is shared by every row of this step.
-                    Concorrencia = LordaVex.FuncoesWeb.ProximoNumero("Saida", "MeiosMateriaisSaidas", 1, "", 0, 1)
+                    NumeroMovimento = LordaVex.FuncoesWeb.ProximoNumero("Saida", "MeiosMateriaisSaidas", 1, "", 0, 1)
                     DataMovimento = DataFimPrevisao
                     For Itens = 0 To dtEntradasCorrente.Rows.Count - 1
                         Armazem = CType(dtEntradasCorrente.Rows(Itens)("Armazem"), String).Replace("'", "''")
                         Codigo = CType(dtEntradasCorrente.Rows(Itens)("Codigo"), String).Replace("'", "''")
                         CodigoTipo = CType(dtEntradasCorrente.Rows(Itens)("CodigoTipo"), Integer)
                         TipoMovimento = CType(dtEntradasCorrente.Rows(Itens)("TipoSaida"), Integer)
-                        SqlInsert = "Insert Into MeiosMateriaisSaidas(Saida, Armazem, TipoSaida, Data) Values(" & Concorrencia & ", '" & Armazem & "', " & TipoMovimento & ", '" & Format(DataMovimento, "yyyy-MM-dd") & "')"
+                        SqlInsert = "Insert Into MeiosMateriaisSaidas(Saida, Armazem, TipoSaida, Data) Values(" & NumeroMovimento & ", '" & Armazem & "', " & TipoMovimento & ", '" & Format(DataMovimento, "yyyy-MM-dd") & "')"
                         Resultado = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SqlInsert)
 
                         Valor = Val(dtEntradasCorrente.Rows(Itens)("Despesa"))
                         ' MaxEntradas is set to 0 at the start of the method and never changes
                         ' here, so every copied issue line gets UnidadeMovimentacao 0. Issue lines
                         ' are written without a Contador.
-                        SqlInsert = "Insert Into MeiosMateriaisSaidasLinhas(Saida, Armazem, UnidadeMovimentacao, CodigoMaterial, Data, Preco) Values(" & Concorrencia & ", '" & Armazem & "', " & MaxEntradas & ", '" & Codigo & "', '" & Format(DataMovimento, "yyyy-MM-dd") & "', " & Str(Valor).Replace(",", ".") & ")"
+                        SqlInsert = "Insert Into MeiosMateriaisSaidasLinhas(Saida, Armazem, UnidadeMovimentacao, CodigoMaterial, Data, Preco) Values(" & NumeroMovimento & ", '" & Armazem & "', " & MaxEntradas & ", '" & Codigo & "', '" & Format(DataMovimento, "yyyy-MM-dd") & "', " & Str(Valor).Replace(",", ".") & ")"
                         Resultado = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SqlInsert)
                     Next Itens
                 End If
@@ -198,27 +198,27 @@ Partial Public Class RelatorioAnual
                 SqlPrevisaoCorrente += ", MeiosMateriais.CodigoTipo, MeiosMateriaisEntradas.Armazem, MeiosMateriaisEntradas.TipoEntrada"
                 SqlPrevisaoCorrente += " FROM (MeiosMateriaisEntradasLinhas INNER JOIN MeiosMateriaisEntradas ON (MeiosMateriaisEntradasLinhas.Armazem = MeiosMateriaisEntradas.Armazem) AND (MeiosMateriaisEntradasLinhas.Entrada = MeiosMateriaisEntradas.Entrada)) INNER JOIN MeiosMateriais ON MeiosMateriaisEntradasLinhas.CodigoMaterial = MeiosMateriais.CodigoMaterial"
                 SqlPrevisaoCorrente += " Where MeiosMateriais.CodigoTipo=9 And MeiosMateriaisEntradas.TipoEntrada=10"
-                SqlPrevisaoCorrente += " And MeiosMateriaisEntradasLinhas.Data>='" & Format(DataInicioAlvo, "yyyy-MM-dd") & "'"
-                SqlPrevisaoCorrente += " And MeiosMateriaisEntradasLinhas.Data<='" & Format(DataFimAlvo, "yyyy-MM-dd") & "'"
+                SqlPrevisaoCorrente += " And MeiosMateriaisEntradasLinhas.Data>='" & Format(DataInicioOrigem, "yyyy-MM-dd") & "'"
+                SqlPrevisaoCorrente += " And MeiosMateriaisEntradasLinhas.Data<='" & Format(DataFimOrigem, "yyyy-MM-dd") & "'"
                 SqlPrevisaoCorrente += " GROUP BY MeiosMateriais.ImprimirEtiquetas, MeiosMateriais.CodigoMaterial, MeiosMateriais.Descricao"
                 SqlPrevisaoCorrente += ", MeiosMateriais.CodigoTipo, MeiosMateriaisEntradas.Armazem, MeiosMateriaisEntradas.TipoEntrada"
                 dtEntradasCorrente = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(SqlPrevisaoCorrente)
                 If dtEntradasCorrente.Rows.Count > 0 Then
                     Empregado = login.NumeroEmpregado
-                    Concorrencia = LordaVex.FuncoesWeb.ProximoNumero("Entrada", "MeiosMateriaisEntradas", 1, "", 0, 1)
+                    NumeroMovimento = LordaVex.FuncoesWeb.ProximoNumero("Entrada", "MeiosMateriaisEntradas", 1, "", 0, 1)
                     DataMovimento = DataFimPrevisao
                     For Itens = 0 To dtEntradasCorrente.Rows.Count - 1
                         Armazem = CType(dtEntradasCorrente.Rows(Itens)("Armazem"), String).Replace("'", "''")
                         Codigo = CType(dtEntradasCorrente.Rows(Itens)("Codigo"), String).Replace("'", "''")
                         CodigoTipo = CType(dtEntradasCorrente.Rows(Itens)("CodigoTipo"), Integer)
                         TipoMovimento = CType(dtEntradasCorrente.Rows(Itens)("TipoEntrada"), Integer)
-                        SqlInsert = "Insert Into MeiosMateriaisEntradas(Entrada, Armazem, TipoEntrada, Data) Values(" & Concorrencia & ", '" & Armazem & "', " & TipoMovimento & ", '" & Format(DataMovimento, "yyyy-MM-dd") & "')"
+                        SqlInsert = "Insert Into MeiosMateriaisEntradas(Entrada, Armazem, TipoEntrada, Data) Values(" & NumeroMovimento & ", '" & Armazem & "', " & TipoMovimento & ", '" & Format(DataMovimento, "yyyy-MM-dd") & "')"
                         Resultado = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SqlInsert)
                         ' The copied line takes the full Anual sum, not Prestacao. A previous-year
                         ' total of 300 is copied as 300.
                         Valor = Val(dtEntradasCorrente.Rows(Itens)("Anual"))
-                        Contador = LordaVex.FuncoesWeb.ProximoNumero("Contador", "MeiosMateriaisEntradasLinhas", 1, "Entrada=" & Concorrencia & " And Armazem='" & Armazem & "'", 0, 1)
-                        SqlInsert = "Insert Into MeiosMateriaisEntradasLinhas(Entrada, Armazem, Contador, CodigoMaterial, Data, Preco) Values(" & Concorrencia & ", '" & Armazem & "', " & Contador & ", '" & Codigo & "', '" & Format(DataMovimento, "yyyy-MM-dd") & "', " & Str(Valor).Replace(",", ".") & ")"
+                        Contador = LordaVex.FuncoesWeb.ProximoNumero("Contador", "MeiosMateriaisEntradasLinhas", 1, "Entrada=" & NumeroMovimento & " And Armazem='" & Armazem & "'", 0, 1)
+                        SqlInsert = "Insert Into MeiosMateriaisEntradasLinhas(Entrada, Armazem, Contador, CodigoMaterial, Data, Preco) Values(" & NumeroMovimento & ", '" & Armazem & "', " & Contador & ", '" & Codigo & "', '" & Format(DataMovimento, "yyyy-MM-dd") & "', " & Str(Valor).Replace(",", ".") & ")"
                         Resultado = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SqlInsert)
                     Next Itens
                 End If
@@ -239,26 +239,26 @@ Partial Public Class RelatorioAnual
                 SqlPrevisaoCorrente += ", MeiosMateriais.CodigoTipo, MeiosMateriaisEntradas.Armazem, MeiosMateriaisEntradas.TipoEntrada"
                 SqlPrevisaoCorrente += " FROM (MeiosMateriaisEntradasLinhas INNER JOIN MeiosMateriaisEntradas ON (MeiosMateriaisEntradasLinhas.Armazem = MeiosMateriaisEntradas.Armazem) AND (MeiosMateriaisEntradasLinhas.Entrada = MeiosMateriaisEntradas.Entrada)) INNER JOIN MeiosMateriais ON MeiosMateriaisEntradasLinhas.CodigoMaterial = MeiosMateriais.CodigoMaterial"
                 SqlPrevisaoCorrente += " Where MeiosMateriais.CodigoTipo=10 And MeiosMateriaisEntradas.TipoEntrada=10"
-                SqlPrevisaoCorrente += " And MeiosMateriaisEntradasLinhas.Data>='" & Format(DataInicioAlvo, "yyyy-MM-dd") & "'"
-                SqlPrevisaoCorrente += " And MeiosMateriaisEntradasLinhas.Data<='" & Format(DataFimAlvo, "yyyy-MM-dd") & "'"
+                SqlPrevisaoCorrente += " And MeiosMateriaisEntradasLinhas.Data>='" & Format(DataInicioOrigem, "yyyy-MM-dd") & "'"
+                SqlPrevisaoCorrente += " And MeiosMateriaisEntradasLinhas.Data<='" & Format(DataFimOrigem, "yyyy-MM-dd") & "'"
                 SqlPrevisaoCorrente += " GROUP BY MeiosMateriais.ImprimirEtiquetas, MeiosMateriais.CodigoMaterial, MeiosMateriais.Descricao"
                 SqlPrevisaoCorrente += ", MeiosMateriais.CodigoTipo, MeiosMateriaisEntradas.Armazem, MeiosMateriaisEntradas.TipoEntrada"
                 dtEntradasCorrente = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(SqlPrevisaoCorrente)
                 If dtEntradasCorrente.Rows.Count > 0 Then
                     Empregado = login.NumeroEmpregado
-                    Concorrencia = LordaVex.FuncoesWeb.ProximoNumero("Entrada", "MeiosMateriaisEntradas", 1, "", 0, 1)
+                    NumeroMovimento = LordaVex.FuncoesWeb.ProximoNumero("Entrada", "MeiosMateriaisEntradas", 1, "", 0, 1)
                     DataMovimento = DataFimPrevisao
                     For Itens = 0 To dtEntradasCorrente.Rows.Count - 1
                         Armazem = CType(dtEntradasCorrente.Rows(Itens)("Armazem"), String).Replace("'", "''")
                         Codigo = CType(dtEntradasCorrente.Rows(Itens)("Codigo"), String).Replace("'", "''")
                         CodigoTipo = CType(dtEntradasCorrente.Rows(Itens)("CodigoTipo"), Integer)
                         TipoMovimento = CType(dtEntradasCorrente.Rows(Itens)("TipoEntrada"), Integer)
-                        SqlInsert = "Insert Into MeiosMateriaisEntradas(Entrada, Armazem, TipoEntrada, Data) Values(" & Concorrencia & ", '" & Armazem & "', " & TipoMovimento & ", '" & Format(DataMovimento, "yyyy-MM-dd") & "')"
+                        SqlInsert = "Insert Into MeiosMateriaisEntradas(Entrada, Armazem, TipoEntrada, Data) Values(" & NumeroMovimento & ", '" & Armazem & "', " & TipoMovimento & ", '" & Format(DataMovimento, "yyyy-MM-dd") & "')"
                         Resultado = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SqlInsert)
                         ' The value copied is the summed Receita for the material and warehouse.
                         Valor = Val(dtEntradasCorrente.Rows(Itens)("Receita"))
-                        Contador = LordaVex.FuncoesWeb.ProximoNumero("Contador", "MeiosMateriaisEntradasLinhas", 1, "Entrada=" & Concorrencia & " And Armazem='" & Armazem & "'", 0, 1)
-                        SqlInsert = "Insert Into MeiosMateriaisEntradasLinhas(Entrada, Armazem, Contador, CodigoMaterial, Data, Preco) Values(" & Concorrencia & ", '" & Armazem & "', " & Contador & ", '" & Codigo & "', '" & Format(DataMovimento, "yyyy-MM-dd") & "', " & Str(Valor).Replace(",", ".") & ")"
+                        Contador = LordaVex.FuncoesWeb.ProximoNumero("Contador", "MeiosMateriaisEntradasLinhas", 1, "Entrada=" & NumeroMovimento & " And Armazem='" & Armazem & "'", 0, 1)
+                        SqlInsert = "Insert Into MeiosMateriaisEntradasLinhas(Entrada, Armazem, Contador, CodigoMaterial, Data, Preco) Values(" & NumeroMovimento & ", '" & Armazem & "', " & Contador & ", '" & Codigo & "', '" & Format(DataMovimento, "yyyy-MM-dd") & "', " & Str(Valor).Replace(",", ".") & ")"
                         Resultado = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SqlInsert)
                     Next Itens
                 End If

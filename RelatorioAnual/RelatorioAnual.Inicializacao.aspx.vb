@@ -27,7 +27,7 @@ Partial Public Class RelatorioAnual
     '''</remarks>
     Protected ReadOnly Property ApplicationInstance() As Global.System.Web.HttpApplication
         Get
-            Return CType(Context.ApplicationInstance, Global.System.Web.HttpApplication)
+            Return Context.ApplicationInstance
         End Get
     End Property
 
@@ -47,11 +47,11 @@ Partial Public Class RelatorioAnual
             strMoedaSimbolo = " " + strMoedaSimbolo
         End If
 
-        Dim dblDadoPDF As Double
+        Dim dblImprimirLogo As Double
         ' A missing row or non-numeric text yields 0 here, so the print button keeps opening in
         ' the same window.
-        dblDadoPDF = Val(LigacaoFastOLEDB.FastExecScalar("Select sisConfiguracaoGeral.ImprimirLogo From sisConfiguracaoGeral Where sisConfiguracaoGeral.Codigo=1") & "")
-        If dblDadoPDF >= 3 Then
+        dblImprimirLogo = Val(LigacaoFastOLEDB.FastExecScalar("Select sisConfiguracaoGeral.ImprimirLogo From sisConfiguracaoGeral Where sisConfiguracaoGeral.Codigo=1") & "")
+        If dblImprimirLogo >= 3 Then
             Me.btnImprimir.OnClientClick = "target='_blank'"
         End If
 

@@ -67,7 +67,7 @@ Partial Public Class RelatorioAnual
 
         Dim linha As GridViewRow = sender.parent.parent
 
-        Dim intFiltro As Integer = CType(linha.Cells(3).Text, Integer)
+        Dim intFiltro As Integer = CType(linha.Cells(IndexFiltrosFiltro).Text, Integer)
 
         Dim bolValor As Boolean
         bolValor = sender.FindControl("chkFiltroActivo").Checked
@@ -129,9 +129,9 @@ TrataErro:
             Dim intFiltro As Integer
             Dim strCampo As String, lngContador As Integer
             If permissoesTabelasAuxiliares.Apagar Then
-                intFiltro = CType(Val(e.Values(6)), Integer)
-                strCampo = CType(e.Values(8), String)
-                lngContador = CType(e.Values(9), Integer)
+                intFiltro = CType(Val(e.Values(IndexFiltrosCamposFiltro)), Integer)
+                strCampo = CType(e.Values(IndexFiltrosCamposCampo), String)
+                lngContador = CType(e.Values(IndexFiltrosCamposContador), Integer)
                 If intFiltro <> 0 Then
 
                     lblAccao.Text = ""
@@ -172,8 +172,8 @@ TrataErro:
         If permissoesTabelasAuxiliares.Alterar Then
             If grdDadosOpcoesFiltrosCampos.SelectedIndex > -1 Then
                 intFiltro = CType(Val(grdDadosOpcoesFiltrosCampos.SelectedRow.Cells(IndexFiltrosCamposgrdFiltro).Text.Replace("&nbsp;", "")), Integer)
-                strCampo = grdDadosOpcoesFiltrosCampos.SelectedRow.Cells(12).Text.Replace("&nbsp;", "")
-                lngContador = CType(Val(grdDadosOpcoesFiltrosCampos.SelectedRow.Cells(13).Text.Replace("&nbsp;", "")), Integer)
+                strCampo = grdDadosOpcoesFiltrosCampos.SelectedRow.Cells(IndexFiltrosCamposgrdCampo).Text.Replace("&nbsp;", "")
+                lngContador = CType(Val(grdDadosOpcoesFiltrosCampos.SelectedRow.Cells(IndexFiltrosCamposgrdContador).Text.Replace("&nbsp;", "")), Integer)
 
                 lblAccao.Text = lngContador
                 txtContador.Text = lngContador
@@ -325,8 +325,8 @@ TrataErro:
 
             Dim linha As GridViewRow = sender.parent.parent
             intFiltro = CType(Val(linha.Cells(IndexFiltrosCamposgrdFiltro).Text), Integer)
-            lngContador = Val(linha.Cells(13).Text)
-            strCampoAnterior = linha.Cells(12).Text
+            lngContador = Val(linha.Cells(IndexFiltrosCamposgrdContador).Text)
+            strCampoAnterior = linha.Cells(IndexFiltrosCamposgrdCampo).Text
 
             strCampo = CType(linha.Cells(0).FindControl("DropOpcoesCampos"), DropDownList).SelectedValue
 
@@ -397,9 +397,9 @@ TrataErro:
 
                 intFiltro = CType(Val(linha.Cells(IndexFiltrosCamposgrdFiltro).Text), Integer)
 
-                strCampo = linha.Cells(12).Text
+                strCampo = linha.Cells(IndexFiltrosCamposgrdCampo).Text
 
-                lngContador = CType(Val(linha.Cells(13).Text), Integer)
+                lngContador = CType(Val(linha.Cells(IndexFiltrosCamposgrdContador).Text), Integer)
 
                 intOperacao = CType(CType(linha.Cells(1).FindControl("dropOperacao"), DropDownList).SelectedValue, Integer)
 

@@ -47,8 +47,8 @@ Partial Public Class RelatorioAnual
                 Dim SQL As String
                 Dim linhaActual As GridViewRow = sender.parent.parent
                 Dim codFiltro As Integer = CInt(Val(linhaActual.Cells(IndexFiltrosCamposgrdFiltro).Text))
-                Dim strCampo As String = linhaActual.Cells(12).Text
-                Dim Contador As Integer = CInt(Val(linhaActual.Cells(13).Text))
+                Dim strCampo As String = linhaActual.Cells(IndexFiltrosCamposgrdCampo).Text
+                Dim Contador As Integer = CInt(Val(linhaActual.Cells(IndexFiltrosCamposgrdContador).Text))
                 Dim strConjuncao As String
 
                 strConjuncao = DirectCast(linhaActual.Cells(1).FindControl("dropConjuncao"), System.Web.UI.WebControls.DropDownList).SelectedValue
@@ -96,7 +96,7 @@ Partial Public Class RelatorioAnual
     Protected Sub TabelaAuxiliarGravar(ByVal blnNovoRegisto As Boolean)
         Dim dtCampos As New Data.DataTable
         Dim codReg As Integer
-        Dim strReg As Integer
+        Dim intNovoFiltro As Integer
         Dim strSQL As String = ""
         Dim strCampoID As String = ""
         Dim strCampoWhere As String = ""
@@ -112,8 +112,8 @@ Partial Public Class RelatorioAnual
                     strCodigo = codReg
                 Case "OpcoesFiltros"
                     If blnNovoRegisto = True Then
-                        strReg = LordaVex.FuncoesWeb.ProximoNumero("Filtro", "OpcoesFiltros", 1, "", 0, 1)
-                        strCodigo = strReg
+                        intNovoFiltro = LordaVex.FuncoesWeb.ProximoNumero("Filtro", "OpcoesFiltros", 1, "", 0, 1)
+                        strCodigo = intNovoFiltro
                     Else
                         strCodigo = txtTabelaAuxiliarCodigo.Text
                     End If
@@ -176,7 +176,7 @@ Partial Public Class RelatorioAnual
 
                         strSQL &= ")"
                         If (cboTabela.SelectedValue = "OpcoesFiltros") Then
-                            strSQL &= " Values(" & strReg & ", '" & txtDescricaoTabelaAuxiliar.Text.Replace("'", "''") & "', " & intEsta_Opcao & ", 1, '" & cboCampo1Ordenacao.SelectedValue & "'"
+                            strSQL &= " Values(" & intNovoFiltro & ", '" & txtDescricaoTabelaAuxiliar.Text.Replace("'", "''") & "', " & intEsta_Opcao & ", 1, '" & cboCampo1Ordenacao.SelectedValue & "'"
                         Else
                             strSQL &= " Values('" & txtTabelaAuxiliarCodigo.Text.Replace("'", "''") & "', '" & txtDescricaoTabelaAuxiliar.Text.Replace("'", "''") & "'"
                         End If
@@ -208,9 +208,9 @@ Partial Public Class RelatorioAnual
         Dim SQL As String
         Dim strCampoCase As String
         Dim SQLNome As String = ""
-        Dim lngNumeroIdioma As String = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("SELECT Idioma From logUtilizadores Where Contador = (SELECT Max(Contador) As Num FROM logUtilizadores WHERE logUtilizadores.NumeroEmpregado=" & HttpContext.Current.Session("NumeroEmpregado") & ")") & ""
+        Dim strIdioma As String = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("SELECT Idioma From logUtilizadores Where Contador = (SELECT Max(Contador) As Num FROM logUtilizadores WHERE logUtilizadores.NumeroEmpregado=" & HttpContext.Current.Session("NumeroEmpregado") & ")") & ""
 
-        strCampoCase = "Case When OpcoesCampos.Descricao" & lngNumeroIdioma & " Is Null Then OpcoesCampos.Descricao Else OpcoesCampos.Descricao" & lngNumeroIdioma & " End"
+        strCampoCase = "Case When OpcoesCampos.Descricao" & strIdioma & " Is Null Then OpcoesCampos.Descricao Else OpcoesCampos.Descricao" & strIdioma & " End"
 
         SQL = "SELECT TOP 1 Null AS Campo, '' AS Descricao FROM OpcoesCampos UNION SELECT OpcoesCampos.Campo, " & strCampoCase & " As Descricao"
         SQL &= " FROM OpcoesCampos"
@@ -231,8 +231,8 @@ Partial Public Class RelatorioAnual
         Dim Resultado As String
         Dim SQLDefault As String = ""
         SQLDefault &= "OpcoesCampos.Campo Like '%NumeroEmpregado' Or OpcoesCampos.Campo Like '%Nome'"
-        Dim lngNumeroIdioma As String = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("SELECT Idioma From logUtilizadores Where Contador = (SELECT Max(Contador) As Num FROM logUtilizadores WHERE logUtilizadores.NumeroEmpregado=" & HttpContext.Current.Session("NumeroEmpregado") & ")") & ""
-        SQLNome = "Case When OpcoesCampos.Descricao" & lngNumeroIdioma & " Is Null Then OpcoesCampos.Descricao Else OpcoesCampos.Descricao" & lngNumeroIdioma & " End"
+        Dim strIdioma As String = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("SELECT Idioma From logUtilizadores Where Contador = (SELECT Max(Contador) As Num FROM logUtilizadores WHERE logUtilizadores.NumeroEmpregado=" & HttpContext.Current.Session("NumeroEmpregado") & ")") & ""
+        SQLNome = "Case When OpcoesCampos.Descricao" & strIdioma & " Is Null Then OpcoesCampos.Descricao Else OpcoesCampos.Descricao" & strIdioma & " End"
 
         SQL = "SELECT TOP 1 Null AS Campo, '' AS Descricao FROM OpcoesCampos UNION SELECT OpcoesCampos.Campo, " & SQLNome & " As Descricao"
         SQL &= " FROM OpcoesCampos"
@@ -329,7 +329,7 @@ Partial Public Class RelatorioAnual
                 intContadorActual = CInt(Val(txtContador.Text.Replace("&nbsp;", "")))
             End If
 
-            strCampo = grdDadosOpcoesFiltrosCampos.SelectedRow.Cells(12).Text.Replace("&nbsp;", "")
+            strCampo = grdDadosOpcoesFiltrosCampos.SelectedRow.Cells(IndexFiltrosCamposgrdCampo).Text.Replace("&nbsp;", "")
 
             SQL = "Update OpcoesFiltrosLinhas Set OpcoesFiltrosLinhas.Parenteses1=" & IIf(txtParenteses1.Text.Replace("&nbsp;", "") <> "", "'" & txtParenteses1.Text.Replace("&nbsp;", "").Replace("'", "''") & "'", "Null")
 

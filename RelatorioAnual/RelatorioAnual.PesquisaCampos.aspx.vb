@@ -16,7 +16,7 @@ Partial Public Class RelatorioAnual
         ' a funcao tem que ter parametros de entrada a do campo que se esta a modificar e o sql a executar para a combo
         ' a primeira coluna do sql tem que ser o codigo e a segunda campo tem que ser o campo descricao. 
 
-        Dim strSqlPesquisa As String, strSuporte As String, blnFiltro As Boolean
+        Dim strSqlPesquisa As String, blnFiltro As Boolean
         Dim intNcomandos As Integer, CampoCodigo As String, CampoDescricao As String
         Dim dtFiltros As New DataTable()
         Dim MontaFiltro As String = ""
@@ -88,8 +88,7 @@ Partial Public Class RelatorioAnual
                 ' A blank or single-space value means no preselection. A value that is not in the
                 ' list throws, and the error handler then ends the sub silently.
                 If txtFiltroValor <> "" And txtFiltroValor <> " " Then
-                    strSuporte = txtFiltroValor
-                    Me.cboCampo1.SelectedValue = strSuporte
+                    Me.cboCampo1.SelectedValue = txtFiltroValor
                 End If
 
             ElseIf intNumeroCampo = 2 Then
@@ -98,8 +97,7 @@ Partial Public Class RelatorioAnual
                 Me.cboCampo2.DataSource = DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(MontaFiltro)
                 Me.cboCampo2.DataBind()
                 If txtFiltroValor <> "" And txtFiltroValor <> " " Then
-                    strSuporte = txtFiltroValor
-                    Me.cboCampo2.SelectedValue = strSuporte
+                    Me.cboCampo2.SelectedValue = txtFiltroValor
                 End If
 
             ElseIf intNumeroCampo = 3 Then
@@ -108,8 +106,7 @@ Partial Public Class RelatorioAnual
                 Me.cboCampo3.DataSource = DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(MontaFiltro)
                 Me.cboCampo3.DataBind()
                 If txtFiltroValor <> "" And txtFiltroValor <> " " Then
-                    strSuporte = txtFiltroValor
-                    Me.cboCampo3.SelectedValue = strSuporte
+                    Me.cboCampo3.SelectedValue = txtFiltroValor
                 End If
 
             ElseIf intNumeroCampo = 4 Then
@@ -118,8 +115,7 @@ Partial Public Class RelatorioAnual
                 Me.cboCampo4.DataSource = DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(MontaFiltro)
                 Me.cboCampo4.DataBind()
                 If txtFiltroValor <> "" And txtFiltroValor <> " " Then
-                    strSuporte = txtFiltroValor
-                    Me.cboCampo4.SelectedValue = strSuporte
+                    Me.cboCampo4.SelectedValue = txtFiltroValor
                 End If
 
             ElseIf intNumeroCampo = 5 Then
@@ -128,8 +124,7 @@ Partial Public Class RelatorioAnual
                 Me.cboCampo5.DataSource = DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(MontaFiltro)
                 Me.cboCampo5.DataBind()
                 If txtFiltroValor <> "" And txtFiltroValor <> " " Then
-                    strSuporte = txtFiltroValor
-                    Me.cboCampo5.SelectedValue = strSuporte
+                    Me.cboCampo5.SelectedValue = txtFiltroValor
                 End If
 
             ElseIf intNumeroCampo = 6 Then
@@ -138,8 +133,7 @@ Partial Public Class RelatorioAnual
                 Me.cboCampo6.DataSource = DAL.OLEDB.LigacaoFastOLEDB.FastExecReader(MontaFiltro)
                 Me.cboCampo6.DataBind()
                 If txtFiltroValor <> "" And txtFiltroValor <> " " Then
-                    strSuporte = txtFiltroValor
-                    Me.cboCampo6.SelectedValue = strSuporte
+                    Me.cboCampo6.SelectedValue = txtFiltroValor
                 End If
 
             End If
@@ -547,44 +541,44 @@ ErrorHandler:
     ''' </summary>
     Protected Sub btnPdfAta_Click(ByVal sender As Object, ByVal e As System.Web.UI.ImageClickEventArgs)
         Dim row As GridViewRow = sender.parent.parent
-        Dim dtmObject As DateTime
-        Dim longObject As Long
+        Dim dtmData As DateTime
+        Dim lngIdObjecto As Long
 
-        ' An empty GridView cell renders as "&nbsp;". In that case dtmObject keeps the DateTime
+        ' An empty GridView cell renders as "&nbsp;". In that case dtmData keeps the DateTime
         ' default.
-        If row.Cells(1).Text.Replace("&nbsp;", "") <> "" Then
-            dtmObject = CDate(row.Cells(1).Text.Replace("&nbsp;", ""))
+        If row.Cells(indexEditData).Text.Replace("&nbsp;", "") <> "" Then
+            dtmData = CDate(row.Cells(indexEditData).Text.Replace("&nbsp;", ""))
         End If
         ' controle de ficheira
-        longObject = Val(DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select top 1 Objectos.IdObjecto From Objectos Where Objectos.TipoObjecto=" & 4) & "")
-        Call FuncoesWeb.LerFicheiroObjectosImagens(4, longObject, dtmObject)
+        lngIdObjecto = Val(DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select top 1 Objectos.IdObjecto From Objectos Where Objectos.TipoObjecto=" & OBJ_ATA) & "")
+        Call FuncoesWeb.LerFicheiroObjectosImagens(OBJ_ATA, lngIdObjecto, dtmData)
     End Sub
     Protected Sub btnPdfConvocatoria_Click(ByVal sender As Object, ByVal e As System.Web.UI.ImageClickEventArgs)
         Dim row As GridViewRow = sender.parent.parent
-        Dim dtmObject As DateTime
-        Dim longObject As Long
+        Dim dtmData As DateTime
+        Dim lngIdObjecto As Long
 
-        If row.Cells(1).Text.Replace("&nbsp;", "") <> "" Then
-            dtmObject = CDate(row.Cells(1).Text.Replace("&nbsp;", ""))
+        If row.Cells(indexEditData).Text.Replace("&nbsp;", "") <> "" Then
+            dtmData = CDate(row.Cells(indexEditData).Text.Replace("&nbsp;", ""))
         End If
         ' controle de ficheira
 
-        longObject = Val(DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select top 1 Objectos.IdObjecto From Objectos Where Objectos.TipoObjecto=" & 5) & "")
-        Call FuncoesWeb.LerFicheiroObjectosImagens(5, longObject, dtmObject)
+        lngIdObjecto = Val(DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select top 1 Objectos.IdObjecto From Objectos Where Objectos.TipoObjecto=" & OBJ_CONVOCATORIA) & "")
+        Call FuncoesWeb.LerFicheiroObjectosImagens(OBJ_CONVOCATORIA, lngIdObjecto, dtmData)
     End Sub
 
     Protected Sub btnPdfRelatorio_Click(ByVal sender As Object, ByVal e As System.Web.UI.ImageClickEventArgs)
         Dim row As GridViewRow = sender.parent.parent
-        Dim dtmObject As DateTime
-        Dim longObject As Long
+        Dim dtmData As DateTime
+        Dim lngIdObjecto As Long
 
-        If row.Cells(1).Text.Replace("&nbsp;", "") <> "" Then
-            dtmObject = CDate(row.Cells(1).Text.Replace("&nbsp;", ""))
+        If row.Cells(indexEditData).Text.Replace("&nbsp;", "") <> "" Then
+            dtmData = CDate(row.Cells(indexEditData).Text.Replace("&nbsp;", ""))
         End If
         ' controle de ficheira
 
-        longObject = Val(DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select top 1 Objectos.IdObjecto From Objectos Where Objectos.TipoObjecto=" & 6) & "")
-        Call FuncoesWeb.LerFicheiroObjectosImagens(6, longObject, dtmObject)
+        lngIdObjecto = Val(DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select top 1 Objectos.IdObjecto From Objectos Where Objectos.TipoObjecto=" & OBJ_RELATORIO) & "")
+        Call FuncoesWeb.LerFicheiroObjectosImagens(OBJ_RELATORIO, lngIdObjecto, dtmData)
     End Sub
 
 End Class

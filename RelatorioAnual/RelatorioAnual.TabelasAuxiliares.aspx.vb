@@ -9,14 +9,14 @@ Partial Class RelatorioAnual
 
     Private Sub CarregaCombosFiltros(ByRef intFiltro As Integer)
         Try
-            Dim intAno As Long
+            Dim lngRegistos As Long
             Dim strSql As String
 
             'Acertar definição do ano no campo opções
             If LerCampoTabela("OpcoesFiltros", "Opcao", "Opcao=" & intEsta_Opcao & " And OpcoesFiltros.Web<>0 And Descricao='Ano'", "") = "" Then
                 If LerCampoTabela("OpcoesCampos", "Opcao", "Opcao=" & intEsta_Opcao & " And Campo='Ano'", "") = "" Then
                     strSql = "Insert into OpcoesCampos(Opcao, Campo, Descricao, Tipo) values(" & intEsta_Opcao & ", 'Ano', 'Ano', 1)"
-                    intAno = DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(strSql)
+                    lngRegistos = DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(strSql)
                 End If
             End If
 
@@ -83,7 +83,7 @@ Partial Class RelatorioAnual
                 If IsDBNull(dtsSql.Rows(i - 1)("ValorFiltro")) Then strValorFiltro = "" Else strValorFiltro = "" & CStr(dtsSql.Rows(i - 1)("ValorFiltro"))
 
                 If i = 1 Then
-                    If CDbl(Val(dtsSql.Rows(i - 1)("Tipo"))) = 2 And Not Right(dtsSql.Rows(i - 1)("Campo"), 1) = ")" Then
+                    If Val(dtsSql.Rows(i - 1)("Tipo")) = 2 And Not Right(dtsSql.Rows(i - 1)("Campo"), 1) = ")" Then
                         txtFiltroData1.Visible = True
                         txtFiltroData1.Text = strValorFiltro
                         txtFiltroValor1.Text = ""
@@ -97,7 +97,7 @@ Partial Class RelatorioAnual
                     txtFiltroValor1.Focus()
                 Else
                     If i = 2 Then
-                        If CDbl(Val(dtsSql.Rows(i - 1)("Tipo"))) = 2 And Not Right(dtsSql.Rows(i - 1)("Campo"), 1) = ")" Then
+                        If Val(dtsSql.Rows(i - 1)("Tipo")) = 2 And Not Right(dtsSql.Rows(i - 1)("Campo"), 1) = ")" Then
                             txtFiltroData2.Visible = True
                             txtFiltroData2.Text = strValorFiltro
                             txtFiltroValor2.Text = ""
@@ -111,7 +111,7 @@ Partial Class RelatorioAnual
 
                     Else
                         If i = 3 Then
-                            If CDbl(Val(dtsSql.Rows(i - 1)("Tipo"))) = 2 And Not Right(dtsSql.Rows(i - 1)("Campo"), 1) = ")" Then
+                            If Val(dtsSql.Rows(i - 1)("Tipo")) = 2 And Not Right(dtsSql.Rows(i - 1)("Campo"), 1) = ")" Then
                                 txtFiltroData3.Visible = True
                                 txtFiltroData3.Text = strValorFiltro
                                 txtFiltroValor3.Text = ""
@@ -124,7 +124,7 @@ Partial Class RelatorioAnual
                             LabelValor3.Text = strValorDescricao & " " & strDescricaoOperador & ":"
                         Else
                             If i = 4 Then
-                                If CDbl(Val(dtsSql.Rows(i - 1)("Tipo"))) = 2 And Not Right(dtsSql.Rows(i - 1)("Campo"), 1) = ")" Then
+                                If Val(dtsSql.Rows(i - 1)("Tipo")) = 2 And Not Right(dtsSql.Rows(i - 1)("Campo"), 1) = ")" Then
                                     txtFiltroData4.Visible = True
                                     txtFiltroData4.Text = strValorFiltro
                                     txtFiltroValor4.Text = ""
@@ -137,7 +137,7 @@ Partial Class RelatorioAnual
                                 LabelValor4.Text = strValorDescricao & " " & strDescricaoOperador & ":"
                             Else
                                 If i = 5 Then
-                                    If CDbl(Val(dtsSql.Rows(i - 1)("Tipo"))) = 2 And Not Right(dtsSql.Rows(i - 1)("Campo"), 1) = ")" Then
+                                    If Val(dtsSql.Rows(i - 1)("Tipo")) = 2 And Not Right(dtsSql.Rows(i - 1)("Campo"), 1) = ")" Then
                                         txtFiltroData5.Visible = True
                                         txtFiltroData5.Text = strValorFiltro
                                         txtFiltroValor5.Text = ""
@@ -150,7 +150,7 @@ Partial Class RelatorioAnual
                                     LabelValor5.Text = strValorDescricao & " " & strDescricaoOperador & ":"
                                 Else
                                     If i = 6 Then
-                                        If CDbl(Val(dtsSql.Rows(i - 1)("Tipo"))) = 2 And Not Right(dtsSql.Rows(i - 1)("Campo"), 1) = ")" Then
+                                        If Val(dtsSql.Rows(i - 1)("Tipo")) = 2 And Not Right(dtsSql.Rows(i - 1)("Campo"), 1) = ")" Then
                                             txtFiltroData6.Visible = True
                                             txtFiltroData6.Text = strValorFiltro
                                             txtFiltroValor6.Text = ""
