@@ -164,7 +164,7 @@ Partial Public Class RelatorioAnual
         Dim q As String
         q = "SELECT MeiosMateriaisEntradasLinhas.Preco AS Anual"
         q += " FROM (MeiosMateriaisEntradasLinhas INNER JOIN MeiosMateriaisEntradas ON (MeiosMateriaisEntradasLinhas.Armazem = MeiosMateriaisEntradas.Armazem) AND (MeiosMateriaisEntradasLinhas.Entrada = MeiosMateriaisEntradas.Entrada)) INNER JOIN MeiosMateriais ON MeiosMateriaisEntradasLinhas.CodigoMaterial = MeiosMateriais.CodigoMaterial"
-        q += " Where MeiosMateriais.CodigoTipo=9 And MeiosMateriaisEntradas.TipoEntrada=10 And And MeiosMateriaisEntradasLinhas.Preco>0"
+        q += " Where MeiosMateriais.CodigoTipo=9 And MeiosMateriaisEntradas.TipoEntrada=10 And MeiosMateriaisEntradasLinhas.Preco>0"
         q += " And MeiosMateriaisEntradasLinhas.Data>='" & Format(DataMovimento, "yyyy-MM-dd") & "'"
         q += " And MeiosMateriaisEntradasLinhas.Data<='" & Format(DataMovimento, "yyyy-MM-dd") & "'"
 
