@@ -490,8 +490,8 @@ ErrorHandler:
     End Sub
 
     ''' <summary>
-    ''' Shows the staff list and its label only when the chosen material has CodigoTipo 7. Nothing
-    ''' here hides them again when another material is chosen.
+    ''' Shows the staff list and its label when the chosen material has CodigoTipo 7. Choosing a
+    ''' material of a type outside 6 to 8, the types saved with an employee, hides them again.
     ''' </summary>
     Protected Sub ActualizacboNumeroEmpregado()
         Dim lngCodigoMaterialCodigo As String, intcodigoTipo As Integer
@@ -500,10 +500,13 @@ ErrorHandler:
             lngCodigoMaterialCodigo = (Me.cboCodigoMaterialDescricao.SelectedValue)
             ' Single quotes in the code are doubled so the value stays inside the SQL string
             ' literal.
-            intcodigoTipo = DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select MeiosMateriais.CodigoTipo From MeiosMateriais Where MeiosMateriais.codigoMaterial='" & Replace(lngCodigoMaterialCodigo, "'", "''") & "'") & ""
+            intcodigoTipo = Val(DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select MeiosMateriais.CodigoTipo From MeiosMateriais Where MeiosMateriais.codigoMaterial='" & Replace(lngCodigoMaterialCodigo, "'", "''") & "'") & "")
             If intcodigoTipo = 7 Then
                 Me.RotuloCondomino.Visible = True
                 Me.cboNumeroEmpregado.Visible = True
+            ElseIf intcodigoTipo < 6 Or intcodigoTipo > 8 Then
+                Me.RotuloCondomino.Visible = False
+                Me.cboNumeroEmpregado.Visible = False
             End If
         End If
 
