@@ -95,7 +95,7 @@ Partial Class Refeicoes
                             "FROM Refeicoes INNER JOIN (Pessoal INNER JOIN (FixaTipoRefeicao INNER JOIN (Cursos RIGHT JOIN (CursosAccoes RIGHT JOIN (RefeicoesUtente LEFT JOIN PessoalIefp ON RefeicoesUtente.NumeroEmpregado = PessoalIefp.NumeroEmpregado) ON (CursosAccoes.Accao = PessoalIefp.Accao) AND (CursosAccoes.Curso = PessoalIefp.Curso)) ON Cursos.Curso = CursosAccoes.Curso) ON FixaTipoRefeicao.TipoRefeicao = RefeicoesUtente.TipoRefeicao) ON Pessoal.NumeroEmpregado = RefeicoesUtente.NumeroEmpregado) ON Refeicoes.Refeicao = RefeicoesUtente.Refeicao"
 
             strSqlSelectExport = strSqlSelect
-            If lngNumeroEmpregado <> 0 Then
+            If lngNumeroEmpregado <> 0 AndAlso Not permissoes.Pessoal Then
                 strSqlSelect &= " WHERE RefeicoesUtente.NumeroEmpregado=" & lngNumeroEmpregado
                 strSqlSelectExport &= " WHERE RefeicoesUtente.NumeroEmpregado=" & lngNumeroEmpregado
             ElseIf permissoes.Pessoal Then
