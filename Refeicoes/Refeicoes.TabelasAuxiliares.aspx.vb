@@ -326,7 +326,8 @@ Partial Class Refeicoes
     '********************************************************************************
     Private Sub CarregaGrelhaTabelasAuxiliares()
 
-        ' Any error ends the routine silently and leaves the grid bound to its previous data.
+        ' Any error ends the routine with its message in lblMsg and leaves the grid bound to its
+        ' previous data.
         On Error GoTo TrataErro
 
         Dim rsDados As DataTable, rsFiltroGrelha As DataTable, strFiltroGrelha As String
@@ -359,6 +360,9 @@ Partial Class Refeicoes
 
         Exit Sub
 TrataErro:
+        lblMsg.ForeColor = System.Drawing.Color.Red
+        lblMsg.Text = "Erro: " & Err.Description
+        lblMsg.Visible = True
     End Sub
 
     Protected Sub grdDadosTabelasAuxiliares_RowDataBound(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewRowEventArgs) Handles grdDadosTabelasAuxiliares.RowDataBound
@@ -388,7 +392,8 @@ TrataErro:
     '********************************************************************************
     Private Sub CarregaGrelhaOpcoesFiltros()
 
-        ' Any error ends the routine silently and leaves the grid bound to its previous data.
+        ' Any error ends the routine with its message in lblMsg and leaves the grid bound to its
+        ' previous data.
         On Error GoTo TrataErro
 
         Dim rsDados As DataTable, rsFiltroGrelha As DataTable, strFiltroGrelha As String
@@ -410,6 +415,9 @@ TrataErro:
 
         Exit Sub
 TrataErro:
+        lblMsg.ForeColor = System.Drawing.Color.Red
+        lblMsg.Text = "Erro: " & Err.Description
+        lblMsg.Visible = True
     End Sub
 
     '********************************************************************************
@@ -566,9 +574,15 @@ TrataErro:
         ' converted.
         intControlo = oRow.Cells(IndexFiltrosFiltro).Text
         blnFiltroActivo = sender.FindControl("chkFiltroActivo").Checked
-        ' -1 is the Boolean True value for the Web column. CarregaCombosFiltros treats any
-        ' non-zero Web as active.
-        LigacaoFastOLEDB.FastExecNonQuery("UPDATE OpcoesFiltros SET OpcoesFiltros.Web=" & IIf(blnFiltroActivo = True, -1, 0) & " WHERE OpcoesFiltros.Filtro =" & intControlo)
+        If permissoesTabelasAuxiliares.Alterar = True Then
+            ' -1 is the Boolean True value for the Web column. CarregaCombosFiltros treats any
+            ' non-zero Web as active.
+            LigacaoFastOLEDB.FastExecNonQuery("UPDATE OpcoesFiltros SET OpcoesFiltros.Web=" & IIf(blnFiltroActivo = True, -1, 0) & " WHERE OpcoesFiltros.Filtro =" & intControlo)
+        Else
+            lblMsg.ForeColor = System.Drawing.Color.Blue
+            lblMsg.Text = "Aviso: Não tem permissão para alterar dados."
+            lblMsg.Visible = True
+        End If
         CarregaGrelhaOpcoesFiltros()
 
     End Sub
