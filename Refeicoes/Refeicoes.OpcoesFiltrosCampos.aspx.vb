@@ -37,6 +37,9 @@ Partial Class Refeicoes
         Me.grdDadosOpcoesFiltrosCampos.DataBind()
         Exit Sub
 eTrata:
+        Me.lblMsg.ForeColor = Color.Red
+        Me.lblMsg.Text = "Erro: " & Err.Description
+        Me.lblMsg.Visible = True
     End Sub
 
     Protected Sub grdDadosOpcoesFiltrosCampos_RowDeleting(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewDeleteEventArgs) Handles grdDadosOpcoesFiltrosCampos.RowDeleting
