@@ -95,7 +95,9 @@ L0:
         cboRefeicao.DataBind()
         Exit Sub
 L0:
-
+        lblMsg.ForeColor = Drawing.Color.Red
+        lblMsg.Text = "Erro: " & Err.Description
+        lblMsg.Visible = True
     End Sub
 
     Private Sub CarregaComboUtente(ByVal txtIndex As String, ByVal lngNumeroEmpregado As Long)
@@ -187,7 +189,7 @@ L0:
 
         If cboProximaRefeicao.SelectedValue <> "" Then
             txtCampos = "NumeroEmpregado, TipoRefeicao, Data, DataHora, Refeicao, Efectuada"
-            txtValores = cboUtenteRefeicao.SelectedValue & ", " & cboTipoRefeicao.SelectedValue & ", '" & Format(Now, "yyyy-MM-dd") & "', '" & Format(Now, "yyyy-MM-dd HH:mm:ss") & "', " & cboRefeicao.SelectedValue & ", 0"
+            txtValores = cboUtenteRefeicao.SelectedValue & ", " & cboTipoRefeicao.SelectedValue & ", '" & Format(Now, "yyyy-MM-dd") & "', '" & Format(Now, "yyyy-MM-dd HH:mm:ss") & "', " & cboProximaRefeicao.SelectedValue & ", 0"
             txtInsertSQL = "Insert Into RefeicoesUtente(" & txtCampos & ") Values(" & txtValores & ")"
             lngRecordsAffected = LigacaoFastOLEDB.FastExecNonQuery(txtInsertSQL)
 
