@@ -36,9 +36,8 @@ Partial Class RelatorioAnual
             If TipoMovimento = IndexFiltrosCamposgrdFiltro And txtPagamentosAnual.Visible = True Then
                 NumeroMovimento = ProximoNumero("Entrada", "MeiosMateriaisEntradas", 1, "", 0, 1)
                 CodigoMaterial = TextoSQL(cboCodigoMaterialDescricao.SelectedValue)
-                ' If the material has no row, the scalar plus "" becomes "" and CInt throws
-                ' InvalidCastException before any insert.
-                Tipo = CInt(FastExecScalar("Select MeiosMateriais.CodigoTipo From MeiosMateriais Where MeiosMateriais.codigoMaterial='" & CodigoMaterial & "'") & "")
+                ' A material with no row or no type gives "", which Val turns into type 0.
+                Tipo = Val(FastExecScalar("Select MeiosMateriais.CodigoTipo From MeiosMateriais Where MeiosMateriais.codigoMaterial='" & CodigoMaterial & "'") & "")
                 ReDim Parte(10)
                 Parte(0) = "Insert Into MeiosMateriaisEntradas(Entrada, Armazem, TipoEntrada, Data, NumeroEmpregado) Values("
                 Parte(1) = NumeroMovimento
@@ -89,7 +88,7 @@ Partial Class RelatorioAnual
                 If txtReceita.Text <> "" And cboCodigoMaterialDescricao.SelectedValue <> "" Then
                     NumeroMovimento = ProximoNumero("Entrada", "MeiosMateriaisEntradas", 1, "", 0, 1)
                     CodigoMaterial = TextoSQL(cboCodigoMaterialDescricao.SelectedValue)
-                    Tipo = CInt(FastExecScalar("Select MeiosMateriais.CodigoTipo From MeiosMateriais Where MeiosMateriais.codigoMaterial='" & CodigoMaterial & "'") & "")
+                    Tipo = Val(FastExecScalar("Select MeiosMateriais.CodigoTipo From MeiosMateriais Where MeiosMateriais.codigoMaterial='" & CodigoMaterial & "'") & "")
                     ' An employee is linked only for material types 6 or 7 and only when one is
                     ' chosen. Otherwise the header stores 0.
                     If (Tipo = 6 Or Tipo = 7) And cboNumeroEmpregado.Visible And cboNumeroEmpregado.SelectedValue <> "" Then
@@ -172,7 +171,7 @@ Partial Class RelatorioAnual
                 If txtReceita.Text <> "" And cboCodigoMaterialDescricao.SelectedValue <> "" Then
                     NumeroMovimento = ProximoNumero("Entrada", "MeiosMateriaisEntradas", 1, "", 0, 1)
                     CodigoMaterial = TextoSQL(cboCodigoMaterialDescricao.SelectedValue)
-                    Tipo = CInt(FastExecScalar("Select MeiosMateriais.CodigoTipo From MeiosMateriais Where MeiosMateriais.codigoMaterial='" & CodigoMaterial & "'") & "")
+                    Tipo = Val(FastExecScalar("Select MeiosMateriais.CodigoTipo From MeiosMateriais Where MeiosMateriais.codigoMaterial='" & CodigoMaterial & "'") & "")
                     If (Tipo = 6 Or Tipo = 7) And cboNumeroEmpregado.Visible And cboNumeroEmpregado.SelectedValue <> "" Then
                         NumeroEmpregado = CLng(cboNumeroEmpregado.SelectedValue)
                     End If
@@ -274,7 +273,7 @@ Partial Class RelatorioAnual
         If lblOrigemDados.Text = "Relatorio" And txtData.Text <> "" Then
             Data = CDate(txtData.Text)
             CodigoMaterial = TextoSQL(cboCodigoMaterialDescricao.SelectedValue)
-            Tipo = CInt(FastExecScalar("Select MeiosMateriais.CodigoTipo From MeiosMateriais Where MeiosMateriais.codigoMaterial='" & CodigoMaterial & "'") & "")
+            Tipo = Val(FastExecScalar("Select MeiosMateriais.CodigoTipo From MeiosMateriais Where MeiosMateriais.codigoMaterial='" & CodigoMaterial & "'") & "")
             ' Here the employee applies to material types 6 through 8.
             If (Tipo >= 6 And Tipo <= 8) And cboNumeroEmpregado.Visible And cboNumeroEmpregado.SelectedValue <> "" Then
                 NumeroEmpregado = CLng(cboNumeroEmpregado.SelectedValue)
