@@ -72,9 +72,15 @@ Partial Public Class RelatorioAnual
         Dim bolValor As Boolean
         bolValor = sender.FindControl("chkFiltroActivo").Checked
 
-        strQuery = "UPDATE OpcoesFiltros SET OpcoesFiltros.Web=" & IIf(bolValor, -1, 0) & " WHERE OpcoesFiltros.Filtro =" & intFiltro
+        If permissoesTabelasAuxiliares.Alterar Then
+            strQuery = "UPDATE OpcoesFiltros SET OpcoesFiltros.Web=" & IIf(bolValor, -1, 0) & " WHERE OpcoesFiltros.Filtro =" & intFiltro
 
-        Dim linhasAfectadas As Long = LigacaoFastOLEDB.FastExecNonQuery(strQuery)
+            Dim linhasAfectadas As Long = LigacaoFastOLEDB.FastExecNonQuery(strQuery)
+        Else
+            lblMsg.ForeColor = Drawing.Color.Blue
+            lblMsg.Text = "Aviso: Não tem permissão para alterar dados."
+            lblMsg.Visible = True
+        End If
 
         CarregaGrelhaOpcoesFiltros()
 
@@ -120,7 +126,9 @@ Partial Public Class RelatorioAnual
         Exit Sub
 
 TrataErro:
-
+        lblMsg.ForeColor = Drawing.Color.Red
+        lblMsg.Text = "Erro: " & Err.Description
+        lblMsg.Visible = True
     End Sub
 
     Protected Sub grdDadosOpcoesFiltrosCampos_RowDeleting(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewDeleteEventArgs) Handles grdDadosOpcoesFiltrosCampos.RowDeleting
