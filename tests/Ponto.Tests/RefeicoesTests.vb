@@ -133,6 +133,10 @@ Public Class RefeicoesTests
         Evento(N, "txtFiltro", "7001")
         Assert.Contains("<td>Utente Tres</td>", N.Pagina)
         Assert.DoesNotContain("Utente Sete", N.Pagina)
+        ' Another employee's number in the address does not widen it either.
+        N.Abrir(Pagina & "?EmpregadoEdicao=7001")
+        Assert.Contains("<td>Utente Tres</td>", N.Pagina)
+        Assert.DoesNotContain("Utente Sete", N.Pagina)
     End Sub
 
     <Fact>
@@ -278,6 +282,20 @@ Public Class RefeicoesTests
         Evento(N, "grdDadosTabelasAuxiliares", Argumento:="Delete$" & Linha(N, "grdDadosTabelasAuxiliares", "Fruta"))
         Assert.Equal("Aviso: Não tem permissão para eliminar dados.", Mensagem(N))
         Assert.Equal("1", Ler("Select Count(*) From Refeicoes Where Refeicao=7002"))
+    End Sub
+
+    <Fact>
+    Public Sub ActivarFiltroSemPermissao()
+        Dados()
+        Filtro("Nome", 7, "?")
+        Navegador.Exec("Update OpcoesFiltros Set Web=0 Where Filtro=7001",
+             "Insert Into Pessoal(NumeroEmpregado, Nome, CentroCusto) Values(7004, 'Utente Quatro', '1')")
+        Direitos(7004, 0, 0, 0)
+        Dim N As Navegador = Navegador.Entrar(Pagina, 7004)
+        N.Clicar("btnTabelasAuxiliares")
+        Evento(N, NaLinha(N, "grdDadosOpcoesFiltros", Linha(N, "grdDadosOpcoesFiltros", "Filtro 7001"), "chkFiltroActivo"), "on")
+        Assert.Equal("Aviso: Não tem permissão para alterar dados.", Mensagem(N))
+        Assert.Equal("0", Ler("Select Web From OpcoesFiltros Where Filtro=7001"))
     End Sub
 
     <Fact>

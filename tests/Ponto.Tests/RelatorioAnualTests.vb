@@ -1,5 +1,5 @@
 ' Tests of the condominium annual report (Condominios/RelatorioAnual.aspx) through the running site,
-' signed in as employee 1. Each test works on its own year (2071..2084) and the items RAQ, RAL, RAS, RAD.
+' signed in as employee 1. Each test works on its own year (2071..2085) and the items RAQ, RAL, RAS, RAD, RAN.
 Imports System.Collections.Generic
 Imports System.Net
 Imports System.Text.RegularExpressions
@@ -170,6 +170,20 @@ Public Class RelatorioAnualTests
         N.Clicar("btnNovoRegisto", "txtData", "10-10-2072", "cboCodigoMaterialDescricao", "RAQ", "txtReceita", "70")
         Assert.Equal(70, Soma(True, 10, "RAQ", 2072))
         Assert.Equal("70,00 €", Celulas(N, "grdDadosPrevisao", "Quotas")(4))
+    End Sub
+
+    <Fact>
+    Public Sub Inserir_MaterialSemTipo_OcultaOCondominoEGrava()
+        Ano(2085)
+        Navegador.Exec("Delete From MeiosMateriais Where CodigoMaterial='RAN'", "Insert Into MeiosMateriais(CodigoMaterial, Descricao) Values('RAN', 'Sem tipo')")
+        Dim N As Navegador = Abrir("2085")
+        N.Clicar("lnkInserir")
+        N.Enviar("cboCodigoMaterialDescricao", New Dictionary(Of String, String) From {{"cboCodigoMaterialDescricao", "RAQ"}}, Evento:=True)
+        Assert.Contains("name=""cboNumeroEmpregado""", N.Pagina)
+        N.Enviar("cboCodigoMaterialDescricao", New Dictionary(Of String, String) From {{"cboCodigoMaterialDescricao", "RAN"}}, Evento:=True)
+        Assert.DoesNotContain("name=""cboNumeroEmpregado""", N.Pagina)
+        N.Clicar("btnNovoRegisto", "txtData", "15-07-2085", "txtReceita", "5")
+        Assert.Equal(5, Soma(True, 11, "RAN", 2085))
     End Sub
 
     <Fact>
