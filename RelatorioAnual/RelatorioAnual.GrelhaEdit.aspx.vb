@@ -10,14 +10,14 @@ Partial Public Class RelatorioAnual
         Dim objDA As New LigacaoOLEDB
         Dim objDTDados As New DataTable
         Dim objDT As New DataTable
-        Dim dData1 As Date
-        Dim dData2 As Date
+        Dim dDataFim As Date
+        Dim dDataInicio As Date
         Dim lngAno As Integer
         Dim lResult As Long
         Dim strSQLStr As String = ""
-        Dim strSelectR1 As String = ""
+        Dim strSelectReceitas As String = ""
         Dim strDespesas As String = ""
-        Dim strSelectD1 As String = ""
+        Dim strSelectDespesas As String = ""
         Dim strOrdem As String = ""
         Dim strAbrirNegritoGrelha As String = "<FONT style=""BACKGROUND-COLOR: #330099"" color=""#ffffff"">"
         Dim strFecharNegritoGrelha As String = "</FONT>"
@@ -58,75 +58,75 @@ Partial Public Class RelatorioAnual
                                                                         txtFiltroValor6.Text, txtFiltroData6.Text, _
                                                                         "")
                 If transacoes.Split(CChar(";"))(2) <> "" Then
-                    dData2 = CDate(transacoes.Split(CChar(";"))(2))
+                    dDataInicio = CDate(transacoes.Split(CChar(";"))(2))
                 End If
-                If dData2 = Nothing Then
-                    dData2 = Now
+                If dDataInicio = Nothing Then
+                    dDataInicio = Now
                 End If
                 If transacoes.Split(CChar(";"))(3) <> "" Then
-                    dData1 = CDate(transacoes.Split(CChar(";"))(3))
+                    dDataFim = CDate(transacoes.Split(CChar(";"))(3))
                 Else
-                    dData1 = CDate(Year(dData2) & "-" & "12" & "-" & "31")
+                    dDataFim = CDate(Year(dDataInicio) & "-" & "12" & "-" & "31")
                 End If
                 If transacoes.Split(CChar(";"))(12) <> "" Then
                     lngAno = CInt(transacoes.Split(CChar(";"))(12))
                 End If
-                If LigacaoFastOLEDB.FastExecScalar("Select Top 1 DataInicio From MesesAberturaFecho Where MesesAberturaFecho.Ano=" & Year(dData2)) & "" = "" Then
+                If LigacaoFastOLEDB.FastExecScalar("Select Top 1 DataInicio From MesesAberturaFecho Where MesesAberturaFecho.Ano=" & Year(dDataInicio)) & "" = "" Then
                     lResult = LigacaoFastOLEDB.FastExecNonQuery("Insert Into MesesAberturaFecho(Ano, Mes, Situacao, Abertura, DataInicio, DataFim) " & _
-                                                                "Values(" & Year(dData2) & ", 1, 1, " & _
+                                                                "Values(" & Year(dDataInicio) & ", 1, 1, " & _
                                                                 "'" & Format$(Now, "yyyy-MM-dd") & "', " & _
-                                                                "'" & Format$(CDate(Year(dData2) & "-" & "01" & "-" & "01"), "yyyy-MM-dd") & "', " & _
-                                                                "'" & Format$(CDate(Year(dData2) & "-" & "12" & "-" & "31"), "yyyy-MM-dd") & "')")
+                                                                "'" & Format$(CDate(Year(dDataInicio) & "-" & "01" & "-" & "01"), "yyyy-MM-dd") & "', " & _
+                                                                "'" & Format$(CDate(Year(dDataInicio) & "-" & "12" & "-" & "31"), "yyyy-MM-dd") & "')")
                 End If
 
                 If lngAno > 0 Then
                     lblDataInicioAno.Text = CStr(LigacaoFastOLEDB.FastExecScalar("Select Top 1 DataInicio From MesesAberturaFecho Where MesesAberturaFecho.Ano=" & lngAno))
                     lblDataFimAno.Text = CStr(LigacaoFastOLEDB.FastExecScalar("Select Top 1 DataFim From MesesAberturaFecho Where MesesAberturaFecho.Ano=" & lngAno))
                 Else
-                    lblDataInicioAno.Text = CStr(LigacaoFastOLEDB.FastExecScalar("Select Top 1 DataInicio From MesesAberturaFecho Where MesesAberturaFecho.Ano=" & Year(dData2)))
-                    lblDataFimAno.Text = CStr(LigacaoFastOLEDB.FastExecScalar("Select Top 1 DataFim From MesesAberturaFecho Where MesesAberturaFecho.Ano=" & Year(dData1)))
+                    lblDataInicioAno.Text = CStr(LigacaoFastOLEDB.FastExecScalar("Select Top 1 DataInicio From MesesAberturaFecho Where MesesAberturaFecho.Ano=" & Year(dDataInicio)))
+                    lblDataFimAno.Text = CStr(LigacaoFastOLEDB.FastExecScalar("Select Top 1 DataFim From MesesAberturaFecho Where MesesAberturaFecho.Ano=" & Year(dDataFim)))
                 End If
             End If
 
-            strSelectR1 = " SELECT"
+            strSelectReceitas = " SELECT"
             If Val(lblTipoMovimento.Text) = 10 Then
-                strSelectR1 += " Case when MeiosMateriais.CodigoTipo In(6) Then 0 Else Case when MeiosMateriais.CodigoTipo In(9) Then 3 Else 4 End End As Ordem"
+                strSelectReceitas += " Case when MeiosMateriais.CodigoTipo In(6) Then 0 Else Case when MeiosMateriais.CodigoTipo In(9) Then 3 Else 4 End End As Ordem"
             Else
-                strSelectR1 += " 1 As Ordem"
+                strSelectReceitas += " 1 As Ordem"
             End If
-            strSelectR1 += ", 1 As Tipo, MeiosMateriaisEntradas.Entrada As Movimento, " & _
+            strSelectReceitas += ", 1 As Tipo, MeiosMateriaisEntradas.Entrada As Movimento, " & _
                     "(Select Top 1 MesesAberturaFecho.Ano From MesesAberturaFecho Where " & _
                     "MeiosMateriaisEntradas.Data>=MesesAberturaFecho.DataInicio And " & _
                     "MeiosMateriaisEntradas.Data<=MesesAberturaFecho.DataFim) As Ano, " & _
                     "MeiosMateriaisEntradas.Data, MeiosMateriaisEntradas.IdObjecto,"
-            strSelectR1 += " MeiosMateriais.Descricao + Case When MeiosMateriaisEntradas.NumeroEmpregado>0 Then ' - ' + (Select Pessoal.Nome From Pessoal Where Pessoal.NumeroEmpregado=MeiosMateriaisEntradas.NumeroEmpregado) Else '' End  As Descricao,"
-            strSelectR1 += " MeiosMateriaisEntradasLinhas.Contador, MeiosMateriaisEntradasLinhas.CodigoMaterial, MeiosMateriaisEntradasLinhas.UnidadeMovimentacao, MeiosMateriaisEntradasLinhas.Quantidade As QuantidadeEntrada, Null As QuantidadeSaida,"
-            strSelectR1 += " MeiosMateriaisEntradasLinhas.Preco As Receita, Null As Despesa, '' As Saldo, MeiosMateriaisEntradas.NumeroEmpregado"
-            strSelectR1 += " FROM MeiosMateriais INNER JOIN (MeiosMateriaisEntradasLinhas INNER JOIN MeiosMateriaisEntradas ON MeiosMateriaisEntradasLinhas.Entrada = MeiosMateriaisEntradas.Entrada And MeiosMateriaisEntradasLinhas.Armazem = MeiosMateriaisEntradas.Armazem) ON MeiosMateriais.CodigoMaterial = MeiosMateriaisEntradasLinhas.CodigoMaterial"
-            strSelectR1 += " Where MeiosMateriaisEntradas.TipoEntrada=" & lblTipoMovimento.Text & " And MeiosMateriaisEntradas.Armazem='" & strArmazem & "'"
+            strSelectReceitas += " MeiosMateriais.Descricao + Case When MeiosMateriaisEntradas.NumeroEmpregado>0 Then ' - ' + (Select Pessoal.Nome From Pessoal Where Pessoal.NumeroEmpregado=MeiosMateriaisEntradas.NumeroEmpregado) Else '' End  As Descricao,"
+            strSelectReceitas += " MeiosMateriaisEntradasLinhas.Contador, MeiosMateriaisEntradasLinhas.CodigoMaterial, MeiosMateriaisEntradasLinhas.UnidadeMovimentacao, MeiosMateriaisEntradasLinhas.Quantidade As QuantidadeEntrada, Null As QuantidadeSaida,"
+            strSelectReceitas += " MeiosMateriaisEntradasLinhas.Preco As Receita, Null As Despesa, '' As Saldo, MeiosMateriaisEntradas.NumeroEmpregado"
+            strSelectReceitas += " FROM MeiosMateriais INNER JOIN (MeiosMateriaisEntradasLinhas INNER JOIN MeiosMateriaisEntradas ON MeiosMateriaisEntradasLinhas.Entrada = MeiosMateriaisEntradas.Entrada And MeiosMateriaisEntradasLinhas.Armazem = MeiosMateriaisEntradas.Armazem) ON MeiosMateriais.CodigoMaterial = MeiosMateriaisEntradasLinhas.CodigoMaterial"
+            strSelectReceitas += " Where MeiosMateriaisEntradas.TipoEntrada=" & lblTipoMovimento.Text & " And MeiosMateriaisEntradas.Armazem='" & strArmazem & "'"
             If strOrigemDados = "Previsao" Then
-                strSelectR1 += "And MeiosMateriais.CodigoTipo In(6)" 'R
+                strSelectReceitas += "And MeiosMateriais.CodigoTipo In(6)" 'R
             ElseIf strOrigemDados = "Pagamentos" Then
-                strSelectR1 += "And MeiosMateriais.CodigoTipo In(9)" 'P
+                strSelectReceitas += "And MeiosMateriais.CodigoTipo In(9)" 'P
             ElseIf strOrigemDados = "ContaPrazo" Then
-                strSelectR1 += "And MeiosMateriais.CodigoTipo In(10)" 'C.P.
+                strSelectReceitas += "And MeiosMateriais.CodigoTipo In(10)" 'C.P.
             End If
 
-            strSelectD1 = "SELECT 1 As Ordem, 2 As Tipo, MeiosMateriaisSaidas.Saida As Movimento, " & _
+            strSelectDespesas = "SELECT 1 As Ordem, 2 As Tipo, MeiosMateriaisSaidas.Saida As Movimento, " & _
                     "(Select Top 1 MesesAberturaFecho.Ano From MesesAberturaFecho Where " & _
                     "MeiosMateriaisSaidas.Data>=MesesAberturaFecho.DataInicio And " & _
                     "MeiosMateriaisSaidas.Data<=MesesAberturaFecho.DataFim) As Ano, " & _
                     "MeiosMateriaisSaidas.Data, MeiosMateriaisSaidas.IdObjecto,"
-            strSelectD1 += " (Select MeiosMateriais.Descricao From MeiosMateriais Where MeiosMateriais.CodigoMaterial=MeiosMateriaisSaidasLinhas.CodigoMaterial) + Case When MeiosMateriaisSaidas.NumeroEmpregado>0 Then ' - ' + (Select Pessoal.Nome From Pessoal Where Pessoal.NumeroEmpregado=MeiosMateriaisSaidas.NumeroEmpregado) Else '' End  As Descricao,"
-            strSelectD1 += " Null As Contador, MeiosMateriaisSaidasLinhas.CodigoMaterial, MeiosMateriaisSaidasLinhas.UnidadeMovimentacao, Null As QuantidadeEntrada, MeiosMateriaisSaidasLinhas.Quantidade as QuantidadeSaida,"
-            strSelectD1 += " Null As Receita, MeiosMateriaisSaidasLinhas.Preco As Despesa, '' As Saldo, MeiosMateriaisSaidas.NumeroEmpregado"
-            strSelectD1 += " FROM MeiosMateriaisSaidasLinhas INNER JOIN MeiosMateriaisSaidas ON MeiosMateriaisSaidasLinhas.Saida = MeiosMateriaisSaidas.Saida And MeiosMateriaisSaidasLinhas.Armazem = MeiosMateriaisSaidas.Armazem"
-            strSelectD1 += " Where MeiosMateriaisSaidas.TipoSaida=" & lblTipoMovimento.Text & " And MeiosMateriaisSaidas.Armazem='" & strArmazem & "'"
+            strSelectDespesas += " (Select MeiosMateriais.Descricao From MeiosMateriais Where MeiosMateriais.CodigoMaterial=MeiosMateriaisSaidasLinhas.CodigoMaterial) + Case When MeiosMateriaisSaidas.NumeroEmpregado>0 Then ' - ' + (Select Pessoal.Nome From Pessoal Where Pessoal.NumeroEmpregado=MeiosMateriaisSaidas.NumeroEmpregado) Else '' End  As Descricao,"
+            strSelectDespesas += " Null As Contador, MeiosMateriaisSaidasLinhas.CodigoMaterial, MeiosMateriaisSaidasLinhas.UnidadeMovimentacao, Null As QuantidadeEntrada, MeiosMateriaisSaidasLinhas.Quantidade as QuantidadeSaida,"
+            strSelectDespesas += " Null As Receita, MeiosMateriaisSaidasLinhas.Preco As Despesa, '' As Saldo, MeiosMateriaisSaidas.NumeroEmpregado"
+            strSelectDespesas += " FROM MeiosMateriaisSaidasLinhas INNER JOIN MeiosMateriaisSaidas ON MeiosMateriaisSaidasLinhas.Saida = MeiosMateriaisSaidas.Saida And MeiosMateriaisSaidasLinhas.Armazem = MeiosMateriaisSaidas.Armazem"
+            strSelectDespesas += " Where MeiosMateriaisSaidas.TipoSaida=" & lblTipoMovimento.Text & " And MeiosMateriaisSaidas.Armazem='" & strArmazem & "'"
 
             If strOrigemDados = "Previsao" Then
-                strSQLStr = "Select * From ( " & strSelectR1 & " Union " & strSelectD1 & ") As ReceitasDespesas" & IIf(strFiltro2 <> "", " Where " & strFiltro2, "")
+                strSQLStr = "Select * From ( " & strSelectReceitas & " Union " & strSelectDespesas & ") As ReceitasDespesas" & IIf(strFiltro2 <> "", " Where " & strFiltro2, "")
             Else
-                strSQLStr = "Select * From ( " & strSelectR1 & ") As ReceitasDespesas" & IIf(strFiltro2 <> "", " Where " & strFiltro2, "")
+                strSQLStr = "Select * From ( " & strSelectReceitas & ") As ReceitasDespesas" & IIf(strFiltro2 <> "", " Where " & strFiltro2, "")
             End If
             strOrdem = LigacaoFastOLEDB.FastExecScalar("Select OpcoesFiltros.Ordenacao from OpcoesFiltros Where OpcoesFiltros.Filtro=" & Val(txtFiltro.Text)) & ""
             If strOrdem <> "" Then

@@ -11,11 +11,11 @@ Partial Public Class RelatorioAnual
     ''' their data.
     ''' </summary>
     Private Sub CarregaGrelha()
-        Dim LigacaoOleDb01 As LigacaoOLEDB
-        LigacaoOleDb01 = New LigacaoOLEDB
+        Dim LigacaoOleDb As LigacaoOLEDB
+        LigacaoOleDb = New LigacaoOLEDB
 
-        Dim dtDados01 As DataTable
-        dtDados01 = New DataTable
+        Dim dtDadosRelatorio As DataTable
+        dtDadosRelatorio = New DataTable
         Dim dtDadosPrevisao As DataTable
         dtDadosPrevisao = New DataTable
         Dim dtDadosPagamentos As DataTable
@@ -25,20 +25,20 @@ Partial Public Class RelatorioAnual
 
         Dim lngRetorno As Long
         Dim strSQlSelect As String = ""
-        Dim strSQlSelect4 As String = ""
+        Dim strSQlSelectPagamentos As String = ""
         Dim strSQlSelectExport As String
         Dim strSQlSelectExportHeader As String = ""
 
-        Dim strSQlSelect2Entradas As String = ""
-        Dim strSQLSelect2Saidas As String = ""
-        Dim strSQlSelect3Entradas As String = ""
-        Dim strSQlSelect3Saidas As String = ""
+        Dim strSQlSelectEntradas As String = ""
+        Dim strSQlSelectSaidas As String = ""
+        Dim strSQlSelectPrevisaoEntradas As String = ""
+        Dim strSQlSelectPrevisaoSaidas As String = ""
 
-        Dim strSQlSelect3 As String = ""
-        Dim strSQlSelect3Exp As String
-        Dim strSQlSelect5 As String = ""
+        Dim strSQlSelectPrevisao As String = ""
+        Dim strSQlSelectPrevisaoExp As String
+        Dim strSQlSelectContaPrazo As String = ""
         Dim strSQlSelectTotais As String = ""
-        Dim strSQlSelectTotais3 As String
+        Dim strSQlSelectTotaisPrevisao As String
 
 
         Dim Dt_Inicio_Periodo, Dt_Fim_Periodo As Date
@@ -140,7 +140,7 @@ Partial Public Class RelatorioAnual
             ' Returns the Pessoal names for every distinct NumeroEmpregado with a type 0 or 11
             ' entry of the material between the two dates, both inclusive. Names are ordered by
             ' number and joined by ' ; ', e.g. numbers 3 and 7 give "<name of 3> ; <name of 7>".
-            ' It must exist before grid 01 is filled, because that query calls it.
+            ' It must exist before the report grid is filled, because that query calls it.
             SqlInsereFiltro = SqlInsereFiltro & " RETURNS VARCHAR(100)"
             SqlInsereFiltro = SqlInsereFiltro & " AS"
             SqlInsereFiltro = SqlInsereFiltro & " BEGIN "
@@ -217,7 +217,7 @@ Partial Public Class RelatorioAnual
             lngRetorno = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SqlInsereFiltro)
 
             ' relatório
-            strSQlSelect2Entradas = "SELECT 0 AS Ordem, 0 AS Tipo, MeiosMateriais.ImprimirEtiquetas As Ordem2, Min(MeiosMateriaisEntradasLinhas.Data) As Data, MeiosMateriais.CodigoEstrutura, MeiosMateriais.CodigoMaterial," & _
+            strSQlSelectEntradas = "SELECT 0 AS Ordem, 0 AS Tipo, MeiosMateriais.ImprimirEtiquetas As Ordem2, Min(MeiosMateriaisEntradasLinhas.Data) As Data, MeiosMateriais.CodigoEstrutura, MeiosMateriais.CodigoMaterial," & _
                                     " MeiosMateriais.Descricao + Case When MeiosMateriais.CodigoTipo=7 And Max(MeiosMateriaisEntradas.NumeroEmpregado)>0 Then ' - ' + dbo.NomeCondominosEntradas(MeiosMateriais.CodigoMaterial,'" & Format(Dt_Inicio_Periodo, "yyyy-MM-dd") & "','" & Format(Dt_Fim_Periodo, "yyyy-MM-dd") & "') Else '' End  As Descricao," & _
                                     " Null As Totais, Sum(MeiosMateriaisEntradasLinhas.Preco) AS Receita, Null AS Despesa, Max(MeiosMateriaisEntradas.TipoEntrada) As TipoMovimento"
 
@@ -225,61 +225,61 @@ Partial Public Class RelatorioAnual
             ' Type 7 materials with any NumeroEmpregado > 0 get " - " and the owners' names
             ' appended. Entries of types 0 and 11 collapse into one row per material, with
             ' TipoMovimento set to the larger type.
-            strSQlSelect2Entradas = strSQlSelect2Entradas & " FROM (MeiosMateriaisEntradasLinhas INNER JOIN MeiosMateriaisEntradas ON (MeiosMateriaisEntradasLinhas.Armazem = MeiosMateriaisEntradas.Armazem) AND (MeiosMateriaisEntradasLinhas.Entrada = MeiosMateriaisEntradas.Entrada)) INNER JOIN MeiosMateriais ON MeiosMateriaisEntradasLinhas.CodigoMaterial = MeiosMateriais.CodigoMaterial"
-            strSQlSelect2Entradas = strSQlSelect2Entradas & " Where MeiosMateriaisEntradas.Armazem='" & strArmazem & "' And MeiosMateriaisEntradas.TipoEntrada In(0,11)"
-            strSQlSelect2Entradas = strSQlSelect2Entradas & " And MeiosMateriaisEntradasLinhas.Data>='" & Format(Dt_Inicio_Periodo, "yyyy-MM-dd") & "'"
-            strSQlSelect2Entradas = strSQlSelect2Entradas & " And MeiosMateriaisEntradasLinhas.Data<='" & Format(Dt_Fim_Periodo, "yyyy-MM-dd") & "'"
-            strSQlSelect2Entradas = strSQlSelect2Entradas & " GROUP BY MeiosMateriais.ImprimirEtiquetas, MeiosMateriais.CodigoEstrutura, MeiosMateriais.CodigoMaterial, MeiosMateriais.Descricao, MeiosMateriais.CodigoTipo"
+            strSQlSelectEntradas = strSQlSelectEntradas & " FROM (MeiosMateriaisEntradasLinhas INNER JOIN MeiosMateriaisEntradas ON (MeiosMateriaisEntradasLinhas.Armazem = MeiosMateriaisEntradas.Armazem) AND (MeiosMateriaisEntradasLinhas.Entrada = MeiosMateriaisEntradas.Entrada)) INNER JOIN MeiosMateriais ON MeiosMateriaisEntradasLinhas.CodigoMaterial = MeiosMateriais.CodigoMaterial"
+            strSQlSelectEntradas = strSQlSelectEntradas & " Where MeiosMateriaisEntradas.Armazem='" & strArmazem & "' And MeiosMateriaisEntradas.TipoEntrada In(0,11)"
+            strSQlSelectEntradas = strSQlSelectEntradas & " And MeiosMateriaisEntradasLinhas.Data>='" & Format(Dt_Inicio_Periodo, "yyyy-MM-dd") & "'"
+            strSQlSelectEntradas = strSQlSelectEntradas & " And MeiosMateriaisEntradasLinhas.Data<='" & Format(Dt_Fim_Periodo, "yyyy-MM-dd") & "'"
+            strSQlSelectEntradas = strSQlSelectEntradas & " GROUP BY MeiosMateriais.ImprimirEtiquetas, MeiosMateriais.CodigoEstrutura, MeiosMateriais.CodigoMaterial, MeiosMateriais.Descricao, MeiosMateriais.CodigoTipo"
 
-            strSQLSelect2Saidas = "SELECT 1 AS Ordem, 1 AS Tipo, MeiosMateriais.ImprimirEtiquetas As Ordem2, Min(MeiosMateriaisSaidasLinhas.Data) As Data, MeiosMateriais.CodigoEstrutura, MeiosMateriais.CodigoMaterial," & _
+            strSQlSelectSaidas = "SELECT 1 AS Ordem, 1 AS Tipo, MeiosMateriais.ImprimirEtiquetas As Ordem2, Min(MeiosMateriaisSaidasLinhas.Data) As Data, MeiosMateriais.CodigoEstrutura, MeiosMateriais.CodigoMaterial," & _
                                   " MeiosMateriais.Descricao + Case When MeiosMateriais.CodigoTipo=7 And Max(MeiosMateriaisSaidas.NumeroEmpregado)>0 Then ' - ' + dbo.NomeCondominosSaidas(MeiosMateriais.CodigoMaterial,'" & Format(Dt_Inicio_Periodo, "yyyy-MM-dd") & "','" & Format(Dt_Fim_Periodo, "yyyy-MM-dd") & "') Else '' End  As Descricao," & _
                                   " Null As Totais, Null AS Receita, Sum(MeiosMateriaisSaidasLinhas.Preco) AS Despesa, MeiosMateriaisSaidas.TipoSaida As TipoMovimento"
 
             ' Unlike the entries query, this groups by TipoSaida, so a material with exits of both
             ' type 0 and type 11 yields two rows.
-            strSQLSelect2Saidas = strSQLSelect2Saidas & " FROM (MeiosMateriaisSaidasLinhas INNER JOIN MeiosMateriaisSaidas ON (MeiosMateriaisSaidasLinhas.Saida = MeiosMateriaisSaidas.Saida) AND (MeiosMateriaisSaidasLinhas.Armazem = MeiosMateriaisSaidas.Armazem)) INNER JOIN MeiosMateriais ON MeiosMateriaisSaidasLinhas.CodigoMaterial = MeiosMateriais.CodigoMaterial"
-            strSQLSelect2Saidas = strSQLSelect2Saidas & " Where MeiosMateriaisSaidas.Armazem='" & strArmazem & "' And MeiosMateriaisSaidas.TipoSaida In(0,11)"
-            strSQLSelect2Saidas = strSQLSelect2Saidas & " And MeiosMateriaisSaidasLinhas.Data>='" & Format(Dt_Inicio_Periodo, "yyyy-MM-dd") & "'"
-            strSQLSelect2Saidas = strSQLSelect2Saidas & " And MeiosMateriaisSaidasLinhas.Data<='" & Format(Dt_Fim_Periodo, "yyyy-MM-dd") & "'"
-            strSQLSelect2Saidas = strSQLSelect2Saidas & " GROUP BY MeiosMateriais.ImprimirEtiquetas, MeiosMateriais.CodigoEstrutura, MeiosMateriais.CodigoMaterial, MeiosMateriais.Descricao, MeiosMateriais.CodigoTipo, MeiosMateriaisSaidas.TipoSaida"
+            strSQlSelectSaidas = strSQlSelectSaidas & " FROM (MeiosMateriaisSaidasLinhas INNER JOIN MeiosMateriaisSaidas ON (MeiosMateriaisSaidasLinhas.Saida = MeiosMateriaisSaidas.Saida) AND (MeiosMateriaisSaidasLinhas.Armazem = MeiosMateriaisSaidas.Armazem)) INNER JOIN MeiosMateriais ON MeiosMateriaisSaidasLinhas.CodigoMaterial = MeiosMateriais.CodigoMaterial"
+            strSQlSelectSaidas = strSQlSelectSaidas & " Where MeiosMateriaisSaidas.Armazem='" & strArmazem & "' And MeiosMateriaisSaidas.TipoSaida In(0,11)"
+            strSQlSelectSaidas = strSQlSelectSaidas & " And MeiosMateriaisSaidasLinhas.Data>='" & Format(Dt_Inicio_Periodo, "yyyy-MM-dd") & "'"
+            strSQlSelectSaidas = strSQlSelectSaidas & " And MeiosMateriaisSaidasLinhas.Data<='" & Format(Dt_Fim_Periodo, "yyyy-MM-dd") & "'"
+            strSQlSelectSaidas = strSQlSelectSaidas & " GROUP BY MeiosMateriais.ImprimirEtiquetas, MeiosMateriais.CodigoEstrutura, MeiosMateriais.CodigoMaterial, MeiosMateriais.Descricao, MeiosMateriais.CodigoTipo, MeiosMateriaisSaidas.TipoSaida"
 
-            strSQlSelect3Entradas = "SELECT 0 AS Ordem, 0 AS Tipo, MeiosMateriais.ImprimirEtiquetas As Ordem2, Min(MeiosMateriaisEntradasLinhas.Data) As Data, MeiosMateriais.CodigoMaterial As Codigo, MeiosMateriais.Descricao, Null As Totais, Sum(MeiosMateriaisEntradasLinhas.Preco) AS Receita, Null AS Despesa"
+            strSQlSelectPrevisaoEntradas = "SELECT 0 AS Ordem, 0 AS Tipo, MeiosMateriais.ImprimirEtiquetas As Ordem2, Min(MeiosMateriaisEntradasLinhas.Data) As Data, MeiosMateriais.CodigoMaterial As Codigo, MeiosMateriais.Descricao, Null As Totais, Sum(MeiosMateriaisEntradasLinhas.Preco) AS Receita, Null AS Despesa"
             ' Forecast income covers type 10 entries and leaves out material types 9 and 10, which
             ' feed the payment and deposit grids. Its dates fall within the report year's period,
             ' while the label shows the following year.
-            strSQlSelect3Entradas = strSQlSelect3Entradas & " FROM (MeiosMateriaisEntradasLinhas INNER JOIN MeiosMateriaisEntradas ON (MeiosMateriaisEntradasLinhas.Armazem = MeiosMateriaisEntradas.Armazem) AND (MeiosMateriaisEntradasLinhas.Entrada = MeiosMateriaisEntradas.Entrada)) INNER JOIN MeiosMateriais ON MeiosMateriaisEntradasLinhas.CodigoMaterial = MeiosMateriais.CodigoMaterial"
-            strSQlSelect3Entradas = strSQlSelect3Entradas & " Where Not MeiosMateriais.CodigoTipo In(9,10) And MeiosMateriaisEntradas.TipoEntrada=10"
-            strSQlSelect3Entradas = strSQlSelect3Entradas & " And MeiosMateriaisEntradasLinhas.Data>='" & Format(Dt_Inicio_Periodo, "yyyy-MM-dd") & "'"
-            strSQlSelect3Entradas = strSQlSelect3Entradas & " And MeiosMateriaisEntradasLinhas.Data<='" & Format(Dt_Fim_Periodo, "yyyy-MM-dd") & "'"
-            strSQlSelect3Entradas = strSQlSelect3Entradas & " GROUP BY MeiosMateriais.ImprimirEtiquetas, MeiosMateriais.CodigoMaterial, MeiosMateriais.Descricao"
+            strSQlSelectPrevisaoEntradas = strSQlSelectPrevisaoEntradas & " FROM (MeiosMateriaisEntradasLinhas INNER JOIN MeiosMateriaisEntradas ON (MeiosMateriaisEntradasLinhas.Armazem = MeiosMateriaisEntradas.Armazem) AND (MeiosMateriaisEntradasLinhas.Entrada = MeiosMateriaisEntradas.Entrada)) INNER JOIN MeiosMateriais ON MeiosMateriaisEntradasLinhas.CodigoMaterial = MeiosMateriais.CodigoMaterial"
+            strSQlSelectPrevisaoEntradas = strSQlSelectPrevisaoEntradas & " Where Not MeiosMateriais.CodigoTipo In(9,10) And MeiosMateriaisEntradas.TipoEntrada=10"
+            strSQlSelectPrevisaoEntradas = strSQlSelectPrevisaoEntradas & " And MeiosMateriaisEntradasLinhas.Data>='" & Format(Dt_Inicio_Periodo, "yyyy-MM-dd") & "'"
+            strSQlSelectPrevisaoEntradas = strSQlSelectPrevisaoEntradas & " And MeiosMateriaisEntradasLinhas.Data<='" & Format(Dt_Fim_Periodo, "yyyy-MM-dd") & "'"
+            strSQlSelectPrevisaoEntradas = strSQlSelectPrevisaoEntradas & " GROUP BY MeiosMateriais.ImprimirEtiquetas, MeiosMateriais.CodigoMaterial, MeiosMateriais.Descricao"
 
-            strSQlSelect3Saidas = "SELECT 1 AS Ordem, 1 AS Tipo, MeiosMateriais.ImprimirEtiquetas As Ordem2, Min(MeiosMateriaisSaidasLinhas.Data) As Data, MeiosMateriais.CodigoMaterial As codigo, MeiosMateriais.Descricao, Null As Totais, Null AS Receita, Sum(MeiosMateriaisSaidasLinhas.Preco) AS Despesa"
-            strSQlSelect3Saidas = strSQlSelect3Saidas & " FROM (MeiosMateriaisSaidasLinhas INNER JOIN MeiosMateriaisSaidas ON (MeiosMateriaisSaidasLinhas.Saida = MeiosMateriaisSaidas.Saida) AND (MeiosMateriaisSaidasLinhas.Armazem = MeiosMateriaisSaidas.Armazem)) INNER JOIN MeiosMateriais ON MeiosMateriaisSaidasLinhas.CodigoMaterial = MeiosMateriais.CodigoMaterial"
-            strSQlSelect3Saidas = strSQlSelect3Saidas & " Where Not MeiosMateriais.CodigoTipo In(9,10) And MeiosMateriaisSaidas.TipoSaida=10"
-            strSQlSelect3Saidas = strSQlSelect3Saidas & " And MeiosMateriaisSaidasLinhas.Data>='" & Format(Dt_Inicio_Periodo, "yyyy-MM-dd") & "'"
-            strSQlSelect3Saidas = strSQlSelect3Saidas & " And MeiosMateriaisSaidasLinhas.Data<='" & Format(Dt_Fim_Periodo, "yyyy-MM-dd") & "'"
-            strSQlSelect3Saidas = strSQlSelect3Saidas & " GROUP BY MeiosMateriais.ImprimirEtiquetas, MeiosMateriais.CodigoMaterial, MeiosMateriais.Descricao"
+            strSQlSelectPrevisaoSaidas = "SELECT 1 AS Ordem, 1 AS Tipo, MeiosMateriais.ImprimirEtiquetas As Ordem2, Min(MeiosMateriaisSaidasLinhas.Data) As Data, MeiosMateriais.CodigoMaterial As codigo, MeiosMateriais.Descricao, Null As Totais, Null AS Receita, Sum(MeiosMateriaisSaidasLinhas.Preco) AS Despesa"
+            strSQlSelectPrevisaoSaidas = strSQlSelectPrevisaoSaidas & " FROM (MeiosMateriaisSaidasLinhas INNER JOIN MeiosMateriaisSaidas ON (MeiosMateriaisSaidasLinhas.Saida = MeiosMateriaisSaidas.Saida) AND (MeiosMateriaisSaidasLinhas.Armazem = MeiosMateriaisSaidas.Armazem)) INNER JOIN MeiosMateriais ON MeiosMateriaisSaidasLinhas.CodigoMaterial = MeiosMateriais.CodigoMaterial"
+            strSQlSelectPrevisaoSaidas = strSQlSelectPrevisaoSaidas & " Where Not MeiosMateriais.CodigoTipo In(9,10) And MeiosMateriaisSaidas.TipoSaida=10"
+            strSQlSelectPrevisaoSaidas = strSQlSelectPrevisaoSaidas & " And MeiosMateriaisSaidasLinhas.Data>='" & Format(Dt_Inicio_Periodo, "yyyy-MM-dd") & "'"
+            strSQlSelectPrevisaoSaidas = strSQlSelectPrevisaoSaidas & " And MeiosMateriaisSaidasLinhas.Data<='" & Format(Dt_Fim_Periodo, "yyyy-MM-dd") & "'"
+            strSQlSelectPrevisaoSaidas = strSQlSelectPrevisaoSaidas & " GROUP BY MeiosMateriais.ImprimirEtiquetas, MeiosMateriais.CodigoMaterial, MeiosMateriais.Descricao"
 
-            strSQlSelect4 = "SELECT 0 AS Ordem, 0 AS Tipo, MeiosMateriais.ImprimirEtiquetas As Ordem2, Min(MeiosMateriaisEntradasLinhas.Data) As Data, MeiosMateriais.CodigoMaterial As Codigo, MeiosMateriais.Descricao, Sum(MeiosMateriaisEntradasLinhas.Preco) AS Anual, Sum(MeiosMateriaisEntradasLinhas.Preco)/2 AS Prestacao"
+            strSQlSelectPagamentos = "SELECT 0 AS Ordem, 0 AS Tipo, MeiosMateriais.ImprimirEtiquetas As Ordem2, Min(MeiosMateriaisEntradasLinhas.Data) As Data, MeiosMateriais.CodigoMaterial As Codigo, MeiosMateriais.Descricao, Sum(MeiosMateriaisEntradasLinhas.Preco) AS Anual, Sum(MeiosMateriaisEntradasLinhas.Preco)/2 AS Prestacao"
             ' Payments take type 9 materials' forecast entries. Prestacao is half the annual sum,
             ' e.g. 1200 gives 600.
-            strSQlSelect4 = strSQlSelect4 & " FROM (MeiosMateriaisEntradasLinhas INNER JOIN MeiosMateriaisEntradas ON (MeiosMateriaisEntradasLinhas.Armazem = MeiosMateriaisEntradas.Armazem) AND (MeiosMateriaisEntradasLinhas.Entrada = MeiosMateriaisEntradas.Entrada)) INNER JOIN MeiosMateriais ON MeiosMateriaisEntradasLinhas.CodigoMaterial = MeiosMateriais.CodigoMaterial"
-            strSQlSelect4 = strSQlSelect4 & " Where MeiosMateriais.CodigoTipo=9 And MeiosMateriaisEntradas.TipoEntrada=10"
-            strSQlSelect4 = strSQlSelect4 & " And MeiosMateriaisEntradasLinhas.Data>='" & Format(Dt_Inicio_Periodo, "yyyy-MM-dd") & "'"
-            strSQlSelect4 = strSQlSelect4 & " And MeiosMateriaisEntradasLinhas.Data<='" & Format(Dt_Fim_Periodo, "yyyy-MM-dd") & "'"
-            strSQlSelect4 = strSQlSelect4 & " GROUP BY MeiosMateriais.ImprimirEtiquetas, MeiosMateriais.CodigoMaterial, MeiosMateriais.Descricao"
+            strSQlSelectPagamentos = strSQlSelectPagamentos & " FROM (MeiosMateriaisEntradasLinhas INNER JOIN MeiosMateriaisEntradas ON (MeiosMateriaisEntradasLinhas.Armazem = MeiosMateriaisEntradas.Armazem) AND (MeiosMateriaisEntradasLinhas.Entrada = MeiosMateriaisEntradas.Entrada)) INNER JOIN MeiosMateriais ON MeiosMateriaisEntradasLinhas.CodigoMaterial = MeiosMateriais.CodigoMaterial"
+            strSQlSelectPagamentos = strSQlSelectPagamentos & " Where MeiosMateriais.CodigoTipo=9 And MeiosMateriaisEntradas.TipoEntrada=10"
+            strSQlSelectPagamentos = strSQlSelectPagamentos & " And MeiosMateriaisEntradasLinhas.Data>='" & Format(Dt_Inicio_Periodo, "yyyy-MM-dd") & "'"
+            strSQlSelectPagamentos = strSQlSelectPagamentos & " And MeiosMateriaisEntradasLinhas.Data<='" & Format(Dt_Fim_Periodo, "yyyy-MM-dd") & "'"
+            strSQlSelectPagamentos = strSQlSelectPagamentos & " GROUP BY MeiosMateriais.ImprimirEtiquetas, MeiosMateriais.CodigoMaterial, MeiosMateriais.Descricao"
 
-            strSQlSelect5 = "SELECT 0 AS Ordem, 0 AS Tipo, MeiosMateriais.ImprimirEtiquetas As Ordem2, Min(MeiosMateriaisEntradasLinhas.Data) As Data, MeiosMateriais.CodigoMaterial As Codigo, MeiosMateriais.Descricao, Null As Totais, Sum(MeiosMateriaisEntradasLinhas.Preco) AS Receita, Null AS Despesa"
+            strSQlSelectContaPrazo = "SELECT 0 AS Ordem, 0 AS Tipo, MeiosMateriais.ImprimirEtiquetas As Ordem2, Min(MeiosMateriaisEntradasLinhas.Data) As Data, MeiosMateriais.CodigoMaterial As Codigo, MeiosMateriais.Descricao, Null As Totais, Sum(MeiosMateriaisEntradasLinhas.Preco) AS Receita, Null AS Despesa"
             ' Term deposits take type 10 materials' forecast entries.
-            strSQlSelect5 = strSQlSelect5 & " FROM (MeiosMateriaisEntradasLinhas INNER JOIN MeiosMateriaisEntradas ON (MeiosMateriaisEntradasLinhas.Armazem = MeiosMateriaisEntradas.Armazem) AND (MeiosMateriaisEntradasLinhas.Entrada = MeiosMateriaisEntradas.Entrada)) INNER JOIN MeiosMateriais ON MeiosMateriaisEntradasLinhas.CodigoMaterial = MeiosMateriais.CodigoMaterial"
-            strSQlSelect5 = strSQlSelect5 & " Where MeiosMateriais.CodigoTipo=10 And MeiosMateriaisEntradas.TipoEntrada=10"
-            strSQlSelect5 = strSQlSelect5 & " And MeiosMateriaisEntradasLinhas.Data>='" & Format(Dt_Inicio_Periodo, "yyyy-MM-dd") & "'"
-            strSQlSelect5 = strSQlSelect5 & " And MeiosMateriaisEntradasLinhas.Data<='" & Format(Dt_Fim_Periodo, "yyyy-MM-dd") & "'"
-            strSQlSelect5 = strSQlSelect5 & " GROUP BY MeiosMateriais.ImprimirEtiquetas, MeiosMateriais.CodigoMaterial, MeiosMateriais.Descricao"
+            strSQlSelectContaPrazo = strSQlSelectContaPrazo & " FROM (MeiosMateriaisEntradasLinhas INNER JOIN MeiosMateriaisEntradas ON (MeiosMateriaisEntradasLinhas.Armazem = MeiosMateriaisEntradas.Armazem) AND (MeiosMateriaisEntradasLinhas.Entrada = MeiosMateriaisEntradas.Entrada)) INNER JOIN MeiosMateriais ON MeiosMateriaisEntradasLinhas.CodigoMaterial = MeiosMateriais.CodigoMaterial"
+            strSQlSelectContaPrazo = strSQlSelectContaPrazo & " Where MeiosMateriais.CodigoTipo=10 And MeiosMateriaisEntradas.TipoEntrada=10"
+            strSQlSelectContaPrazo = strSQlSelectContaPrazo & " And MeiosMateriaisEntradasLinhas.Data>='" & Format(Dt_Inicio_Periodo, "yyyy-MM-dd") & "'"
+            strSQlSelectContaPrazo = strSQlSelectContaPrazo & " And MeiosMateriaisEntradasLinhas.Data<='" & Format(Dt_Fim_Periodo, "yyyy-MM-dd") & "'"
+            strSQlSelectContaPrazo = strSQlSelectContaPrazo & " GROUP BY MeiosMateriais.ImprimirEtiquetas, MeiosMateriais.CodigoMaterial, MeiosMateriais.Descricao"
 
             ' Union removes duplicate rows, but income and expense rows never merge because their
             ' Ordem differs.
-            strSQlSelect = "Select * From ( " & strSQlSelect2Entradas & " Union " & strSQLSelect2Saidas & ") As ReceitasDespesas"
+            strSQlSelect = "Select * From ( " & strSQlSelectEntradas & " Union " & strSQlSelectSaidas & ") As ReceitasDespesas"
             ' The totals row must list the same columns in the same order as both branches. Union
             ' matches columns by position and takes their names from the first branch, so a column
             ' added to one branch must be added here too. Ordem 2 and Tipo 3 sort it after income
@@ -294,38 +294,38 @@ Partial Public Class RelatorioAnual
             strSQlSelect = strSQlSelect & " Union " & strSQlSelectTotais
             strSQlSelect = strSQlSelect & " Order By Ordem, Tipo, Ordem2"
 
-            strSQlSelect3 = "Select * From ( " & strSQlSelect3Entradas & " Union " & strSQlSelect3Saidas & ") As ReceitasDespesas"
+            strSQlSelectPrevisao = "Select * From ( " & strSQlSelectPrevisaoEntradas & " Union " & strSQlSelectPrevisaoSaidas & ") As ReceitasDespesas"
             ' Same positional rule as the report totals, without CodigoEstrutura and TipoMovimento
             ' because the forecast branches lack them.
-            strSQlSelectTotais3 = " SELECT 2 As Ordem, 3 As Tipo, Null As Ordem2, Null As Data, Null As Codigo, Null As Descricao, 'Totais:' As Totais"
-            strSQlSelectTotais3 = strSQlSelectTotais3 & ", Sum(ReceitasDespesas.Receita) As Receita, Sum(ReceitasDespesas.Despesa) As Despesa"
-            strSQlSelectTotais3 = strSQlSelectTotais3 & " FROM (" & strSQlSelect3 & ") As ReceitasDespesas "
-            strSQlSelect3 = strSQlSelect3 & " Union " & strSQlSelectTotais3
+            strSQlSelectTotaisPrevisao = " SELECT 2 As Ordem, 3 As Tipo, Null As Ordem2, Null As Data, Null As Codigo, Null As Descricao, 'Totais:' As Totais"
+            strSQlSelectTotaisPrevisao = strSQlSelectTotaisPrevisao & ", Sum(ReceitasDespesas.Receita) As Receita, Sum(ReceitasDespesas.Despesa) As Despesa"
+            strSQlSelectTotaisPrevisao = strSQlSelectTotaisPrevisao & " FROM (" & strSQlSelectPrevisao & ") As ReceitasDespesas "
+            strSQlSelectPrevisao = strSQlSelectPrevisao & " Union " & strSQlSelectTotaisPrevisao
 
             strSQlSelectExport = strSQlSelect
             strSQlExp = strSQlSelect
-            strSQlSelect3Exp = strSQlSelect3
+            strSQlSelectPrevisaoExp = strSQlSelectPrevisao
 
             ' Preenche grelha 01
-            LigacaoOleDb01.DataAdapter.SelectCommand.CommandText = strSQlSelect
+            LigacaoOleDb.DataAdapter.SelectCommand.CommandText = strSQlSelect
             ' One adapter serves all four grids by swapping CommandText. Each result goes into its
             ' own DataTable, so the grids never share rows.
-            LigacaoOleDb01.DataAdapter.Fill(dtDados01)
-            grdDadosRelatorio.DataSource = dtDados01
+            LigacaoOleDb.DataAdapter.Fill(dtDadosRelatorio)
+            grdDadosRelatorio.DataSource = dtDadosRelatorio
             grdDadosRelatorio.DataBind()
             ' Preenche grelha Contas a prazo
-            LigacaoOleDb01.DataAdapter.SelectCommand.CommandText = strSQlSelect5
-            LigacaoOleDb01.DataAdapter.Fill(dtDadosContaPrazo)
+            LigacaoOleDb.DataAdapter.SelectCommand.CommandText = strSQlSelectContaPrazo
+            LigacaoOleDb.DataAdapter.Fill(dtDadosContaPrazo)
             grdDadosContaPrazo.DataSource = dtDadosContaPrazo
             grdDadosContaPrazo.DataBind()
             ' Preenche grelha Previsão
-            LigacaoOleDb01.DataAdapter.SelectCommand.CommandText = strSQlSelect3
-            LigacaoOleDb01.DataAdapter.Fill(dtDadosPrevisao)
+            LigacaoOleDb.DataAdapter.SelectCommand.CommandText = strSQlSelectPrevisao
+            LigacaoOleDb.DataAdapter.Fill(dtDadosPrevisao)
             grdDadosPrevisao.DataSource = dtDadosPrevisao
             grdDadosPrevisao.DataBind()
             ' Preenche grelha pagamentos
-            LigacaoOleDb01.DataAdapter.SelectCommand.CommandText = strSQlSelect4
-            LigacaoOleDb01.DataAdapter.Fill(dtDadosPagamentos)
+            LigacaoOleDb.DataAdapter.SelectCommand.CommandText = strSQlSelectPagamentos
+            LigacaoOleDb.DataAdapter.Fill(dtDadosPagamentos)
             grdDadosPagamentos.DataSource = dtDadosPagamentos
             grdDadosPagamentos.DataBind()
 
@@ -333,9 +333,9 @@ Partial Public Class RelatorioAnual
             Relatorios.DefinirSQL(strSQlExp)
             ' Export receives the same SQL the grids were filled with, plus the year text as its
             ' filter.
-            Relatorios.DefinirSQL2(strSQlSelect5)
-            Relatorios.DefinirSQL3(strSQlSelect3Exp)
-            Relatorios.DefinirSQL4(strSQlSelect4)
+            Relatorios.DefinirSQL2(strSQlSelectContaPrazo)
+            Relatorios.DefinirSQL3(strSQlSelectPrevisaoExp)
+            Relatorios.DefinirSQL4(strSQlSelectPagamentos)
             Relatorios.DefinirSqlFiltro(lblAno.Text)
             Relatorios.DefinirTitulo("Documentos")
             Relatorios.DefinirSQLExportacaoHeader(strSQlSelectExportHeader)

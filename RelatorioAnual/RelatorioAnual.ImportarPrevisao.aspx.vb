@@ -54,8 +54,8 @@ Partial Public Class RelatorioAnual
         Dim Armazem As String
         Dim Codigo As String
         Dim DataMovimento As Date
-        Dim s1 As String = "<FONT style=""BACKGROUND-COLOR: #330099"" color=""#ffffff"">"
-        Dim s2 As String = "</FONT>"
+        Dim strAbrirNegritoGrelha As String = "<FONT style=""BACKGROUND-COLOR: #330099"" color=""#ffffff"">"
+        Dim strFecharNegritoGrelha As String = "</FONT>"
 
         Dim STituloEntrada As String
         Dim vTitulosORNEntrada(,) As String
