@@ -67,6 +67,14 @@ Partial Public Module FuncoesWeb
         Return Sql
     End Function
 
+    ''' <summary>
+    ''' Sql, a fragment of CriaFiltro2 or CriaFiltro, with the # around its dates turned into the quotes SQL
+    ''' Server expects; a # typed inside a quoted text is kept.
+    ''' </summary>
+    Public Function DatasEntreAspas(ByVal Sql As String) As String
+        Return Text.RegularExpressions.Regex.Replace(Sql & "", "'(?:[^']|'')*'|#([^#']*)#", Function(m) If(m.Groups(1).Success, "'" & m.Groups(1).Value & "'", m.Value))
+    End Function
+
     ''' <summary>"Campo Operador Valor"; "1=1" when the value is empty (the line then selects everything).</summary>
     Private Function CondicaoFiltro(ByVal Campo As String, ByVal Operador As String, ByVal Texto As String, ByVal Tipo As Integer, ByVal Data As Boolean) As String
         If Texto = "" Then Return "1=1"
@@ -125,7 +133,7 @@ Partial Public Module FuncoesWeb
     Public Function lerfiltroSeleccionadoPessoal(ByVal Filtro As Integer, ByVal Valor1 As String, ByVal Valor2 As String, ByVal Valor3 As String,
                                                  ByVal Valor4 As String, ByVal Valor5 As String, ByVal Valor6 As String, ByRef Info As String) As String
         Dim Sql As String = CriaFiltro(Filtro, {"", Valor1, Valor2, Valor3, Valor4, Valor5, Valor6}, "", "")
-        If InStr(LerWebConfig("ConnStr"), "sqloledb") <> 0 Then Sql = StrTran(Sql, "#", "'")
+        If InStr(LerWebConfig("ConnStr"), "sqloledb") <> 0 Then Sql = DatasEntreAspas(Sql)
         If CLng(Val(LigacaoFastOLEDB.FastExecScalar("Select Count(*) From Pessoal" & If(Sql <> "", " Where " & Sql, "")) & "")) = 0 Then
             Info = "Não existem registos para o filtro seleccionado."
         End If

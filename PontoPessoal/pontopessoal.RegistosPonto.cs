@@ -190,7 +190,7 @@ public partial class pontopessoal
                     strSqlFiltro = LordaVex.FuncoesWeb.StrTran(strSqlFiltro, " Data ", " Ponto.Data ", 0, 0);
                     if (Strings.InStr(LordaVex.FuncoesWeb.LerWebConfig("ConnStr"), "sqloledb", CompareMethod.Binary) != 0)
                     {
-                        strSqlFiltro = LordaVex.FuncoesWeb.StrTran(strSqlFiltro, "#", "'", 0, 0);
+                        strSqlFiltro = LordaVex.FuncoesWeb.DatasEntreAspas(strSqlFiltro);
                     }
                 }
             }

@@ -124,7 +124,7 @@ Partial Class Refeicoes
                         Else
                             If strTabela = "Objectos" Then
                             ElseIf strTabela = "JustificacaoExtras" Then
-                                strSQL &= " Values(" & int2Contador & ", '" & txtTabelaAuxiliarDescricao.Text.Replace("'", "''") & "', 0"
+                                strSQL &= " Values(" & Val(strCodigo) & ", '" & txtTabelaAuxiliarDescricao.Text.Replace("'", "''") & "', 0"
 
                             ElseIf strTabela = "OpcoesFiltros" Then
                                 strSQL &= " Values(" & intFiltro & ", '" & txtTabelaAuxiliarDescricao.Text.Replace("'", "''") & "', " & intEsta_Opcao & ", 1, '" & cboCampo1Ordenacao.SelectedValue.Replace("'", "''") & "'"

@@ -129,7 +129,7 @@ Partial Class Refeicoes
                     If strSqlFiltro <> "" Then
                         strSqlFiltro = LordaVex.FuncoesWeb.StrTran(strSqlFiltro, " NumeroEmpregado ", " RefeicoesUtente.NumeroEmpregado ", 0, 0)
                         If InStr(LordaVex.FuncoesWeb.LerWebConfig("ConnStr"), "sqloledb") <> 0 Then
-                            strSqlFiltro = LordaVex.FuncoesWeb.StrTran(strSqlFiltro, "#", "'", 0, 0)
+                            strSqlFiltro = LordaVex.FuncoesWeb.DatasEntreAspas(strSqlFiltro)
                         End If
                     End If
                 End If

@@ -45,7 +45,7 @@ Partial Public Class RelatorioAnual
                 matFiltroValores(6, 1) = txtFiltroData6.Text
                 strFiltro2 = FuncoesWeb.CriaFiltro2(CInt(txtFiltro.SelectedValue), matFiltroValores, "", "")
                 If strFiltro2 <> "" AndAlso InStr(FuncoesWeb.LerWebConfig("ConnStr"), "sqloledb") <> 0 Then
-                    strFiltro2 = FuncoesWeb.StrTran(strFiltro2, "#", "'", 0, 0)
+                    strFiltro2 = FuncoesWeb.DatasEntreAspas(strFiltro2)
                 End If
             End If
             If strFiltro2 <> "" Then

@@ -103,7 +103,7 @@ Partial Public Class RelatorioAnual
                     ' When the connection string names the sqloledb provider, Access-style # date
                     ' delimiters in the filter are turned into the quotes SQL Server expects.
                     If InStr(FuncoesWeb.LerWebConfig("ConnStr"), "sqloledb") <> 0 Then
-                        strSqlFiltro = FuncoesWeb.StrTran(strSqlFiltro, "#", "'", 0, 0)
+                        strSqlFiltro = FuncoesWeb.DatasEntreAspas(strSqlFiltro)
                     End If
                 End If
             End If

@@ -121,7 +121,7 @@ Partial Public Class RelatorioAnual
                         ' This header carries the logged-in employee number. The issue header in
                         ' the second step does not set NumeroEmpregado.
                         SqlInsert = "Insert Into MeiosMateriaisEntradas(Entrada, Armazem, TipoEntrada, Data, NumeroEmpregado) Values(" & NumeroMovimento & ", '" & Armazem & "', " & TipoMovimento & ", '" & Format(DataMovimento, "yyyy-MM-dd") & "', " & Empregado & ")"
-                        Resultado = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SqlInsert)
+                        If LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Entrada From MeiosMateriaisEntradas Where Entrada=@Numero And Armazem=@Armazem", "@Numero", NumeroMovimento, "@Armazem", dtEntradasCorrente.Rows(Itens)("Armazem")) & "" = "" Then Resultado = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SqlInsert)
 
                         ' The line counter is numbered within this Entrada and Armazem pair. It is
                         ' fetched after the header insert, once per row.
@@ -171,7 +171,7 @@ Partial Public Class RelatorioAnual
                         CodigoTipo = CType(dtEntradasCorrente.Rows(Itens)("CodigoTipo"), Integer)
                         TipoMovimento = CType(dtEntradasCorrente.Rows(Itens)("TipoSaida"), Integer)
                         SqlInsert = "Insert Into MeiosMateriaisSaidas(Saida, Armazem, TipoSaida, Data) Values(" & NumeroMovimento & ", '" & Armazem & "', " & TipoMovimento & ", '" & Format(DataMovimento, "yyyy-MM-dd") & "')"
-                        Resultado = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SqlInsert)
+                        If LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Saida From MeiosMateriaisSaidas Where Saida=@Numero And Armazem=@Armazem", "@Numero", NumeroMovimento, "@Armazem", dtEntradasCorrente.Rows(Itens)("Armazem")) & "" = "" Then Resultado = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SqlInsert)
 
                         Valor = Val(dtEntradasCorrente.Rows(Itens)("Despesa"))
                         ' MaxEntradas is set to 0 at the start of the method and never changes
@@ -213,7 +213,7 @@ Partial Public Class RelatorioAnual
                         CodigoTipo = CType(dtEntradasCorrente.Rows(Itens)("CodigoTipo"), Integer)
                         TipoMovimento = CType(dtEntradasCorrente.Rows(Itens)("TipoEntrada"), Integer)
                         SqlInsert = "Insert Into MeiosMateriaisEntradas(Entrada, Armazem, TipoEntrada, Data) Values(" & NumeroMovimento & ", '" & Armazem & "', " & TipoMovimento & ", '" & Format(DataMovimento, "yyyy-MM-dd") & "')"
-                        Resultado = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SqlInsert)
+                        If LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Entrada From MeiosMateriaisEntradas Where Entrada=@Numero And Armazem=@Armazem", "@Numero", NumeroMovimento, "@Armazem", dtEntradasCorrente.Rows(Itens)("Armazem")) & "" = "" Then Resultado = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SqlInsert)
                         ' The copied line takes the full Anual sum, not Prestacao. A previous-year
                         ' total of 300 is copied as 300.
                         Valor = Val(dtEntradasCorrente.Rows(Itens)("Anual"))
@@ -254,7 +254,7 @@ Partial Public Class RelatorioAnual
                         CodigoTipo = CType(dtEntradasCorrente.Rows(Itens)("CodigoTipo"), Integer)
                         TipoMovimento = CType(dtEntradasCorrente.Rows(Itens)("TipoEntrada"), Integer)
                         SqlInsert = "Insert Into MeiosMateriaisEntradas(Entrada, Armazem, TipoEntrada, Data) Values(" & NumeroMovimento & ", '" & Armazem & "', " & TipoMovimento & ", '" & Format(DataMovimento, "yyyy-MM-dd") & "')"
-                        Resultado = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SqlInsert)
+                        If LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecScalar("Select Entrada From MeiosMateriaisEntradas Where Entrada=@Numero And Armazem=@Armazem", "@Numero", NumeroMovimento, "@Armazem", dtEntradasCorrente.Rows(Itens)("Armazem")) & "" = "" Then Resultado = LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(SqlInsert)
                         ' The value copied is the summed Receita for the material and warehouse.
                         Valor = Val(dtEntradasCorrente.Rows(Itens)("Receita"))
                         Contador = LordaVex.FuncoesWeb.ProximoNumero("Contador", "MeiosMateriaisEntradasLinhas", 1, "Entrada=" & NumeroMovimento & " And Armazem='" & Armazem & "'", 0, 1)

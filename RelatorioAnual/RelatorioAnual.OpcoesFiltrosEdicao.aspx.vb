@@ -108,8 +108,12 @@ Partial Public Class RelatorioAnual
                     strCodigo = txtNumero.Text
                 Case "FixaSubsidios" 'Esta tabela não mostra a grelha de dados
                 Case "JustificacaoExtras"
-                    codReg = LordaVex.FuncoesWeb.ProximoNumero("JustificacaoExtra", "JustificacaoExtras", -1, "JustificacaoExtras.JustificacaoExtra < 0", 0, 1)
-                    strCodigo = codReg
+                    If blnNovoRegisto = True Then
+                        codReg = LordaVex.FuncoesWeb.ProximoNumero("JustificacaoExtra", "JustificacaoExtras", -1, "JustificacaoExtras.JustificacaoExtra < 0", 0, 1)
+                        strCodigo = codReg
+                    Else
+                        strCodigo = txtTabelaAuxiliarCodigo.Text
+                    End If
                 Case "OpcoesFiltros"
                     If blnNovoRegisto = True Then
                         intNovoFiltro = LordaVex.FuncoesWeb.ProximoNumero("Filtro", "OpcoesFiltros", 1, "", 0, 1)
@@ -147,7 +151,7 @@ Partial Public Class RelatorioAnual
                     'Actualizar
                     strSQL = "Update " & cboTabela.SelectedValue & " Set Descricao = '" & txtDescricaoTabelaAuxiliar.Text.Replace("'", "''") & "'"
                     If cboTabela.SelectedValue = "Objectos" Then
-                        strSQL = strSQL & ", Numero=" & txtNumero.Text
+                        strSQL = strSQL & ", Numero=@Numero"
                     ElseIf cboTabela.SelectedValue = "FixaSubsidios" Then 'Esta tabela não mostra a grelha de dados
                     ElseIf (cboTabela.SelectedValue = "OpcoesFiltros") Then
                         strSQL = strSQL & ", Ordenacao='" & cboCampo1Ordenacao.SelectedValue & "'"
@@ -178,13 +182,13 @@ Partial Public Class RelatorioAnual
                         If (cboTabela.SelectedValue = "OpcoesFiltros") Then
                             strSQL &= " Values(" & intNovoFiltro & ", '" & txtDescricaoTabelaAuxiliar.Text.Replace("'", "''") & "', " & intEsta_Opcao & ", 1, '" & cboCampo1Ordenacao.SelectedValue & "'"
                         Else
-                            strSQL &= " Values('" & txtTabelaAuxiliarCodigo.Text.Replace("'", "''") & "', '" & txtDescricaoTabelaAuxiliar.Text.Replace("'", "''") & "'"
+                            strSQL &= " Values('" & strCodigo.Replace("'", "''") & "', '" & txtDescricaoTabelaAuxiliar.Text.Replace("'", "''") & "'" & IIf(cboTabela.SelectedValue = "JustificacaoExtras", ", 0", "")
                         End If
                         strSQL &= ")"
                     End If
                 End If
 
-                LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(strSQL)
+                LordaVex.DAL.OLEDB.LigacaoFastOLEDB.FastExecNonQuery(strSQL, "@Numero", Val(txtNumero.Text))
             Else
                 If txtDescricaoTabelaAuxiliar.Text = "" Then
                     lblMsg.ForeColor = System.Drawing.Color.Blue

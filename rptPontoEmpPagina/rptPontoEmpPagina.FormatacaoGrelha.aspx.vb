@@ -203,7 +203,7 @@ Partial Public Class relatorios_rptPontoEmpPagina
                                 End If
                                 strSaldoBH = strSaldoBH.Replace("-", "")
                                 dtSaldoBH = ConverteHorasData(strSaldoBH)
-                                If dtSaldoBH > dtMaximoBHMensal Then
+                                If strMaximoBHMensalHorario <> "" AndAlso dtSaldoBH > dtMaximoBHMensal Then
                                     strSaldoBH = Format(dtMaximoBHMensal, "HH:mm")
                                 End If
 
@@ -359,9 +359,11 @@ Partial Public Class relatorios_rptPontoEmpPagina
                                              IIf(intCodigoCor = -4, intCor4, _
                                               IIf(intCodigoCor = -5, intCor5, _
                                                IIf(intCodigoCor = -6, intCor6, intCor7)))))))
+                            e.Row.Cells(intPrimeiraColunaHorarios + i + intPulaColuna).Text = strHora
                         Else
                             dtData = CDate(Left(e.Row.DataItem("Data"), 10))
                             strData = Right("0" & Day(dtData), 2) & "-" & Right("0" & Month(dtData), 2) & "-" & Year(dtData)
+                            e.Row.Cells(intPrimeiraColunaHorarios + i + intPulaColuna).Text = strHoraVazia
                         End If
                     Next i
                 End If
