@@ -115,6 +115,11 @@ Public Class RefeicoesTests
         N.Clicar("Pesquisar", "txtFiltroValor1", "sete")
         Assert.Contains("<td>Utente Sete</td>", N.Pagina)
         Assert.DoesNotContain("Outro Utente", N.Pagina)
+        ' A # typed in the text stays a #, as the dates' # become quotes.
+        Navegador.Exec("Update Pessoal Set Nome='Utente #7' Where NumeroEmpregado=7001")
+        N.Clicar("Pesquisar", "txtFiltroValor1", "#7")
+        Assert.Contains("<td>Utente #7</td>", N.Pagina)
+        Assert.DoesNotContain("Outro Utente", N.Pagina)
     End Sub
 
     <Fact>

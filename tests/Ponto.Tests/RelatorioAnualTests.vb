@@ -345,7 +345,7 @@ Public Class RelatorioAnualTests
         N.Clicar("btnImportarPrevisao")
         N.Clicar("btnImportarPrevisao")
 
-        ' One movement number per step, its items' lines under one header (a second header of that number is refused).
+        ' One movement number per step, its items' lines under one header.
         Assert.Equal({300.0, 200.0, 250.0, 150.0, 1200.0, 5000.0}, {Soma(True, 10, "RAL", 2076), Soma(True, 10, "RAQ", 2076), Soma(False, 10, "RAL", 2076), Soma(False, 10, "RAQ", 2076), Soma(True, 10, "RAS", 2076), Soma(True, 10, "RAD", 2076)})
         Assert.Equal({"400,00 €", "500,00 €"}, Celulas(N, "grdDadosPrevisao", "Totais:").Skip(3).Take(2))
         Assert.Equal("1200,00 €", Celulas(N, "grdDadosPagamentos", "Seguro")(2))

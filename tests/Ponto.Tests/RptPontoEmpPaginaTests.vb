@@ -72,13 +72,13 @@ Public Class RptPontoEmpPaginaTests
     Private Class Pagina
         Inherits relatorios_rptPontoEmpPagina
 
-        Public Sub New()
+        Public Sub New(Optional ByVal PeriodicidadeCompensacao As String = "")
             Navegador.ConfiguracaoDoTeste()
             IndexNotas = 8
             IndexSaldoAcumuladoBH = 9
             IndexPenalizacaoBH = 7
             blnOcultarAcumuladoDiarioBH = True
-            lblPeriodicidadeCompensacao = New Label()
+            lblPeriodicidadeCompensacao = New Label() With {.Text = PeriodicidadeCompensacao}
         End Sub
 
         ''' <summary>A grid of the listing's layout through grdDados_RowData, a row per (Núm, Nome, Data, Feriado, Tipo, first punch).</summary>
@@ -202,6 +202,23 @@ Public Class RptPontoEmpPaginaTests
         Assert.Equal(Drawing.Color.Red, C(C.Count - 9).ForeColor)
         ' On a day's row the accumulated balance is left out.
         Assert.Equal("", G.Rows(0).Cells(C.Count - 9).Text)
+        ' Compensated monthly, with no monthly maximum in a schedule: a positive balance (+90 -30, no absence of code 8599) is shown whole.
+        P = New Pagina("1")
+        P.strCodigosFaltaCompensacao = "(8599)"
+        P.dtDataInicioProcessamento = #11/1/2032#
+        G = P.Grelha(New Object() {"8501", "Ana", #11/5/2032#, "0", "0", "09:00"},
+                     New Object() {"", "", DBNull.Value, "0", "0", DBNull.Value})
+        Assert.Equal("01:00", G.Rows(1).Cells(C.Count - 9).Text)
+    End Sub
+
+    <Fact>
+    Public Sub ComExtrasEFaltasOcultosAsPicagensPerdemOCodigoDaCor()
+        Dim P As New Pagina()
+        P.blnOcultarExtrasFaltasWeb = True
+        P.strHoraVazia = "--:--"
+        Dim G As GridView = P.Grelha(New Object() {"8501", "Ana", #11/6/2032#, "0", "1", "08:051"})
+        Assert.Equal("08:05", G.Rows(0).Cells(8).Text)
+        Assert.Equal("--:--", G.Rows(0).Cells(9).Text)
     End Sub
 
     <Theory>
